@@ -1,0 +1,4 @@
+Partial Class SectionDetails
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,120 @@
+Imports System.Net
+Imports System.Net.Mail
+Imports System.Windows.Forms
+Imports Microsoft.VisualBasic
+Imports System.Threading
+
+Public Class dlgUpdate
+    Public Shared FIDESC4URL As String
+
+    Public _Cancel As Boolean = False
+
+    Public isDownloading As Boolean = False
+
+    Public Shared updateCanceled As Boolean = False
+
+    Public Property SaveFile As String
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Try
+            Dim th As System.Threading.Thread
+            th = System.Threading.Thread.CurrentThread
+            th.Abort()
+            Me._Cancel = True
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            Me.Close()
+        Catch ex As Exception
+            MsgBox("The operation was aborted")
+            updateCanceled = True
+        End Try
+
+    End Sub
+
+    Private Sub dlgUpdate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If isDownloading Then Return
+        isDownloading = True
+        Me.Show()
+        Me.BringToFront()
+        Application.DoEvents()
+        Dim imgArray(999) As Byte
+        Dim dwnLoad As Integer = 0
+        Dim dwnComplete As Integer
+        Dim _Error As Boolean = False
+        Dim Cancel As Boolean = False
+        Dim _Aborted As Boolean
+
+        Try
+            Dim _Req As WebRequest
+            Dim _Response As WebResponse
+            _Error = False
+            ProgressBar1.Value = 0
+
+            _Req = WebRequest.Create(FIDESC4URL)
+            _Req.Credentials = CredentialCache.DefaultCredentials
+            _Response = _Req.GetResponse
+            Dim _FileStream As New System.IO.FileStream(SaveFile, IO.FileMode.Create)
+            Dim _ResponseStream As IO.Stream
+            _ResponseStream = _Req.GetResponse.GetResponseStream
+            Me.ProgressBar1.Minimum = 0
+            If _Response.ContentLength > 0 Then
+                Me.ProgressBar1.Maximum = _Response.ContentLength
+            Else
+                Me.ProgressBar1.Maximum = 0
+            End If
+            Dim totBytes As Integer = CInt(_Response.ContentLength)
+            Do
+                dwnLoad = _ResponseStream.Read(imgArray, 0, 1000)
+                _FileStream.Write(imgArray, 0, dwnLoad)
+                dwnComplete += dwnLoad
+                Me.lblProgress.Text = String.Format("{0:F2} MB/{1:F2} MB", dwnComplete * 9.5367431640625E-07, totBytes * 9.5367431640625E-07)
+
+                If ProgressBar1.Value + dwnLoad <= ProgressBar1.Maximum Then
+                    ProgressBar1.Value += dwnLoad
+                Else
+                    ProgressBar1.Value = ProgressBar1.Maximum
+                End If
+
+
+                Application.DoEvents()
+
+            Loop While Not (dwnLoad = 0 Or Cancel)
+
+            dwnLoad = 0
+            dwnComplete = 0
+            _FileStream.Close()
+
+        Catch ex As Exception
+            Application.DoEvents()
+            _Error = True
+            _Aborted = True
+
+        End Try
+        If Not _Error Then
+            Me.Hide()
+            If MsgBox("Do you wish to install the application now? (Program will close)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                Shell("explorer.exe """ & SaveFile & """")
+                End
+            End If
+        End If
+
+        If Cancel Then
+            ' se foi cancelado
+            Cancel = False
+            _Aborted = True
+
+        End If
+        Me.Close()
+
+
+    End Sub
+
+    Private Sub dlgUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        Me.BringToFront()
+    End Sub
+End Class
