@@ -9,9 +9,9 @@ Partial Public Class clsSection
     ''' Catalogue profiles hold these in mm-based units after ConvertUnits; the calc routines work
     ''' in cm and rely on ConvertUnits for the same final units.
     ''' </summary>
-    Public h, b, tw, tf, r, A, Aorig, Pp, hi, d, P, _
-   Iny, Inyorig, Wy, Wy_sup, Wy_inf, Wyorig, iy, _
-   Inz, Inzorig, iz, Wz, Wzorig, Wply, Wplz, It, Iw As Double
+    Public h, Pp, hi, P, _
+   Inyorig, Wy_sup, Wy_inf, Wyorig, iy, _
+   Inzorig, iz, Wzorig, Wply, Wplz, It, Iw As Double
     Dim m_UserDesignation As String
     Public fy20 As Double
     Dim m_Designation As String

@@ -1,0 +1,3 @@
+' TEMPORARY (owner: shell helper) - delete when the real type exists
+Public Class clsNavigation
+End Class
