@@ -63,3 +63,21 @@ Partial Public Class CrossSectionDetails
     'Required by the Windows Form Designer
 
 End Class
+
+''' <summary>
+''' What the drawing of CrossSectionDetails shows: the gross section or the effective section for N, My or Mz. The other
+''' names are the ones DrawTitle and DrawEffectiveRatio test, each the same view as one of the four.
+''' </summary>
+Public Enum DrawSectionType
+    Gross = 0
+    N_Effective = 1
+    My_Effective = 2
+    Mz_Effective = 3
+    Area = Gross
+    Compression = N_Effective
+    EffectiveArea = N_Effective
+    BendY_Y = My_Effective
+    EffectiveWy = My_Effective
+    BendZ_Z = Mz_Effective
+    EffectiveWz = Mz_Effective
+End Enum

@@ -611,7 +611,7 @@ Partial Public Class CrossSectionDetails
 
     End Sub
 
-    Private Sub PictureBox1_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox1.Paint, PictureBox1.Validated
+    Private Sub PictureBox1_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox1.Paint
         Redraw(e.Graphics, sender.width, sender.height)
     End Sub
 
@@ -698,6 +698,153 @@ Partial Public Class CrossSectionDetails
         m_AddInfoLabel2Y += m_AddInfoLabel2Spacing / 2
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Sets up the drawing of a section hs x bs [mm]: the origin at the centre of the picture, moved by the panning
+    ''' offset and scaled by the zoom. Returns the pixels per mm at zoom 1.
+    ''' </summary>
+    Private Function BeginSection(gr As Drawing.Graphics, w As Double, h As Double, hs As Double, bs As Double) As Single
+        gr.TranslateTransform(w / 2 - m_Cx, h / 2 - m_Cy)
+        gr.ScaleTransform(m_Zoom, m_Zoom)
+        m_FlagEffective = m_draw <> DrawSectionType.Gross
+        Return Min(0.6 * w / bs, 0.55 * h / hs)
+    End Function
+
+    ''' <summary>
+    ''' Dimension lines of a section drawn from BeginSection, then, back in the picture's own coordinates, the units and
+    ''' the effective ratio.
+    ''' </summary>
+    Private Sub EndSection(gr As Drawing.Graphics, w As Double, h As Double, hs As Double, bs As Double, ratio As Single)
+        If Option_ShowDimensions Then
+            DrawLegendaTotalH(gr, New PointF(-bs / 2 * ratio, -hs / 2 * ratio), New PointF(-bs / 2 * ratio, hs / 2 * ratio), Format(hs, "0.#"), ratio, True, False)
+            DrawLegendaTotalB(gr, New PointF(-bs / 2 * ratio, hs / 2 * ratio), New PointF(bs / 2 * ratio, hs / 2 * ratio), Format(bs, "0.#"), ratio, False)
+        End If
+        gr.ResetTransform()
+        DrawUnits(gr, w, h)
+        If m_FlagEffective Then DrawEffectiveRatio(gr, w, h)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the part of a plate that is not effective: a length [mm] starting at the distance start along the plate
+    ''' from the point (x, y) [mm], in the direction (dx, dy); t is the plate's thickness.
+    ''' </summary>
+    Private Sub FillNonEffective(gr As Drawing.Graphics, ratio As Single, x As Double, y As Double, dx As Integer, dy As Integer, start As Double, length As Double, t As Double)
+        If length <= 0 Then Exit Sub
+        Dim x1 = x + dx * start, y1 = y + dy * start
+        Dim x2 = x1 + dx * length, y2 = y1 + dy * length
+        If dx = 0 Then
+            x1 -= t / 2 : x2 += t / 2
+        Else
+            y1 -= t / 2 : y2 += t / 2
+        End If
+        gr.FillRectangle(Brush_Effective, CSng(Min(x1, x2) * ratio), CSng(Min(y1, y2) * ratio), CSng(Abs(x2 - x1) * ratio), CSng(Abs(y2 - y1) * ratio))
+    End Sub
+
+    Private Sub DrawI(gr As Drawing.Graphics, w As Double, h As Double, hs As Double, bs As Double, tw As Double, tf As Double, r As Double, draw As DrawSectionType, RoundedAngles As Boolean)
+        DrawIMono(gr, w, h, hs, bs, bs, tw, tf, tf, r, draw, RoundedAngles)
+    End Sub
+
+    ''' <summary>
+    ''' An I section with a top flange b1 x t1 and a bottom flange b2 x t2 (the same for a doubly symmetric I). The
+    ''' non-effective parts are the flange tips, (1 - ro) of the outstand, and the part of the web between be1 and be2.
+    ''' </summary>
+    Private Sub DrawIMono(gr As Drawing.Graphics, w As Double, h As Double, hs As Double, b1 As Double, b2 As Double, tw As Double, t1 As Double, t2 As Double, r As Double, draw As DrawSectionType, RoundedAngles As Boolean)
+        Dim bs = Max(b1, b2)
+        Dim ratio = BeginSection(gr, w, h, hs, bs)
+        Dim path As New GraphicsPath
+        path.AddPolygon({New PointF(-b1 / 2 * ratio, -hs / 2 * ratio), New PointF(b1 / 2 * ratio, -hs / 2 * ratio), New PointF(b1 / 2 * ratio, (-hs / 2 + t1) * ratio),
+                         New PointF(tw / 2 * ratio, (-hs / 2 + t1) * ratio), New PointF(tw / 2 * ratio, (hs / 2 - t2) * ratio), New PointF(b2 / 2 * ratio, (hs / 2 - t2) * ratio),
+                         New PointF(b2 / 2 * ratio, hs / 2 * ratio), New PointF(-b2 / 2 * ratio, hs / 2 * ratio), New PointF(-b2 / 2 * ratio, (hs / 2 - t2) * ratio),
+                         New PointF(-tw / 2 * ratio, (hs / 2 - t2) * ratio), New PointF(-tw / 2 * ratio, (-hs / 2 + t1) * ratio), New PointF(-b1 / 2 * ratio, (-hs / 2 + t1) * ratio)})
+        gr.FillPath(Brush_GrossSection, path)
+        gr.DrawPath(Pens.Black, path)
+
+        Dim c1 = (b1 - tw) / 2 - r, c2 = (b2 - tw) / 2 - r, cw = hs - t1 - t2 - 2 * r
+        With profile.Class4Properties
+            Select Case draw
+                Case DrawSectionType.N_Effective
+                    Dim ro2 = IIf(.N_Flange2.ro > 0, .N_Flange2.ro, .N_Flange.ro)
+                    For Each s In {-1, 1}
+                        FillNonEffective(gr, ratio, s * b1 / 2, -hs / 2 + t1 / 2, -s, 0, 0, (1 - .N_Flange.ro) * c1, t1)
+                        FillNonEffective(gr, ratio, s * b2 / 2, hs / 2 - t2 / 2, -s, 0, 0, (1 - ro2) * c2, t2)
+                    Next
+                    FillNonEffective(gr, ratio, 0, -cw / 2, 0, 1, .N_Web.be1, cw - .N_Web.be1 - .N_Web.be2, tw)
+                Case DrawSectionType.My_Effective
+                    For Each s In {-1, 1}
+                        FillNonEffective(gr, ratio, s * b1 / 2, -hs / 2 + t1 / 2, -s, 0, 0, (1 - .My_Flange.ro) * c1, t1)
+                    Next
+                    FillNonEffective(gr, ratio, 0, -cw / 2, 0, 1, .My_Web.be1, .My_Web.bc - .My_Web.be1 - .My_Web.be2, tw)
+                Case DrawSectionType.Mz_Effective
+                    FillNonEffective(gr, ratio, -b1 / 2, -hs / 2 + t1 / 2, 1, 0, 0, (1 - .Mz_Flange.ro) * c1, t1)
+                    FillNonEffective(gr, ratio, -b2 / 2, hs / 2 - t2 / 2, 1, 0, 0, (1 - .Mz_Flange.ro) * c2, t2)
+            End Select
+        End With
+        EndSection(gr, w, h, hs, bs, ratio)
+    End Sub
+
+    ''' <summary>
+    ''' A rectangular hollow section hs x bs with side walls tw and top and bottom walls tf. The non-effective parts are
+    ''' the middle of the compressed walls.
+    ''' </summary>
+    Private Sub DrawRHS(gr As Drawing.Graphics, w As Double, h As Double, hs As Double, bs As Double, tw As Double, tf As Double, r As Double, draw As DrawSectionType, RoundedAngles As Boolean)
+        Dim ratio = BeginSection(gr, w, h, hs, bs)
+        Dim ro As Single = IIf(RoundedAngles, Max(r, tf), 0) * ratio
+        Dim path As New GraphicsPath
+        AddRectangle(path, -bs / 2 * ratio, -hs / 2 * ratio, bs * ratio, hs * ratio, ro)
+        AddRectangle(path, (-bs / 2 + tw) * ratio, (-hs / 2 + tf) * ratio, (bs - 2 * tw) * ratio, (hs - 2 * tf) * ratio, Max(0, ro - tf * ratio))
+        gr.FillPath(Brush_GrossSection, path)
+        gr.DrawPath(Pens.Black, path)
+
+        Dim cf = bs - 2 * tw - 2 * r, cw = hs - 2 * tf - 2 * r
+        With profile.Class4Properties
+            Select Case draw
+                Case DrawSectionType.N_Effective
+                    For Each s In {-1, 1}
+                        FillNonEffective(gr, ratio, -cf / 2, s * (hs - tf) / 2, 1, 0, .N_Flange.ro * cf / 2, (1 - .N_Flange.ro) * cf, tf)
+                        FillNonEffective(gr, ratio, s * (bs - tw) / 2, -cw / 2, 0, 1, .N_Web.be1, cw - .N_Web.be1 - .N_Web.be2, tw)
+                    Next
+                Case DrawSectionType.My_Effective
+                    FillNonEffective(gr, ratio, -cf / 2, -(hs - tf) / 2, 1, 0, .My_Flange.ro * cf / 2, (1 - .My_Flange.ro) * cf, tf)
+                    For Each s In {-1, 1}
+                        FillNonEffective(gr, ratio, s * (bs - tw) / 2, -cw / 2, 0, 1, .My_Web.be1, .My_Web.bc - .My_Web.be1 - .My_Web.be2, tw)
+                    Next
+                Case DrawSectionType.Mz_Effective
+                    FillNonEffective(gr, ratio, -(bs - tw) / 2, -cw / 2, 0, 1, .Mz_Flange.ro * cw / 2, (1 - .Mz_Flange.ro) * cw, tw)
+                    For Each s In {-1, 1}
+                        FillNonEffective(gr, ratio, -cf / 2, s * (hs - tf) / 2, 1, 0, .Mz_Web.be1, .Mz_Web.bc - .Mz_Web.be1 - .Mz_Web.be2, tf)
+                    Next
+            End Select
+        End With
+        EndSection(gr, w, h, hs, bs, ratio)
+    End Sub
+
+    Private Sub AddRectangle(path As GraphicsPath, x As Single, y As Single, width As Single, height As Single, radius As Single)
+        If radius <= 0 Then
+            path.AddRectangle(New RectangleF(x, y, width, height))
+            Exit Sub
+        End If
+        path.StartFigure()
+        path.AddArc(x, y, 2 * radius, 2 * radius, 180, 90)
+        path.AddArc(x + width - 2 * radius, y, 2 * radius, 2 * radius, 270, 90)
+        path.AddArc(x + width - 2 * radius, y + height - 2 * radius, 2 * radius, 2 * radius, 0, 90)
+        path.AddArc(x, y + height - 2 * radius, 2 * radius, 2 * radius, 90, 90)
+        path.CloseFigure()
+    End Sub
+
+    ''' <summary>
+    ''' A circular hollow section of diameter hs and wall tw. The resistance of a class 4 CHS is not found from
+    ''' effective widths, so only the gross section is drawn.
+    ''' </summary>
+    Private Sub DrawCHS(gr As Drawing.Graphics, w As Double, h As Double, hs As Double, bs As Double, tw As Double, tf As Double, r As Double, draw As DrawSectionType, RoundedAngles As Boolean)
+        Dim ratio = BeginSection(gr, w, h, hs, hs)
+        m_FlagEffective = False
+        Dim path As New GraphicsPath
+        path.AddEllipse(CSng(-hs / 2 * ratio), CSng(-hs / 2 * ratio), CSng(hs * ratio), CSng(hs * ratio))
+        path.AddEllipse(CSng((-hs / 2 + tw) * ratio), CSng((-hs / 2 + tw) * ratio), CSng((hs - 2 * tw) * ratio), CSng((hs - 2 * tw) * ratio))
+        gr.FillPath(Brush_GrossSection, path)
+        gr.DrawPath(Pens.Black, path)
+        EndSection(gr, w, h, hs, hs, ratio)
     End Sub
 
 End Class

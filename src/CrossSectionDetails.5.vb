@@ -22,7 +22,7 @@ Partial Public Class CrossSectionDetails
     ''' <param name="units"></param>
     ''' <param name="isVisible"></param>
     ''' <remarks></remarks>
-    Private Sub AddInfoLabel2(ByVal Name As String, ByVal caption As String, ByVal txt As String, ByVal units As String, Optional ByVal isVisible As Boolean = True)
+    Private Sub AddInfoLabel2(ByVal Name As String, ByVal caption As String, ByVal txt As String, Optional ByVal units As String = "", Optional ByVal isVisible As Boolean = True)
 
         ' Set when a TextBox with this Name already exists. Calling again with the same Name then
         ' updates that row in place instead of adding a second one.

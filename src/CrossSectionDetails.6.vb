@@ -404,4 +404,90 @@ Partial Public Class CrossSectionDetails
         Me.Refresh()
     End Sub
 
+    ''' <summary>
+    ''' Fills the details pane with the effective widths of the class 4 section, plate by plate, from
+    ''' profile.Class4Properties.
+    ''' </summary>
+    Private Sub ShowDetails()
+        With profile.Class4Properties
+            ShowPlate(.N_Flange, txtNf_b, txtNf_t, txtNf_phi, txtNf_ksigma, txtNf_lambdap, txtNf_ro, txtNf_beff)
+            ShowPlate(.N_Flange2, txtNf2_b, txtNf2_t, txtNf2_phi, txtNf2_ksigma, txtNf2_lambdap, txtNf2_ro, txtNf2_beff)
+            ShowPlate(.N_Web, txtNw_b, txtNw_t, txtNw_phi, txtNw_ksigma, txtNw_lambdap, txtNw_ro, Nothing, txtNw_be1, txtNw_be2)
+            ShowPlate(.My_Flange, txtMyf_b, txtMyf_t, txtMyf_phi, txtMyf_ksigma, txtMyf_lambdap, txtMyf_ro, txtMyf_beff)
+            ShowPlate(.My_Web, txtMyw_b, txtMyw_t, txtMyw_phi, txtMyw_ksigma, txtMyw_lambdap, txtMyw_ro, txtMyw_bc, txtMyw_be1, txtMyw_be2)
+            ShowPlate(.Mz_Flange, txtMzf_b, txtMzf_t, txtMzf_phi, txtMzf_ksigma, txtMzf_lambdap, txtMzf_ro, txtMzf_beff, Nothing, TextBox12)
+            ShowPlate(.Mz_Web, TextBox4, TextBox5, TextBox6, TextBox8, TextBox7, TextBox9, TextBox1, TextBox3, TextBox2)
+            txtEpsilon.Text = Format(.N_Flange.epsilon, g_Fmt)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' One plate's row of boxes; an outstand shows its effective width ro x b in beff, an internal plate its compressed
+    ''' width bc and the parts be1 and be2.
+    ''' </summary>
+    Private Sub ShowPlate(p As clsSection.Class4Plate, b As TextBox, t As TextBox, phi As TextBox, ksigma As TextBox, lambdap As TextBox, ro As TextBox, beff As TextBox, Optional be1 As TextBox = Nothing, Optional be2 As TextBox = Nothing)
+        b.Text = Format(p.b, g_Fmt)
+        t.Text = Format(p.t, g_Fmt)
+        phi.Text = Format(p.phi, g_Fmt)
+        ksigma.Text = Format(p.kSigma, g_Fmt)
+        lambdap.Text = Format(p.lambdap, g_Fmt)
+        ro.Text = Format(p.ro, g_Fmt)
+        If beff IsNot Nothing Then beff.Text = Format(IIf(be1 Is Nothing And be2 Is Nothing, p.ro * p.b, p.bc), g_Fmt)
+        If be1 IsNot Nothing Then be1.Text = Format(p.be1, g_Fmt)
+        If be2 IsNot Nothing Then be2.Text = Format(p.be2, g_Fmt)
+    End Sub
+
+    Private Sub CopyPropertiesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyPropertiesToolStripMenuItem.Click
+        Copy2Clipboard(sender, e)
+    End Sub
+
+    Private Sub CopyImageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyImageToolStripMenuItem.Click
+        Dim bmp As New Bitmap(PictureBox1.Width, PictureBox1.Height)
+        Using gr = Graphics.FromImage(bmp)
+            Redraw(gr, bmp.Width, bmp.Height)
+        End Using
+        Clipboard.SetImage(bmp)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        About.ShowDialog()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' The window closes, and a window opened again recalculates for the current profile.
+    ''' </summary>
+    Private Sub CrossSectionDetails_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        m_Activated = False
+    End Sub
+
+    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            m_Panning = True
+            m_PanningStartPoint = New Point(e.X + m_Cx, e.Y + m_Cy)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The three tabs over the classification at 20 ºC, the classification in fire and the properties: the one clicked
+    ''' brings its panel to the front and is marked white.
+    ''' </summary>
+    Private Sub lblTab_Click(sender As Object, e As EventArgs) Handles lblClass20.Click, lblClassFire.Click, lblProp.Click
+        lblClass20.BackColor = Color.FromArgb(224, 224, 224)
+        lblClassFire.BackColor = lblClass20.BackColor
+        lblProp.BackColor = lblClass20.BackColor
+        sender.BackColor = Color.White
+        Select Case sender.Tag
+            Case "class20"
+                panelClassification20C.BringToFront()
+            Case "classfire"
+                panelClassificationFire.BringToFront()
+            Case "properties"
+                panelProperties.BringToFront()
+        End Select
+    End Sub
+
 End Class

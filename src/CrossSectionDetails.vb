@@ -116,3 +116,6 @@ Partial Public Class CrossSectionDetails
     Private m_ShowingDimensions As Boolean
 
 End Class
+
+Public Class Condition
+End Class
