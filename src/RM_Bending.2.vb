@@ -5,7 +5,7 @@ Partial Public Class RM_Bending
     ''' Supplies the user-defined sections listed under "Other"; it must be assigned before that
     ''' series is chosen.
     ''' </summary>
-    Dim UserProfiles As clsUserProfiles
+    Dim UserProfiles As New clsUserProfiles()
     Friend WithEvents Label40 As System.Windows.Forms.Label
     Friend WithEvents optMinorAxis As System.Windows.Forms.RadioButton
     Friend WithEvents optMajorAxis As System.Windows.Forms.RadioButton

@@ -3,7 +3,7 @@ Imports System.Math
 Partial Public Class RM_BendingCompression
     Inherits System.Windows.Forms.Form
 
-    Private UserProfiles As clsUserProfiles
+    Private UserProfiles As New clsUserProfiles()
 
     Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
     Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
