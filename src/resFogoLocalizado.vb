@@ -533,7 +533,7 @@ Public Class resFogoLocalizado
                         If opção12 Then Label15.Text = T.T("Design compression force resistance: ") & FormatarNum(crosssection_2.Nrd(CTemperature) * 0.001, 3) & " kN"
 
                         Dim A As Double = Val(RM_Compression.Text4.Text) * Val(RM_Compression.TextBox2.Text)
-                        Dim I As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox2.Text)
+                        Dim I As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox4.Text)
                         If opção2 Then Label15.Text = T.T("Design buckling resistance: ") & FormatarNum(compression_5.Nrd(CTemperature, A, I, False).Nrd * 0.001, 3) & " kN"
 
                     Case opção3
@@ -669,7 +669,7 @@ Public Class resFogoLocalizado
                         Label15.Text = T.T("Design compression force resistance: ") & FormatarNum(crosssection_2.Nrd(CTemperature) * 0.001, 1) & " kN"
                     Case opção2
                         Dim A As Double = Val(RM_Compression.Text4.Text) * Val(RM_Compression.TextBox2.Text)
-                        Dim I As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox2.Text)
+                        Dim I As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox4.Text)
                         Label15.Text = T.T("Design buckling resistance: ") & FormatarNum(compression_5.Nrd(CTemperature, A, I, False).Nrd * 0.001, 3) & " kN"
                     Case opção3
                         Label15.Text = T.T("Design shear resistance: ") & FormatarNum(shear_3.Vrd(Major, CTemperature, eta_shear, ShearEC3_1_5, ShearEC3_1_5_Stiffeners).Vrd * 0.001, 1) & " kN"

@@ -268,7 +268,7 @@ Partial Public Class resNormal
                         ' Val returns 0 for blank or non-numeric text, so an empty field gives an
                         ' area of 0.
                         Dim A_eff As Double = Val(RM_Compression.Text4.Text) * Val(RM_Compression.TextBox2.Text)
-                        Dim A As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox2.Text)
+                        Dim A As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox4.Text)
 
                         ReductionFactor = c.Nrd(CTemperature, A_eff, A, False).Nrd / c.Nrd(20, A_eff, A, False).Nrd
 

@@ -337,7 +337,7 @@ Public Class resUtilizador
                         ' Each buckling factor is the product of two inputs, for example 0.7 * 3 =
                         ' 2.1. A blank box makes the product 0.
                         Dim Betay As Double = Val(RM_Compression.Text4.Text) * Val(RM_Compression.TextBox2.Text)
-                        Dim Betaz As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox2.Text)
+                        Dim Betaz As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox4.Text)
 
                         If opção2 = True Then
                             Label15.Text = T.T("Design buckling resistance: ") & FormatarNum(objCompression.Nrd(CTemperature, Betay, Betaz, False).Nrd * 0.001, 3) & " kN"
@@ -468,7 +468,7 @@ Public Class resUtilizador
                         Label15.Text = T.T("Design compression force resistance: ") & FormatarNum(objCrossSection.Nrd(CTemperature) * 0.001, 1) & " kN"
                     Case opção2 'Flexão
                         Dim Betay As Double = Val(RM_Compression.Text4.Text) * Val(RM_Compression.TextBox2.Text)
-                        Dim Betaz As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox2.Text)
+                        Dim Betaz As Double = Val(RM_Compression.TextBox1.Text) * Val(RM_Compression.TextBox4.Text)
 
                         Label15.Text = T.T("Design buckling resistance: ") & FormatarNum(objCompression.Nrd(CTemperature, Betay, Betaz, False).Nrd * 0.001, 3) & " kN"
 
