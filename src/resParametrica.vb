@@ -469,7 +469,7 @@ Public Class resParametrica
                         ' Both values are multiplied by TextBox2's value and are computed even
                         ' when opção2 is False. Only the buckling line uses them.
                         NEd = (Val(RM_Compression.Text4.Text) * (Val(RM_Compression.TextBox2.Text)))
-                        NRk1 = (Val(RM_Compression.TextBox1.Text) * (Val(RM_Compression.TextBox2.Text)))
+                        NRk1 = (Val(RM_Compression.TextBox1.Text) * (Val(RM_Compression.TextBox4.Text)))
                         If opção2 Then
                             'Calcular valor da resistência à encurvadura de cálculo de acordo com a cláusula 6.3.1.1 da EN 1993-1-1. 
                             Label15.Text = T.T("Design buckling resistance: ") & FormatarNum((NCalc.Nrd(CTemperature, NEd, NRk1, False).Nrd) * 0.001, 3) & " kN"
@@ -659,7 +659,7 @@ Public Class resParametrica
                         'Calcular valor da resistência à encurvadura de cálculo de acordo com a cláusula 6.3.1.1 da EN 1993-1-1. 
                         'Nos cálculos considera-se que o elemento se encontra em condições de incêndio
                         NEd = (Val(RM_Compression.Text4.Text) * (Val(RM_Compression.TextBox2.Text)))
-                        NRk1 = (Val(RM_Compression.TextBox1.Text) * (Val(RM_Compression.TextBox2.Text)))
+                        NRk1 = (Val(RM_Compression.TextBox1.Text) * (Val(RM_Compression.TextBox4.Text)))
                         Label15.Text = T.T("Design buckling resistance: ") & FormatarNum((NCalc.Nrd(CTemperature, NEd, NRk1, False).Nrd) * 0.001, 3) & " kN"
 
 #End Region
