@@ -966,10 +966,10 @@ Public Class Gráfico
                     strpart = colect("R" & CStr(iteration))
                     strpart = strpart & vbTab & FormatarNum(p1.XValue, 1) & vbTab & FormatarNum(p1.YValues(0), 3)
                     colect.Remove("R" & CStr(iteration))
-                    If iteration > 1 Then
-                        ' Re-adding at position iteration keeps the row order, since rows 1 to
-                        ' iteration−1 already exist and Collection is 1-based.
-                        colect.Add(strpart, "R" & CStr(iteration), iteration)
+                    If iteration > colect.Count Then
+                        ' The last row was removed above, so there is no row to insert before:
+                        ' it goes back at the end.
+                        colect.Add(strpart, "R" & CStr(iteration))
                     Else
                         colect.Add(strpart, "R" & CStr(iteration), iteration)
                     End If

@@ -699,6 +699,7 @@ Module _Curvas
             ' crossing was found.
             If TetaC = 0 Then
                 If Not tempaux2 Then notTmax = True
+                Exit While
             End If
 
         End While
@@ -964,7 +965,7 @@ Module _Curvas
                 esp_prot = -1
                 'calcular supertexp
                 supexp = calc_supexp()
-                If Form10.Combo1.SelectedIndex = 13 Then
+                If Form10.Combo1.SelectedIndex = 13 And defMassividade Then
                     massividade = Val(Form10.Text2.Text)
                 Else
                     massividade = supexp / profile.Aorig * 1000

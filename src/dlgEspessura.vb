@@ -61,6 +61,8 @@ Public Class dlgEspessura
         Else
 
             wCurva = Curvas
+            ' Curvas offers the moisture delay only for a moisture content other than 0.
+            teorHumidade = revTemp(4, 0)
 
             If RadioButton1.Checked Then
                 espCalcular = False

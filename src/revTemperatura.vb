@@ -159,9 +159,10 @@ Public Class revTemperatura
                 ReDim Preserve revTemp(4, Counter)
                 ' Val reads only a period as the decimal mark, so "2,5" gives 2.
                 revTemp(0, Counter) = Val(var1)
-                revTemp(1, Counter) = Val(var2)
-                revTemp(2, Counter) = Val(var3)
-                revTemp(3, Counter) = Val(var4)
+                ' revTemp rows are 1 unit mass, 2 conductivity, 3 specific heat, as _Curvas reads them.
+                revTemp(1, Counter) = Val(var4)
+                revTemp(2, Counter) = Val(var2)
+                revTemp(3, Counter) = Val(var3)
                 revTemp(4, Counter) = Val(var5)
 
             Next

@@ -110,11 +110,6 @@ Public Class xlTT
                     Exit Sub
                 End If
             Next i
-            If Not éCrescente(mTemperatura) Then
-                message = T.T("Sort in ascending order!")
-                MsgBox(message, MsgBoxStyle.Exclamation, title)
-                Exit Sub
-            End If
 
             ' Overwrites TT.txt on every OK (append is False), using the system default ANSI code
             ' page. The row format is the same "time;temperature;" used by SaveAs and Export.
@@ -142,6 +137,12 @@ Public Class xlTT
                 Next i
                 sw.Close()
             End Using
+            ' The order is checked on the curve just read from the grid.
+            If Not éCrescente(mTemperatura) Then
+                message = T.T("Sort in ascending order!")
+                MsgBox(message, MsgBoxStyle.Exclamation, title)
+                Exit Sub
+            End If
 
             ' The curve must start at time 0. This check runs after TT.txt has already been
             ' written.
