@@ -48,11 +48,15 @@ Public Class resOutras
             Label9.Text = T.T("The temperature of ") & FormatarNum(CTemperature, 1) & T.T(" °C is not reached during the fire.")
         End If
 
-        ' With a thickness to be found, a bare profile that stays below the critical temperature
-        ' needs no protection.
+        ' With a thickness to be found, the steel stays below the critical temperature for the
+        ' required time: bare (esp_prot 0) or with the thickness the search ended on.
         If espCalcular Then
-            Label31.Text = "(" & FormatarNum(_Curvas.TmaxAço, 1) & " ºC < " & FormatarNum(CTemperature, 1) & " ºC)"
-            Label36.Text = T.T("/  Doesn't require fire protection.")
+            Label31.Text = T.T("Fire resistance time: ") & FormatarNum(espTempoResist / 60, 1) & T.T(" minutes")
+            If esp_prot = 0 Then
+                Label36.Text = T.T("/  Doesn't require fire protection.")
+            Else
+                Label36.Text = T.T("/  Minimum required thickness: ") & FormatarNum(esp_prot * 1000, 0) & " mm"
+            End If
             Label31.Visible = True
             Label36.Visible = True
             Gráfico.Label2.Text = Label9.Text & " " & Replace(Label36.Text, "/ ", "")
