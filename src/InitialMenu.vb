@@ -326,9 +326,7 @@ Public Class InitialMenu
                     Case "filename"
                         Dim setupFolder As String = String.Format("{0}\setup", dir_Renamed)
                         Dim savePath As String = String.Format("{0}\{1}", setupFolder, panels(1))
-                        If Not String.Equals(IO.Path.GetDirectoryName(IO.Path.GetFullPath(savePath)), _
-                                             IO.Path.GetFullPath(setupFolder).TrimEnd("\"c), _
-                                             StringComparison.OrdinalIgnoreCase) Then
+                        If panels(1) = "" OrElse panels(1).IndexOfAny({"\"c, "/"c, ":"c}) >= 0 OrElse panels(1).Trim("."c) = "" Then
                             Throw New IO.InvalidDataException("Invalid file name in version file.")
                         End If
                         dlgUpdate.SaveFile = savePath
@@ -372,7 +370,7 @@ Public Class InitialMenu
 
     Private Sub ManualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualToolStripMenuItem.Click
 
-        Shell("explorer.exe """ & ElefirDir & "\F4_Manual.pdf")
+        Shell("explorer.exe """ & ElefirDir & "\F4_Manual.pdf""")
     End Sub
 
     Private Sub LicenseAgreementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LicenseAgreementToolStripMenuItem.Click

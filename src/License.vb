@@ -1,0 +1,6 @@
+''' <summary>
+''' Shows the licence agreement, read-only. The agreement text is not in the sources: txtLicense
+''' is an empty placeholder.
+''' </summary>
+Public Class License
+End Class

@@ -1,3 +1,0 @@
-' TEMPORARY (owner: shell helper) - delete when the real type exists
-Public Class clsNavigation
-End Class
