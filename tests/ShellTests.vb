@@ -1,0 +1,144 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Start path (Splash > Start > main menu) and File > Check for updates against the update
+''' server stand-in (stubs/update_server.py). Needs a display (Xvfb) and python3.
+''' </summary>
+Public Class ShellTests
+
+    ''' <summary>Starts stubs/update_server.py on a free port serving a version file with ver=version.</summary>
+    Private Shared Function StartUpdateServer(ByVal version As String, ByRef folder As String) As Process
+        Dim dir As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(dir.FullName, "stubs", "update_server.py"))
+            dir = dir.Parent
+        End While
+        Assert.NotNull(dir)
+        folder = IO.Path.Combine(IO.Path.GetTempPath(), "fidesc4_updates_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "fidesc4_updateversion.txt"),
+                             "ver=" & version & vbCrLf & "url=http://updates.example/fidesc4/fidesc4_setup.exe" & vbCrLf & "filename=fidesc4_setup.exe" & vbCrLf)
+        Dim psi As New ProcessStartInfo("python3", """" & IO.Path.Combine(dir.FullName, "stubs", "update_server.py") & """ """ & folder & """ --port 0")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Dim server As Process = Process.Start(psi)
+        Dim port As String = server.StandardOutput.ReadLine().Replace("listening on ", "").Trim()
+        ' The name updates.example reaches the stand-in through the proxy, as http_proxy does in the README.
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & port)
+        Return server
+    End Function
+
+    ''' <summary>
+    ''' Answers every message box that this thread opens (No, which also closes an OK box) and
+    ''' keeps its text. Mono's message box is a form whose text is in its msgbox_text field.
+    ''' </summary>
+    Private Class MessageWatcher
+        Implements IDisposable
+        Public ReadOnly Seen As New List(Of String)
+        Private WithEvents tmr As New Timer With {.Interval = 200}
+
+        Public Sub New()
+            tmr.Start()
+        End Sub
+
+        Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If f.Modal AndAlso Not f.InvokeRequired Then
+                    Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Seen.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
+                    f.DialogResult = DialogResult.No
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Stop()
+            tmr.Dispose()
+        End Sub
+    End Class
+
+    Private Shared Sub CloseAllForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.InvokeRequired Then
+                f.Hide()
+                f.Dispose()
+            End If
+        Next
+    End Sub
+
+    Private Shared Function FindMenuItem(ByVal items As ToolStripItemCollection, ByVal name As String) As ToolStripMenuItem
+        For Each item As ToolStripItem In items
+            If item.Name = name Then Return CType(item, ToolStripMenuItem)
+            If TypeOf item Is ToolStripMenuItem Then
+                Dim found = FindMenuItem(CType(item, ToolStripMenuItem).DropDownItems, name)
+                If found IsNot Nothing Then Return found
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Runs File > Check for updates on the main menu and returns the messages it showed.</summary>
+    Private Shared Function CheckForUpdates(ByVal serverVersion As String) As List(Of String)
+        Dim folder As String = Nothing
+        Dim server As Process = StartUpdateServer(serverVersion, folder)
+        Try
+            Dim menu As New InitialMenu()
+            menu.Show()
+            Application.DoEvents()
+            Dim strip = CType(menu.Controls.Find("MenuStrip1", True)(0), MenuStrip)
+            Using watcher As New MessageWatcher()
+                FindMenuItem(strip.Items, "VerificarActualizaçõesToolStripMenuItem").PerformClick()
+                Return watcher.Seen
+            End Using
+        Finally
+            CloseAllForms()
+            server.Kill()
+            server.WaitForExit()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub StartOpensTheMainMenu()
+        Dim folder As String = Nothing
+        ' Should the automatic update check be on, it finds the program up to date (no message).
+        Dim server As Process = StartUpdateServer(Application.ProductVersion, folder)
+        Try
+            Dim s As New Splash()
+            s.Show()
+            Application.DoEvents()
+            Dim start = CType(s.Controls.Find("Button2", True)(0), Button)
+            start.PerformClick()
+            Application.DoEvents()
+
+            Dim menu = Application.OpenForms.OfType(Of InitialMenu)().FirstOrDefault()
+            Assert.NotNull(menu)
+            Assert.True(menu.Visible)
+            Assert.False(s.Visible)
+            Assert.StartsWith("Version: ", menu.Controls.Find("lblVersion", True)(0).Text)
+
+            ' Let an automatic update check started by Splash's Load end before the server stops.
+            Dim until As Date = Date.Now.AddSeconds(2)
+            While Date.Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+        Finally
+            CloseAllForms()
+            server.Kill()
+            server.WaitForExit()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckFindsNewerVersion()
+        Dim seen = CheckForUpdates("99.0.0.0")
+        Assert.Contains("There is a new version of FIDESC4 available. Do you wish to update?", seen)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckFindsUpToDate()
+        Dim seen = CheckForUpdates(Application.ProductVersion)
+        Assert.Contains("Your version of FIDESC4 is up to date", seen)
+    End Sub
+End Class
