@@ -1572,6 +1572,8 @@ Module _Curvas
             tetagaz = tetaiso(tempos)
         ElseIf Curvas.Option3.Checked Then
             tetagaz = tetafogohid(tempos)
+        ElseIf Curvas.Option4.Checked Then
+            tetagaz = p_tetagaz(tempos)
         ElseIf Curvas.Option5.Checked Then
             tetagaz = tetauserdef(tempos)
         ElseIf Curvas.Option6.Checked Then

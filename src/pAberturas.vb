@@ -82,8 +82,8 @@ Public Class pAberturas
     ''' </summary>
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
         'Back to Stage "Compartimento"
-        pCamadas.Show()
-        pCamadas.BringToFront()
+        pCompartimento.Show()
+        pCompartimento.BringToFront()
         Me.Hide()
     End Sub
 
