@@ -307,7 +307,7 @@ Partial Class pCompartimento
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(150, 17)
         Me.Label21.TabIndex = 19
-        Me.Label21.Text = "width"
+        Me.Label21.Text = "= width"
         '
         'Label23
         '
@@ -331,7 +331,7 @@ Partial Class pCompartimento
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(150, 17)
         Me.Label22.TabIndex = 22
-        Me.Label22.Text = "length"
+        Me.Label22.Text = "= length"
         '
         'Label25
         '
@@ -355,7 +355,7 @@ Partial Class pCompartimento
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(150, 17)
         Me.Label24.TabIndex = 25
-        Me.Label24.Text = "width"
+        Me.Label24.Text = "= width"
         '
         'Label27
         '
@@ -379,7 +379,7 @@ Partial Class pCompartimento
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(150, 17)
         Me.Label26.TabIndex = 28
-        Me.Label26.Text = "length"
+        Me.Label26.Text = "= length"
         '
         'Label29
         '
