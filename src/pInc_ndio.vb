@@ -241,7 +241,6 @@ Public Class pIncêndio
             .DereferenceLinks = True
             .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             If .ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-                pCamadas.GuardarCamadas()
                 SaveAs = p_SaveAsCurva(.FileName)
             End If
         End With

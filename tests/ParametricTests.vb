@@ -228,6 +228,23 @@ Public Class ParametricTests
         Assert.True(res.Visible)
         Assert.Equal(T.T("Ventilation controlled fire."), res.Label6.Text)
         res.Hide()
+
+        ' The file saved opens again with the same compartment, linings and fire load.
+        Dim ficheiro As String = IO.Path.GetTempFileName()
+        Assert.True(p_SaveAsCurva(ficheiro))
+        F.pCompartimento.TextBox1.Text = "9"
+        p_Aberturas(1) = New p_AberturaTipo
+        F.pCamadas.Material(9).Text = ""
+        F.pIncêndio.ComboBox1.SelectedIndex = 0
+        Assert.True(F.pCompartimento.Open(ficheiro))
+        IO.File.Delete(ficheiro)
+        Assert.Equal("8", F.pCompartimento.TextBox1.Text)
+        Assert.Equal(2.0, p_Aberturas(1).b2, 9)
+        Assert.Equal("2", F.pCompartimento.Label23.Text)
+        Assert.Equal("Gypsum plaster", p_Camadas(5).Material1)
+        Assert.Equal(4, F.pIncêndio.ComboBox1.SelectedIndex)
+        p_CalcCompartimento()
+        Assert.Equal(1198.27, p_b, 1)
     End Sub
 
 End Class
