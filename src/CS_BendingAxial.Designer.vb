@@ -1,0 +1,572 @@
+﻿<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CS_BendingAxial
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.mnuSteel = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuCarbonSteel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSSteel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuCold = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHot1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHot2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuBarsRodsSections = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuBack = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHowTo = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSafetyFactors = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuReductionFactors = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSteelSeparator = New System.Windows.Forms.ToolStripSeparator
+        Me.mnuFileSeparator = New System.Windows.Forms.ToolStripSeparator
+        Me.mnuHowToSeparator = New System.Windows.Forms.ToolStripSeparator
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.lblSeries = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Combo1 = New System.Windows.Forms.ComboBox
+        Me.Combo2 = New System.Windows.Forms.ComboBox
+        Me.Combo3 = New System.Windows.Forms.ComboBox
+        Me.Command2 = New System.Windows.Forms.Button
+        Me.Command3 = New System.Windows.Forms.Button
+        Me.Frame3 = New System.Windows.Forms.GroupBox
+        Me.RadioButton6 = New System.Windows.Forms.RadioButton
+        Me.RadioButton5 = New System.Windows.Forms.RadioButton
+        Me.Frame2 = New System.Windows.Forms.GroupBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.TextBox3 = New System.Windows.Forms.TextBox
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.Frame1 = New System.Windows.Forms.GroupBox
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.TextBox4 = New System.Windows.Forms.TextBox
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.mnuSteel.SuspendLayout()
+        Me.MenuStrip1.SuspendLayout()
+        Me.Frame3.SuspendLayout()
+        Me.Frame2.SuspendLayout()
+        Me.Frame1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'mnuSteel
+        '
+        Me.mnuSteel.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCarbonSteel, Me.mnuSteelSeparator, Me.mnuSSteel})
+        Me.mnuSteel.Name = "mnuSteel"
+        Me.mnuSteel.Size = New System.Drawing.Size(160, 54)
+        '
+        'mnuCarbonSteel
+        '
+        Me.mnuCarbonSteel.Name = "mnuCarbonSteel"
+        Me.mnuCarbonSteel.Text = "Carbon steel"
+        '
+        'mnuSteelSeparator
+        '
+        Me.mnuSteelSeparator.Name = "mnuSteelSeparator"
+        '
+        'mnuSSteel
+        '
+        Me.mnuSSteel.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCold, Me.mnuHot1, Me.mnuHot2, Me.mnuBarsRodsSections})
+        Me.mnuSSteel.Name = "mnuSSteel"
+        Me.mnuSSteel.Text = "Stainless steel"
+        '
+        'mnuCold
+        '
+        Me.mnuCold.Name = "mnuCold"
+        Me.mnuCold.Text = "Cold rolled strip"
+        '
+        'mnuHot1
+        '
+        Me.mnuHot1.Name = "mnuHot1"
+        Me.mnuHot1.Text = "Hot rolled strip"
+        '
+        'mnuHot2
+        '
+        Me.mnuHot2.Name = "mnuHot2"
+        Me.mnuHot2.Text = "Hot rolled plate"
+        '
+        'mnuBarsRodsSections
+        '
+        Me.mnuBarsRodsSections.Name = "mnuBarsRodsSections"
+        Me.mnuBarsRodsSections.Text = "Bars, rods and sections"
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuTools, Me.mnuHelp})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.MenuStrip1.Size = New System.Drawing.Size(464, 24)
+        Me.MenuStrip1.TabIndex = 0
+        '
+        'mnuFile
+        '
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuBack, Me.mnuFileSeparator, Me.mnuExit})
+        Me.mnuFile.Name = "mnuFile"
+        Me.mnuFile.Text = "File"
+        '
+        'mnuBack
+        '
+        Me.mnuBack.Name = "mnuBack"
+        Me.mnuBack.Text = "Back to main menu"
+        '
+        'mnuFileSeparator
+        '
+        Me.mnuFileSeparator.Name = "mnuFileSeparator"
+        '
+        'mnuExit
+        '
+        Me.mnuExit.Name = "mnuExit"
+        Me.mnuExit.Text = "Exit"
+        '
+        'mnuTools
+        '
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHowTo, Me.mnuHowToSeparator, Me.mnuSafetyFactors, Me.mnuReductionFactors})
+        Me.mnuTools.Name = "mnuTools"
+        Me.mnuTools.Text = "Tools"
+        '
+        'mnuHowTo
+        '
+        Me.mnuHowTo.Name = "mnuHowTo"
+        Me.mnuHowTo.Text = "Options: how to evaluate the critical temperature..."
+        '
+        'mnuHowToSeparator
+        '
+        Me.mnuHowToSeparator.Name = "mnuHowToSeparator"
+        '
+        'mnuSafetyFactors
+        '
+        Me.mnuSafetyFactors.Name = "mnuSafetyFactors"
+        Me.mnuSafetyFactors.Text = "Safety factors..."
+        '
+        'mnuReductionFactors
+        '
+        Me.mnuReductionFactors.Name = "mnuReductionFactors"
+        Me.mnuReductionFactors.Text = "Steel properties (reduction factors)..."
+        '
+        'mnuHelp
+        '
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAbout})
+        Me.mnuHelp.Name = "mnuHelp"
+        Me.mnuHelp.Text = "Help"
+        '
+        'mnuAbout
+        '
+        Me.mnuAbout.Name = "mnuAbout"
+        Me.mnuAbout.Text = "About..."
+        '
+        'lblSeries
+        '
+        Me.lblSeries.Location = New System.Drawing.Point(12, 36)
+        Me.lblSeries.Name = "lblSeries"
+        Me.lblSeries.Size = New System.Drawing.Size(110, 21)
+        Me.lblSeries.TabIndex = 1
+        Me.lblSeries.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblSeries.Text = "Profile series:"
+        '
+        'Combo1
+        '
+        Me.Combo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Combo1.FormattingEnabled = True
+        Me.Combo1.Location = New System.Drawing.Point(130, 36)
+        Me.Combo1.Name = "Combo1"
+        Me.Combo1.Size = New System.Drawing.Size(320, 21)
+        Me.Combo1.TabIndex = 2
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 64)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(110, 21)
+        Me.Label1.TabIndex = 3
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label1.Text = "Cross-section:"
+        '
+        'Combo2
+        '
+        Me.Combo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Combo2.FormattingEnabled = True
+        Me.Combo2.Location = New System.Drawing.Point(130, 64)
+        Me.Combo2.Name = "Combo2"
+        Me.Combo2.Size = New System.Drawing.Size(320, 21)
+        Me.Combo2.TabIndex = 4
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(12, 92)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(110, 21)
+        Me.Label2.TabIndex = 5
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label2.Text = "Steel:"
+        '
+        'Combo3
+        '
+        Me.Combo3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Combo3.FormattingEnabled = True
+        Me.Combo3.Location = New System.Drawing.Point(130, 92)
+        Me.Combo3.Name = "Combo3"
+        Me.Combo3.Size = New System.Drawing.Size(320, 21)
+        Me.Combo3.TabIndex = 6
+        '
+        'Frame3
+        '
+        Me.Frame3.Location = New System.Drawing.Point(12, 124)
+        Me.Frame3.Name = "Frame3"
+        Me.Frame3.Size = New System.Drawing.Size(440, 52)
+        Me.Frame3.TabIndex = 7
+        Me.Frame3.Controls.Add(Me.RadioButton6)
+        Me.Frame3.Controls.Add(Me.RadioButton5)
+        Me.Frame3.TabStop = False
+        Me.Frame3.Text = "Axial force"
+        '
+        'RadioButton6
+        '
+        Me.RadioButton6.AutoSize = False
+        Me.RadioButton6.Location = New System.Drawing.Point(15, 22)
+        Me.RadioButton6.Name = "RadioButton6"
+        Me.RadioButton6.Size = New System.Drawing.Size(150, 20)
+        Me.RadioButton6.TabIndex = 8
+        Me.RadioButton6.UseVisualStyleBackColor = True
+        Me.RadioButton6.Checked = True
+        Me.RadioButton6.TabStop = True
+        Me.RadioButton6.Text = "Compression"
+        '
+        'RadioButton5
+        '
+        Me.RadioButton5.AutoSize = False
+        Me.RadioButton5.Location = New System.Drawing.Point(200, 22)
+        Me.RadioButton5.Name = "RadioButton5"
+        Me.RadioButton5.Size = New System.Drawing.Size(150, 20)
+        Me.RadioButton5.TabIndex = 9
+        Me.RadioButton5.UseVisualStyleBackColor = True
+        Me.RadioButton5.Text = "Tension"
+        '
+        'Frame2
+        '
+        Me.Frame2.Location = New System.Drawing.Point(12, 184)
+        Me.Frame2.Name = "Frame2"
+        Me.Frame2.Size = New System.Drawing.Size(440, 108)
+        Me.Frame2.TabIndex = 10
+        Me.Frame2.Controls.Add(Me.Label3)
+        Me.Frame2.Controls.Add(Me.Label7)
+        Me.Frame2.Controls.Add(Me.TextBox1)
+        Me.Frame2.Controls.Add(Me.Label8)
+        Me.Frame2.Controls.Add(Me.Label9)
+        Me.Frame2.Controls.Add(Me.Label10)
+        Me.Frame2.Controls.Add(Me.TextBox2)
+        Me.Frame2.Controls.Add(Me.Label11)
+        Me.Frame2.Controls.Add(Me.Label12)
+        Me.Frame2.Controls.Add(Me.TextBox3)
+        Me.Frame2.Controls.Add(Me.Label13)
+        Me.Frame2.TabStop = False
+        Me.Frame2.Text = "Design effects"
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(15, 22)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(140, 20)
+        Me.Label3.TabIndex = 11
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label3.Text = "Design axial force:"
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(160, 22)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(75, 20)
+        Me.Label7.TabIndex = 12
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label7.Text = "N fi,Ed ="
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(240, 22)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(80, 20)
+        Me.TextBox1.TabIndex = 13
+        Me.TextBox1.Tag = ""
+        Me.TextBox1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(325, 22)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(40, 20)
+        Me.Label8.TabIndex = 14
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label8.Text = "kN"
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(15, 50)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(140, 20)
+        Me.Label9.TabIndex = 15
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label9.Text = "Design bending moments:"
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(160, 50)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(75, 20)
+        Me.Label10.TabIndex = 16
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label10.Text = "My,fi,Ed ="
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(240, 50)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(80, 20)
+        Me.TextBox2.TabIndex = 17
+        Me.TextBox2.Tag = ""
+        Me.TextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label11
+        '
+        Me.Label11.Location = New System.Drawing.Point(325, 50)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(40, 20)
+        Me.Label11.TabIndex = 18
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label11.Text = "kN.m"
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(160, 78)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(75, 20)
+        Me.Label12.TabIndex = 19
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label12.Text = "Mz,fi,Ed ="
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New System.Drawing.Point(240, 78)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(80, 20)
+        Me.TextBox3.TabIndex = 20
+        Me.TextBox3.Tag = ""
+        Me.TextBox3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label13
+        '
+        Me.Label13.Location = New System.Drawing.Point(325, 78)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(40, 20)
+        Me.Label13.TabIndex = 21
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label13.Text = "kN.m"
+        '
+        'Frame1
+        '
+        Me.Frame1.Location = New System.Drawing.Point(12, 300)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(440, 140)
+        Me.Frame1.TabIndex = 22
+        Me.Frame1.Controls.Add(Me.RadioButton1)
+        Me.Frame1.Controls.Add(Me.RadioButton2)
+        Me.Frame1.Controls.Add(Me.RadioButton3)
+        Me.Frame1.Controls.Add(Me.Label14)
+        Me.Frame1.Controls.Add(Me.TextBox4)
+        Me.Frame1.Controls.Add(Me.Label15)
+        Me.Frame1.TabStop = False
+        Me.Frame1.Text = "Analysis"
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = False
+        Me.RadioButton1.Location = New System.Drawing.Point(15, 22)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(380, 20)
+        Me.RadioButton1.TabIndex = 23
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "Critical temperature for the design effects"
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = False
+        Me.RadioButton2.Location = New System.Drawing.Point(15, 46)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(380, 20)
+        Me.RadioButton2.TabIndex = 24
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        Me.RadioButton2.Text = "Fire resistance time for the design effects"
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = False
+        Me.RadioButton3.Location = New System.Drawing.Point(15, 70)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(380, 20)
+        Me.RadioButton3.TabIndex = 25
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        Me.RadioButton3.Text = "Verification of the resistance at a given temperature"
+        '
+        'Label14
+        '
+        Me.Label14.Location = New System.Drawing.Point(30, 104)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(200, 20)
+        Me.Label14.TabIndex = 26
+        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label14.Text = "Steel temperature, θ ="
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New System.Drawing.Point(240, 104)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New System.Drawing.Size(80, 20)
+        Me.TextBox4.TabIndex = 27
+        Me.TextBox4.Tag = ""
+        Me.TextBox4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label15
+        '
+        Me.Label15.Location = New System.Drawing.Point(325, 104)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(40, 20)
+        Me.Label15.TabIndex = 28
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label15.Text = "ºC"
+        '
+        'Command2
+        '
+        Me.Command2.Location = New System.Drawing.Point(12, 456)
+        Me.Command2.Name = "Command2"
+        Me.Command2.Size = New System.Drawing.Size(100, 28)
+        Me.Command2.TabIndex = 29
+        Me.Command2.UseVisualStyleBackColor = True
+        Me.Command2.Text = "Back"
+        '
+        'Command3
+        '
+        Me.Command3.Location = New System.Drawing.Point(350, 456)
+        Me.Command3.Name = "Command3"
+        Me.Command3.Size = New System.Drawing.Size(100, 28)
+        Me.Command3.TabIndex = 30
+        Me.Command3.UseVisualStyleBackColor = True
+        Me.Command3.Text = "Calculate"
+        '
+        'CS_BendingAxial
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(464, 496)
+        Me.Controls.Add(Me.Command3)
+        Me.Controls.Add(Me.Command2)
+        Me.Controls.Add(Me.Frame1)
+        Me.Controls.Add(Me.Frame2)
+        Me.Controls.Add(Me.Frame3)
+        Me.Controls.Add(Me.Combo3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Combo2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Combo1)
+        Me.Controls.Add(Me.lblSeries)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.MaximizeBox = False
+        Me.Name = "CS_BendingAxial"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Cross-section: bending and axial force"
+        Me.mnuSteel.ResumeLayout(False)
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.Frame3.ResumeLayout(False)
+        Me.Frame3.PerformLayout()
+        Me.Frame2.ResumeLayout(False)
+        Me.Frame2.PerformLayout()
+        Me.Frame1.ResumeLayout(False)
+        Me.Frame1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents mnuSteel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCarbonSteel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSSteel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCold As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHot1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHot2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBarsRodsSections As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHowTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSafetyFactors As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReductionFactors As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSteelSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFileSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuHowToSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Public WithEvents lblSeries As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+    Public WithEvents Combo2 As System.Windows.Forms.ComboBox
+    Public WithEvents Combo3 As System.Windows.Forms.ComboBox
+    Public WithEvents Command2 As System.Windows.Forms.Button
+    Public WithEvents Command3 As System.Windows.Forms.Button
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Public WithEvents RadioButton6 As System.Windows.Forms.RadioButton
+    Public WithEvents RadioButton5 As System.Windows.Forms.RadioButton
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+    Public WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Public WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Public WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Public WithEvents Label15 As System.Windows.Forms.Label
+End Class
