@@ -1,0 +1,161 @@
+Imports App = Fidesc4.My.MyProject
+
+''' <summary>
+''' One test per cross-section screen of the main menu (options 1, 3, 5, 7 and 11, and the
+''' bending and axial force screen with the heating time), each driving its screen as a user does
+''' (series, section, steel, loads, Calculate) and comparing what Results shows with a hand
+''' calculation to EN 1993-1-2 (carbon steel, γM,fi = γM0 = 1.0 from the settings, ky,θ from
+''' table 3.1: 0.78 at 500 ºC, 0.47 at 600 ºC). Section IPE 300 in S275 (fy = 275 N/mm², tf =
+''' 10.7 mm): A = 53.81 cm², Av,z = 25.68 cm², Wpl,y = 628.36 cm³, Wpl,z = 125.22 cm³, class 1.
+''' A load using half the resistance at 20 ºC (μ0 = 0.5, ky,θ = 0.5) gives
+''' θcr = 500 + 100·(0.78 − 0.5)/0.31 = 590.3 ºC.
+''' </summary>
+Public Class CrossSectionTests
+
+    Private Shared Sub StartAnalysis()
+        gamaM0 = 1.0
+        gamaMfi = 1.0
+        kfy_calc = 0
+        HowToEvaluateCriticalTemperature = HowToEvaluateCriticalTemperatureEnum.Interpolation
+        profile.ActualTipoAco = clsSection.enumTiposAco.Carbono
+        profile.FireCondition = True
+    End Sub
+
+    Private Shared Sub ChooseIPE300(ByVal series As ComboBox, ByVal section As ComboBox, ByVal steel As ComboBox)
+        series.SelectedItem = "IPE"
+        section.SelectedItem = "IPE 300"
+        steel.SelectedItem = "S275"
+    End Sub
+
+    ''' <summary>
+    ''' The number after the colon of a Results line such as "Critical temperature: 590.2 ºC".
+    ''' </summary>
+    Private Shared Function Number(ByVal text As String) As Double
+        Return Val(text.Split(":"c)(1))
+    End Function
+
+    ''' <summary>
+    ''' Nfi,Ed = 740 kN: μ0 = 740000/(5381·275) = 0.5001, θcr = 590.3 ºC (EN 1993-1-2, 4.2.4).
+    ''' </summary>
+    <Fact>
+    Public Sub TensionCriticalTemperature()
+        StartAnalysis()
+        Dim f = App.Forms.CS_Tension
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton1.Checked = True
+        f.Text1.Text = "740"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.5, 591.0)
+    End Sub
+
+    ''' <summary>
+    ''' Shear along z at 600 ºC: Vfi,Rd = ky,θ·Av·fy/√3 = 0.47·2568·275/√3 = 191.6 kN
+    ''' (EN 1993-1-2, 4.2.3.3; hw/tw = 39.2 below 72ε/η = 55.4, so no shear buckling).
+    ''' </summary>
+    <Fact>
+    Public Sub ShearResistanceAt600()
+        StartAnalysis()
+        Dim f = App.Forms.CS_Shear
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton1.Checked = True
+        f.Option2.Checked = True
+        f.Text2.Text = "600"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_kyApoioEsqValidateMsg.Text), 189.5, 193.5)
+    End Sub
+
+    ''' <summary>
+    ''' Tension 50 kN with My,fi,Ed = 0.5·Wpl,y·fy = 86.4 kN.m: N stays below 0.25·Npl,fi and
+    ''' 0.5·hw·tw·fy,θ, so My is not reduced (EN 1993-1-1, 6.2.9.1(4)) and θcr = 590.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndTensionCriticalTemperature()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingAxial
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton5.Checked = True
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "50"
+        f.TextBox2.Text = "86.4"
+        f.TextBox3.Text = "0"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.0, 591.0)
+    End Sub
+
+    ''' <summary>
+    ''' The screen read back after heating, critical temperature option: tension 50 kN with
+    ''' Mz,fi,Ed = 0.5·Wpl,z·fy = 17.22 kN.m; N is below hw·tw·fy,θ, so Mz is not reduced and
+    ''' θcr = 590.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndTensionMinorAxisCriticalTemperature()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingAxialTemp
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton5.Checked = True
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "50"
+        f.TextBox2.Text = "0"
+        f.TextBox3.Text = "17.22"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.0, 591.0)
+    End Sub
+
+    ''' <summary>
+    ''' Major axis, k1 = k2 = 1.0, Vfi,Ed = 50 kN (below 0.5·Vpl,fi = 95.8 kN at 600 ºC, so no
+    ''' reduction for shear), θ = 600 ºC: Mfi,Rd = ky,θ·Wpl,y·fy = 0.47·628360·275 = 81.2 kN.m.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndShearResistanceAt600()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShear
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton8.Checked = True
+        f.Label30.Text = "1.0"
+        f.Label31.Text = "1.0"
+        f.RadioButton6.Checked = True
+        f.TextBox2.Text = "50"
+        f.TextBox3.Text = "60"
+        f.Text2.Text = "600"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_kyApoioEsqValidateMsg.Text), 80.0, 82.5)
+    End Sub
+
+    ''' <summary>
+    ''' Tension 50 kN, My,fi,Ed = 86.4 kN.m and Vz,fi,Ed = 20 kN: the shear is below half the
+    ''' shear resistance, so neither it nor the axial force reduces My, and θcr = 590.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndTensionCriticalTemperature()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton5.Checked = True
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "50"
+        f.TextBox2.Text = "86.4"
+        f.TextBox3.Text = "0"
+        f.TextBox6.Text = "0"
+        f.TextBox7.Text = "20"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 588.5, 591.5)
+    End Sub
+End Class
