@@ -120,12 +120,12 @@ Public Class CS_Screen
     End Sub
 #End Region
 
-    ''' <summary>
-    ''' The part of LoadForm after Me.Show: steel grades and menus, number checks on the text
-    ''' boxes (attached once per form, as here), and the series, section and steel chosen last.
-    ''' </summary>
     Private ValidationAttached As Boolean
 
+    ''' <summary>
+    ''' The part of LoadForm after Me.Show: steel grades and menus, number checks on the text
+    ''' boxes (attached once per form), and the series, section and steel chosen last.
+    ''' </summary>
     Public Sub LoadPickers()
         AddSSGrades()
         AddMenus()

@@ -21,7 +21,7 @@ Public Class CrossSectionTests
         profile.FireCondition = True
     End Sub
 
-    Private Shared Sub ChooseIPE300(ByVal series As ComboBox, ByVal section As ComboBox, ByVal steel As ComboBox)
+    Private Shared Sub ChooseIPE300(ByVal series As System.Windows.Forms.ComboBox, ByVal section As System.Windows.Forms.ComboBox, ByVal steel As System.Windows.Forms.ComboBox)
         series.SelectedItem = "IPE"
         section.SelectedItem = "IPE 300"
         steel.SelectedItem = "S275"
