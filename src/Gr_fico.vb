@@ -915,7 +915,7 @@ Public Class Gráfico
             maxY = _FogoLocalizado.fl_Qmax(_FogoLocalizado.fl_CurSeparated)
         End If
         ' Converts W to MW for the label, like the axis limit above.
-        Label1.Text = mdlGlobal.T.T("Maximum rate of heat release: ") & CStr(Math.Round(maxY / 1000000, 2)) & " MW"
+        Label1.Text = T.T("Maximum rate of heat release: ") & CStr(Math.Round(maxY / 1000000, 2)) & " MW"
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
