@@ -872,7 +872,7 @@ Public Class Gráfico
         ArrTemp = _FogoLocalizado.graph_Q
 
         If Clear Then AxMSChart1.Series.Clear()
-        Dim nmax, t, maxX As Double
+        Dim nmax, tempo, maxX As Double
 
         maxX = 0
         Dim indexSeries As Integer
@@ -887,14 +887,14 @@ Public Class Gráfico
             End Try
 
             For index As Integer = 1 To ArrTemp.getupperbound(0)
-                t = CType(ArrTemp(index, indexSeries), Double)
+                tempo = CType(ArrTemp(index, indexSeries), Double)
                 nmax = CType(ArrTemp(index, indexSeries + 1), Double)
-                maxX = Math.Max(t, maxX)
+                maxX = Math.Max(tempo, maxX)
                 ' A row with an empty time is skipped. Only in the first row is a point at (0, 0)
                 ' added in its place, so the series still starts at the origin. CType of an empty
                 ' cell gives 0, so maxX is unaffected.
                 If ArrTemp(index, indexSeries) <> Nothing Then
-                    AxMSChart1.Series.Item(NomeSeries).Points.AddXY(t, nmax)
+                    AxMSChart1.Series.Item(NomeSeries).Points.AddXY(tempo, nmax)
                 Else
                     If index = 1 Then
                         AxMSChart1.Series.Item(NomeSeries).Points.AddXY(0, 0)

@@ -213,7 +213,7 @@ Partial Public Class RM_Bending
         ' fy is recomputed from the grade in Combo3 on every refresh. Val returns 0 for an empty
         ' or non-numeric Text4, which makes lficontr zero below.
         profile.selected_steel = Combo3.Text
-        profile.calcfy()
+        profile.calcfy(Math.Max(profile.tf, profile.tw), True)
         ''Faz o calculo de lfic
         lficontr = Val(Text4.Text)
 

@@ -216,14 +216,14 @@ Partial Public Class RM_Bending
             ' here, and results are multiplied by 0.000001 for display.
             If RadioButton3.Checked Then Mcr = Val(txtMcr.Text) * 1000000
 
-            Dim t As Boolean = True
+            Dim isTrue As Boolean = True
             Dim CheckType1 As Boolean
             Dim u0 As Double
 
-            ' Branches are chosen by the sub-flags, not the radio buttons. t is True, so each
+            ' Branches are chosen by the sub-flags, not the radio buttons. isTrue is True, so each
             ' ElseIf just tests whether its flag pair is set.
             CheckType1 = opção4_1 Or opção5_1
-            If CheckType1 = t Then
+            If CheckType1 = isTrue Then
 
                 Dim MEd As Double
 
@@ -395,7 +395,7 @@ Partial Public Class RM_Bending
 
                 End With
 
-            ElseIf t = (opção4_2 Or opção5_2) Then
+            ElseIf isTrue = (opção4_2 Or opção5_2) Then
 
                 ' Moment resistance is refused for class 4 CHS; only classes 1 to 3 are handled
                 ' for that type.
@@ -469,7 +469,7 @@ Partial Public Class RM_Bending
 
                 End With
 
-            ElseIf t = (opção4_3 Or opção5_3) Then
+            ElseIf isTrue = (opção4_3 Or opção5_3) Then
 
                 If isClass4 And profile.Type = ProfileType.CHS Then
                     message = "This is a class 4 profile type CHS! Elefir-4 only calculates the design moment resistance for class 1, 2 or 3 sections for profile type CHS"

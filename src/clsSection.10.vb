@@ -66,7 +66,7 @@ Partial Public Class clsSection
                         res = 4
 
                     End If
-                Case ProfileType.IPE
+                Case ProfileType.Iass
                     ' Overwrites the public r1 and r2 with r, so both roots always use the same
                     ' radius and any earlier values are lost.
                     r1 = r
@@ -296,7 +296,7 @@ Partial Public Class clsSection
                             res = 4
                         End If
                     End If
-                Case ProfileType.IPE
+                Case ProfileType.Iass
                     r1 = r
                     r2 = r
                     'Alma

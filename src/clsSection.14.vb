@@ -790,6 +790,16 @@ Partial Public Class clsSection
         L = 4
         CHS_solid = 5
         RHS_or_SHS_solid = 6
+        ' Names the classification routines and forms read, each joined to the section its branch computes
+        I_Homogeneo = I : I_Section = I : IPE = I : Hollow = I : IPE_OLD = I : HEA_OLD = I : HEB_OLD = I : HEM_OLD = I : Angular_isolated = I
+        I_Assimetrico = Iass : Unsymm = Iass : mono = Iass : UPN = Iass : IUnequal = Iass : IMono = Iass
+        Tubular = CHS : Round = CHS : SHS = CHS : HR = CHS : Rectangular = CHS : Circular_Hollow = CHS : CHS_OLD = CHS
+        RHS = RHS_or_SHS : Solid_Rectangle = RHS_or_SHS : SHS_OLD = RHS_or_SHS : RHS_OLD = RHS_or_SHS
+    End Enum
+
+    ''' <summary>Part class of a section element; the Short class fields hold 0 when no class is assigned.</summary>
+    Public Enum ClassMember
+        NotClassified = 0
     End Enum
 
     Public Structure Class4Plate
@@ -899,6 +909,8 @@ Partial Public Class clsSection
         InoxidavelHot2 = 3
         BarsRodsSections = 4
         Outro = 5
+        Stainless_Cold = InoxidavelCold : Stainless_Hot1 = InoxidavelHot1 : Stainless_Hot2 = InoxidavelHot2 : Stainless_Sections = BarsRodsSections
+        Enformagem_a_Frio = InoxidavelCold : Enformagem_a_Quente_TipoB = InoxidavelHot1 : Enformagem_a_Quente_TipoC = InoxidavelHot2 : Seccoes_Compostas = BarsRodsSections
     End Enum
 
 #End Region

@@ -81,7 +81,7 @@ Partial Public Class clsSection
         Else
             Dim TMP() As String = Split(Name, " ")
             Serie = TMP(0)
-            TotalLines = IO.File.ReadAllLines(DatabaseLocation & "\" & TMP(0) & ".dat")
+            TotalLines = IO.File.ReadAllLines(DatabaseLocation & "\" & TMP(0).ToLower & ".dat")
             For Each _ALine In TotalLines
                 ' The designation field ends at the first double space, so a line matches only if
                 ' everything before it equals Name exactly.

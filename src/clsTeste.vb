@@ -7,5 +7,6 @@ Public Class clsTeste
         Normal
         Parametric
         Localized
+        LocalizedFire = Localized
     End Enum
 End Class

@@ -2492,6 +2492,21 @@ Module mdlGlobal
         MomentsDueToInPlaneLateralLoads_UniformLoad = 3
         MomentsDueToInPlaneLateralLoadsAndEndMoments_PointLoad = 4
         MomentsDueToInPlaneLateralLoadsAndEndMoments_UniformLoad = 5
+        ' Diagram letters the bending and compression screens read: DEF end moments, A lateral point load,
+        ' B lateral uniform load, D and E end moments with a point or uniform load; Lin1 To Lin3 spans DEF, A, B.
+        DEF = EndMoments : A = MomentsDueToInPlaneLateralLoads_PointLoad : B = MomentsDueToInPlaneLateralLoads_UniformLoad
+        D = MomentsDueToInPlaneLateralLoadsAndEndMoments_PointLoad : E = MomentsDueToInPlaneLateralLoadsAndEndMoments_UniformLoad
+        Lin1 = EndMoments : Lin3 = MomentsDueToInPlaneLateralLoads_UniformLoad
+    End Enum
+
+    ''' <summary>Type code of a user profile (field 1 of user.dat).</summary>
+    Public Enum ProfileFormRolled
+        IPE_IPN_IPEaa_HE_UB_UC = 0
+        RHS_or_SHS_hot = 1
+        CHS_hot = 2
+        Solid_rectangular = 3
+        Solid_circular = 4
+        Iass = 5
     End Enum
 
     Public Enum BendingMomentDiagramEnum
