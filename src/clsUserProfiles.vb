@@ -9,7 +9,8 @@ Public Class clsUserProfiles
         Dim NewFile As String = ""
 
         delimit = ";"
-        ' Throws if user.dat does not exist. A row with fewer than ten fields fails at pol(9).
+        ' A missing user.dat holds nothing to remove. A row with fewer than ten fields fails at pol(9).
+        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Exit Sub
         Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
             MyReader2.SetDelimiters(delimit)
             ReDim Preserve pol(9)
@@ -178,6 +179,7 @@ Public Class clsUserProfiles
         Dim pol(), delimit, L, Temp As String
         Dim NewFile As String = ""
 
+        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Exit Sub
         delimit = ";"
         Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
             MyReader2.SetDelimiters(delimit)
@@ -229,13 +231,14 @@ Public Class clsUserProfiles
     End Sub
 
     ''' <summary>
-    ''' Returns the raw fields of the first match, including the date, or Nothing. Throws if the
-    ''' file is missing.
+    ''' Returns the raw fields of the first match, including the date, or Nothing (also when the
+    ''' file is missing).
     ''' </summary>
     Public Function GetProfile(name As String) As String()
         Dim pol(), delimit As String
         Dim temp As String = ""
 
+        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Return Nothing
 
         delimit = ";"
         Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
@@ -259,6 +262,7 @@ Public Class clsUserProfiles
         Dim temp As String
 
         Dim profile As New clsSection
+        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Return Nothing
         With profile
             temp = ""
             delimit = ";"

@@ -1,0 +1,82 @@
+Imports System.IO
+
+Public Class CoreTests
+
+    ' The program reads its catalogues from mdlGlobal.dir_Renamed (joined with "\" like the program
+    ' does), so the shipped files in src/data are copied there first.
+    Private Shared Sub CopyShippedData()
+        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not Directory.Exists(Path.Combine(folder, "src", "data"))
+            folder = Path.GetDirectoryName(folder.TrimEnd(Path.DirectorySeparatorChar))
+        End While
+        Directory.CreateDirectory(mdlGlobal.dir_Renamed)
+        For Each f As String In Directory.GetFiles(Path.Combine(folder, "src", "data"))
+            File.Copy(f, mdlGlobal.dir_Renamed & "\" & Path.GetFileName(f), True)
+        Next
+    End Sub
+
+    Private Shared Function OpenSection(name As String, fy As Double) As clsSection
+        CopyShippedData()
+        Dim sect As New clsSection
+        sect.ActualTipoAco = clsSection.enumTiposAco.Carbono
+        sect.fy20 = fy
+        sect.Open(name, mdlGlobal.dir_Renamed)
+        Return sect
+    End Function
+
+    <Fact>
+    Public Sub HE260A_FromCatalogue_HasItsClassAndShearArea()
+        Dim sect = OpenSection("HE 260 A", 235)
+
+        ' Catalogue values in mm units after ConvertUnits: A = 86.82 cm2.
+        Assert.Equal(8682, sect.A, 0)
+        ' Fire epsilon = 0.85 * sqrt(235/235) = 0.85. Flange c = 260/2 - 7.5/2 - 24 = 102.25,
+        ' c/tf = 8.18, above 9 * 0.85 = 7.65 and within 10 * 0.85 = 8.5: class 2. Web 177/7.5 = 23.6 is class 1.
+        Assert.Equal(2S, sect.ClasseCompr())
+        ' Rolled shear area A - 2 b tf + (tw + 2 r) tf = 8682 - 6500 + 55.5 * 12.5 = 2875.75 mm2.
+        Assert.Equal(2875.75, sect.Av(True, 1.0), 1)
+    End Sub
+
+    <Fact>
+    Public Sub CriticalTemperature_AxialCompression_MatchesEN1993_1_2()
+        Dim sect = OpenSection("HE 260 A", 235)
+        sect.UserDefined = False
+        sect.E = 210000.0
+        mdlGlobal.gamaMfi = 1.0
+        mdlGlobal.kfy_calc = 0
+        Dim xs = New clsCrossSection(sect)
+
+        Dim tc As Double = xs.CriticalTemperature(clsCrossSection.AxialForceEnum.Compression, 1000000.0, 0, 0, 0, 0, True).tc
+
+        ' Hand calculation (EN 1993-1-2, 4.2.3.2 and Table 3.1, class 2 section):
+        ' ky,theta = Nfi,Ed * gamaM,fi / (A fy) = 1 000 000 / (8682 * 235) = 0.49013;
+        ' between 500 ºC (0.78) and 600 ºC (0.47): theta = 600 - (0.49013 - 0.47) / 0.31 * 100 = 593.5 ºC.
+        Assert.InRange(tc, 593.3, 593.7)
+    End Sub
+
+    <Fact>
+    Public Sub Classification_Class1_IAndClass4_CHS()
+        ' HE 140 B, S235, fire: web 92/7 = 13.1 <= 33 * 0.85; flange (70 - 3.5 - 12)/12 = 4.54 <= 9 * 0.85.
+        Dim heb = OpenSection("HE 140 B", 235)
+        heb.Type = clsSection.ProfileType.I
+        Assert.Equal(1S, heb.ClasseCompr())
+
+        ' CHS 508x10, S355, fire: epsilon^2 = (0.85 * sqrt(235/355))^2 = 0.478; d/t = 50.8 > 90 * 0.478 = 43.0.
+        Dim chs = OpenSection("CHS 508x10", 355)
+        chs.Type = clsSection.ProfileType.CHS
+        Assert.Equal(4S, chs.ClasseCompr())
+    End Sub
+
+    <Fact>
+    Public Sub ReductionFactors_TabulatedAndInterpolated()
+        mdlGlobal.profile.ActualTipoAco = clsSection.enumTiposAco.Carbono
+        mdlGlobal.HowToEvaluateCriticalTemperature = mdlGlobal.HowToEvaluateCriticalTemperatureEnum.Interpolation
+
+        ' EN 1993-1-2 Table 3.1: ky at 500 ºC = 0.78, at 600 ºC = 0.47; kE at 600 ºC = 0.31, at 700 ºC = 0.13.
+        Assert.Equal(0.78, mdlGlobal.kfy(500), 6)
+        Assert.Equal(0.625, mdlGlobal.kfy(550), 6)
+        Assert.Equal(0.31, mdlGlobal.kE(600), 6)
+        Assert.Equal(0.22, mdlGlobal.kE(650), 6)
+    End Sub
+
+End Class
