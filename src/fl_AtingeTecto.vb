@@ -96,7 +96,6 @@ Public Class fl_AtingeTecto
             ' so fires handled by other screens are skipped.
             Do Until fl_ChamaAtingeTecto(fl_CurSeparated)
                 fl_CurSeparated += 1
-                If fl_CurSeparated = 5 Then Stop
             Loop
             message = message & T.T(" - Separated fire ") & fl_CurSeparated
             Me.Text = message
