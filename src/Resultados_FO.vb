@@ -18,10 +18,9 @@ Public Class Resultados_FO
         picGraph.Image = Nothing
         If showGraph Then
             Try
-                Using ms As New IO.MemoryStream
-                    Gráfico.AxMSChart1.SaveImage(ms, ChartImageFormat.Png)
-                    picGraph.Image = New Bitmap(New IO.MemoryStream(ms.ToArray()))
-                End Using
+                Dim bmp As New Bitmap(Gráfico.AxMSChart1.Width, Gráfico.AxMSChart1.Height)
+                Gráfico.AxMSChart1.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                picGraph.Image = bmp
             Catch ex As Exception
                 picGraph.Image = Nothing
             End Try
