@@ -1,0 +1,49 @@
+Imports System.IO
+Imports Xunit
+
+Public Class SharedScreensTests
+
+    <Fact>
+    Public Sub LateralBuckling_EndMoments_GivesTableC1AndMcr()
+        Dim p As New clsSection
+        p.Type = clsSection.ProfileType.I
+        p.h = 300 : p.b = 150 : p.tw = 7.1 : p.tf = 10.7 : p.r = 15
+        p.Calculate()
+        p.E = 210000
+        profile = p
+
+        Dim f As New LateralBuckling
+        f.lficontr = 4
+        f.ComboBox1.SelectedIndex = 0
+        f.TextBox1.Text = "0.5"
+        f.txtKz.Text = "1.0" : f.txtKw.Text = "1.0"
+        Assert.True(f.Calculate())
+
+        ' psi = 0.5, kz = 1: C1 = 1.31 and C2 = 0 (end of the 0.75..0.5 band).
+        Assert.Equal(1.31, f.C1, 3)
+        Assert.Equal(0.0, f.C2, 6)
+        Dim L As Double = 4000
+        Dim hand As Double = 1.31 * Math.PI ^ 2 * p.E * p.Inz / L ^ 2 * Math.Sqrt(p.Iw / p.Inz + L ^ 2 * (p.E / 2.6) * p.It / (Math.PI ^ 2 * p.E * p.Inz))
+        Assert.Equal(hand, f.Mcr, 0)
+        Assert.Equal(BendingMomentDiagramEnum.EndMomentLoad, MomentDiagram)
+        Assert.Equal(0.5, psi_LT, 6)
+    End Sub
+
+    <Fact>
+    Public Sub OtherProfile_StoresProfileThatReloads()
+        Directory.CreateDirectory(mdlGlobal.dir_Renamed)
+        Dim name As String = "TestI_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim f As New OtherProfile
+        f.txtName.Text = name
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "300" : f.TextBox2.Text = "150" : f.TextBox3.Text = "7.1" : f.TextBox4.Text = "10.7" : f.TextBox5.Text = "15"
+        Assert.True(f.StoreProfile())
+
+        Dim back As clsSection = New clsUserProfiles().GetProfileProps(name)
+        Assert.NotNull(back)
+        Assert.Equal(clsSection.ProfileType.I, back.Type)
+        Assert.Equal(300.0, back.h)
+        Assert.Equal(10.7, back.tf)
+        New clsUserProfiles().Remove(name)
+    End Sub
+End Class
