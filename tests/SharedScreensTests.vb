@@ -44,6 +44,6 @@ Public Class SharedScreensTests
         Assert.Equal(clsSection.ProfileType.I, back.Type)
         Assert.Equal(300.0, back.h)
         Assert.Equal(10.7, back.tf)
-        New clsUserProfiles().Remove(name)
+        Call New clsUserProfiles().Remove(name)
     End Sub
 End Class
