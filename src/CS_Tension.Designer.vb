@@ -377,26 +377,26 @@ Partial Class CS_Tension
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents mnuSteel As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents mnuCarbonSteel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSSteel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuCold As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuHot1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuHot2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuBarsRodsSections As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuBack As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuHowTo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSafetyFactors As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuReductionFactors As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSteelSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuFileSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuHowToSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Public WithEvents mnuSteel As System.Windows.Forms.ContextMenuStrip
+    Public WithEvents mnuCarbonSteel As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSSteel As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuCold As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHot1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHot2 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBarsRodsSections As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBack As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHowTo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSafetyFactors As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuReductionFactors As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSteelSeparator As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuFileSeparator As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuHowToSeparator As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Public WithEvents lblSeries As System.Windows.Forms.Label
     Public WithEvents Label1 As System.Windows.Forms.Label
     Public WithEvents Label2 As System.Windows.Forms.Label
