@@ -89,7 +89,7 @@ Public Class pIncêndio
     Private Sub CheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim n As Integer = Array.IndexOf(m_Caixas, sender)
         If m_Caixas(n).Checked Then
-            m_Textos(n).Text = Str(dn_Com(n)).Trim
+            m_Textos(n).Text = dn_Com(n).ToString(Globalization.CultureInfo.InvariantCulture)
             If n = 2 And RadioButton2.Checked Then m_Textos(n).Text = "0.7"
         Else
             m_Textos(n).Text = Str(dn_Sem(n)).Trim

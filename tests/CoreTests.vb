@@ -5,7 +5,7 @@ Public Class CoreTests
     ' The program reads its catalogues from mdlGlobal.dir_Renamed (joined with "\" like the program
     ' does), so the shipped files in src/data are copied there first.
     Private Shared Sub CopyShippedData()
-        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim folder As String = Path.GetDirectoryName(GetType(CoreTests).Assembly.Location)
         While Not Directory.Exists(Path.Combine(folder, "src", "data"))
             folder = Path.GetDirectoryName(folder.TrimEnd(Path.DirectorySeparatorChar))
         End While

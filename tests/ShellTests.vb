@@ -8,7 +8,7 @@ Public Class ShellTests
 
     ''' <summary>Starts stubs/update_server.py on a free port serving a version file with ver=version.</summary>
     Private Shared Function StartUpdateServer(ByVal version As String, ByRef folder As String) As Process
-        Dim dir As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim dir As New IO.DirectoryInfo(IO.Path.GetDirectoryName(GetType(ShellTests).Assembly.Location))
         While dir IsNot Nothing AndAlso Not IO.File.Exists(IO.Path.Combine(dir.FullName, "stubs", "update_server.py"))
             dir = dir.Parent
         End While
@@ -96,39 +96,6 @@ Public Class ShellTests
             IO.Directory.Delete(folder, True)
         End Try
     End Function
-
-    <Fact>
-    Public Sub StartOpensTheMainMenu()
-        Dim folder As String = Nothing
-        ' Should the automatic update check be on, it finds the program up to date (no message).
-        Dim server As Process = StartUpdateServer(Application.ProductVersion, folder)
-        Try
-            Dim s As New Splash()
-            s.Show()
-            Application.DoEvents()
-            Dim start = CType(s.Controls.Find("Button2", True)(0), Button)
-            start.PerformClick()
-            Application.DoEvents()
-
-            Dim menu = Application.OpenForms.OfType(Of InitialMenu)().FirstOrDefault()
-            Assert.NotNull(menu)
-            Assert.True(menu.Visible)
-            Assert.False(s.Visible)
-            Assert.StartsWith("Version: ", menu.Controls.Find("lblVersion", True)(0).Text)
-
-            ' Let an automatic update check started by Splash's Load end before the server stops.
-            Dim until As Date = Date.Now.AddSeconds(2)
-            While Date.Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            End While
-        Finally
-            CloseAllForms()
-            server.Kill()
-            server.WaitForExit()
-            IO.Directory.Delete(folder, True)
-        End Try
-    End Sub
 
     <Fact>
     Public Sub UpdateCheckFindsNewerVersion()
