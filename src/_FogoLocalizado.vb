@@ -293,7 +293,7 @@ Module _FogoLocalizado
                                     If Not Line.EndsWith(";") Then Line &= ";"
                                     Line = Line.Replace(vbTab, ";")
                                     Dim p2() As String = Line.Split(";")
-                                    .DataGridView1.Rows.Add(p2)
+                                    .DataGridView1.Rows.Add(p2.Take(.DataGridView1.ColumnCount).ToArray())
                                 Loop While Line IsNot Nothing
                             End With
 

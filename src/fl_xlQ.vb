@@ -323,7 +323,7 @@ Public Class fl_xlQ
                                 If Not stringtemp.EndsWith(";") Then stringtemp += ";"
                                 stringtemp = stringtemp.Replace(vbTab, ";")
                                 row = stringtemp.Split(";")
-                                DataGridView1.Rows.Add(row)
+                                DataGridView1.Rows.Add(row.Take(DataGridView1.ColumnCount).ToArray())
                             Loop While Not stringtemp Is Nothing
                             temp.Close()
                         Finally

@@ -278,7 +278,7 @@ Public Class revTemperatura
                         Textline = sr.ReadLine 'read from the file and put in variable Textline
                         If Textline Is Nothing Then Exit Do 'until the variable reaches the end of the file
                         splitted = Textline.Split(";"c) 'split the lines by the ';'
-                        DataGridView1.Rows.Add(splitted)
+                        DataGridView1.Rows.Add(splitted.Take(DataGridView1.ColumnCount).ToArray())
                         ' Humidity is read from each line, so the last line wins. A line with
                         ' fewer than five fields throws and lands in the Catch.
                         TextBox2.Text = splitted(4) 'Humidity

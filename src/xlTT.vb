@@ -489,7 +489,7 @@ Public Class xlTT
                     If satData.Length = 1 Then
                         satData = line.Split(vbTab)
                     End If
-                    DataGridView1.Rows.Add(satData)
+                    DataGridView1.Rows.Add(satData.Take(DataGridView1.ColumnCount).ToArray())
 
                 Loop Until line Is Nothing
                 sr.Close()
@@ -606,7 +606,7 @@ Public Class xlTT
                             If satData.Length = 1 Then
                                 satData = line.Split(vbTab)
                             End If
-                            DataGridView1.Rows.Add(satData)
+                            DataGridView1.Rows.Add(satData.Take(DataGridView1.ColumnCount).ToArray())
 
                         Loop Until line Is Nothing
                         sr.Close()
