@@ -51,6 +51,7 @@ Partial Class RM_Bending
         Me.Combo3 = New System.Windows.Forms.ComboBox()
         Me.Label40 = New System.Windows.Forms.Label()
         Me.optMajorAxis = New System.Windows.Forms.RadioButton()
+        Me.pnlAxis = New System.Windows.Forms.Panel()
         Me.optMinorAxis = New System.Windows.Forms.RadioButton()
         Me.Frame2 = New System.Windows.Forms.GroupBox()
         Me.optNO_LTB = New System.Windows.Forms.RadioButton()
@@ -271,7 +272,7 @@ Partial Class RM_Bending
         'optMajorAxis
         '
         Me.optMajorAxis.AutoSize = True
-        Me.optMajorAxis.Location = New System.Drawing.Point(100, 87)
+        Me.optMajorAxis.Location = New System.Drawing.Point(0, 0)
         Me.optMajorAxis.Name = "optMajorAxis"
         Me.optMajorAxis.Size = New System.Drawing.Size(110, 17)
         Me.optMajorAxis.TabIndex = 7
@@ -281,7 +282,7 @@ Partial Class RM_Bending
         'optMinorAxis
         '
         Me.optMinorAxis.AutoSize = True
-        Me.optMinorAxis.Location = New System.Drawing.Point(230, 87)
+        Me.optMinorAxis.Location = New System.Drawing.Point(130, 0)
         Me.optMinorAxis.Name = "optMinorAxis"
         Me.optMinorAxis.Size = New System.Drawing.Size(110, 17)
         Me.optMinorAxis.TabIndex = 8
@@ -691,6 +692,14 @@ Partial Class RM_Bending
         Me.Command3.Text = "Calculate"
         Me.Command3.UseVisualStyleBackColor = True
         '
+        'pnlAxis
+        '
+        Me.pnlAxis.Controls.Add(Me.optMajorAxis)
+        Me.pnlAxis.Controls.Add(Me.optMinorAxis)
+        Me.pnlAxis.Location = New System.Drawing.Point(100, 87)
+        Me.pnlAxis.Name = "pnlAxis"
+        Me.pnlAxis.Size = New System.Drawing.Size(240, 17)
+        '
         'RM_Bending
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -703,8 +712,7 @@ Partial Class RM_Bending
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.Combo3)
         Me.Controls.Add(Me.Label40)
-        Me.Controls.Add(Me.optMajorAxis)
-        Me.Controls.Add(Me.optMinorAxis)
+        Me.Controls.Add(Me.pnlAxis)
         Me.Controls.Add(Me.Frame2)
         Me.Controls.Add(Me.Frame1)
         Me.Controls.Add(Me.GroupBox1)
@@ -760,4 +768,5 @@ Partial Class RM_Bending
     ''' writes the current index back.
     ''' </summary>
     Private SilentComboBox As Boolean
+    Friend WithEvents pnlAxis As System.Windows.Forms.Panel
 End Class

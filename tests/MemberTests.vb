@@ -10,6 +10,7 @@ Imports App = Fidesc4.My.MyProject
 Public Class MemberTests
 
     Private Shared Sub StartAnalysis()
+        opçãoB = False
         gamaM0 = 1.0
         gamaMfi = 1.0
         profile.FireCondition = True
@@ -54,6 +55,30 @@ Public Class MemberTests
     ''' 246.9 kN.m, μ0 = 0.4051, and between 600 ºC (ky = 0.47) and 700 ºC (ky = 0.23) of table
     ''' 3.1: θcr = 600 + 100·(0.47 − 0.4051)/0.24 = 627.1 ºC.
     ''' </summary>
+    <Fact>
+    Public Sub BendingMemberCriticalTemperatureWithoutLTB()
+        StartAnalysis()
+        opção4 = True
+        Dim f = App.Forms.RM_Bending
+        f.LoadForm()
+        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "IPE", "IPE 300")
+        f.optMajorAxis.Checked = True
+        f.optNO_LTB.Checked = True
+
+        f.Button2.PerformClick()
+        App.Forms.AdaptationFactors.ValorK1_07.Checked = True
+        App.Forms.AdaptationFactors.RadioButton5.Checked = True
+        App.Forms.AdaptationFactors.Command3.PerformClick()
+        Assert.Equal("0.7", f.lblK1.Text)
+
+        f.optCriticalTemperatureFunctionLoads.Checked = True
+        f.Text1.Text = "100"
+        f.Calcular(False)
+
+        Assert.InRange(CTemperature, 626.5, 627.6)
+        Assert.Contains("627.", App.Forms.Results.lb_GeralCriticalTemperature.Text)
+    End Sub
+
     ''' <summary>
     ''' HE 200 B, Ly = Lz = 4000 mm, both ratios 1, Nfi,Ed = 300 kN, end moments on y M1 = 50 kN.m,
     ''' M2 = 0 (ψ = 0, βM,y = 1.8), uniform load q = 2 kN/m on z (Mz,fi,Ed = 4 kN.m, βM,z = 1.3),
@@ -61,4 +86,40 @@ Public Class MemberTests
     ''' μz = −1.44·1.037 + 0.633 = −0.861, kz = 1.341; eq. 4.21a:
     ''' (300e3/(0.452·7808·275) + 0.941·50e6/(642500·275) + 1.341·4e6/(305800·275)) / 0.78 = 0.820.
     ''' </summary>
+    <Fact>
+    Public Sub BendingAndCompressionMemberResistanceRatioAt500()
+        StartAnalysis()
+        opção6 = True
+        Dim f = App.Forms.RM_BendingCompression
+        f.LoadForm()
+        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
+        f.TextBox4.Text = "4000"
+        f.TextBox5.Text = "4000"
+        f.Option3.Checked = True
+        f.txtBuckY.Text = "1"
+        f.txtBuckZ.Text = "1"
+        f.TextBox3.Text = "300"
+
+        ' The y diagram through EndMoments and the z diagram through MomentsLateralLoads, as Loads
+        ' opens them for each axis.
+        App.Forms.Loads.Label1.Text = "y,fi,Ed"
+        App.Forms.EndMoments.Show()
+        App.Forms.EndMoments.TextBox1.Text = "50"
+        App.Forms.EndMoments.TextBox2.Text = "0"
+        App.Forms.EndMoments.Button2.PerformClick()
+        App.Forms.Loads.Label1.Text = "z,fi,Ed"
+        App.Forms.MomentsLateralLoads.Show()
+        App.Forms.MomentsLateralLoads.RadioButton2.Checked = True
+        App.Forms.MomentsLateralLoads.TextBox3.Text = "4000"
+        App.Forms.MomentsLateralLoads.TextBox2.Text = "2"
+        App.Forms.MomentsLateralLoads.Button2.PerformClick()
+
+        f.RadioButton7.Checked = True
+        f.Text2.Text = "500"
+        f.Calcular(False)
+
+        Dim text As String = App.Forms.Results.lb_kyElementoValor.Text
+        Assert.InRange(Val(text.Split(":"c)(1)), 0.811, 0.828)
+    End Sub
+
 End Class

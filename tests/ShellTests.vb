@@ -97,6 +97,37 @@ Public Class ShellTests
         End Try
     End Function
 
+    ''' <summary>
+    ''' The start path as a user takes it: Splash, Start, then the main menu with the program's version.
+    ''' Application.ProductVersion comes from the entry assembly, which here is the test runner, so the path runs in a
+    ''' domain of its own, where the version is the program's.
+    ''' </summary>
+    <Fact>
+    Public Sub StartOpensTheMainMenu()
+        Dim domain = AppDomain.CreateDomain("start", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(GetType(ShellTests).Assembly.Location)})
+        Try
+            domain.DoCallBack(AddressOf StartPath)
+            Assert.Equal(True, domain.GetData("menuVisible"))
+            Assert.Equal(False, domain.GetData("splashVisible"))
+            Assert.Equal("Version: 4.0.0", domain.GetData("version"))
+        Finally
+            AppDomain.Unload(domain)
+        End Try
+    End Sub
+
+    Private Shared Sub StartPath()
+        Dim s As New Splash()
+        s.Show()
+        Application.DoEvents()
+        CType(s.Controls.Find("Button2", True)(0), Button).PerformClick()
+        Application.DoEvents()
+        Dim menu = Application.OpenForms.OfType(Of InitialMenu)().First()
+        AppDomain.CurrentDomain.SetData("menuVisible", menu.Visible)
+        AppDomain.CurrentDomain.SetData("splashVisible", s.Visible)
+        AppDomain.CurrentDomain.SetData("version", menu.Controls.Find("lblVersion", True)(0).Text)
+        CloseAllForms()
+    End Sub
+
     <Fact>
     Public Sub UpdateCheckFindsNewerVersion()
         Dim seen = CheckForUpdates("99.0.0.0")
