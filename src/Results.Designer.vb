@@ -140,7 +140,6 @@ Partial Class Results
         'txtkfy
         '
         Me.txtkfy.Size = New System.Drawing.Size(520, 20)
-        Me.txtkfy.Text = ""
         Me.txtkfy.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.txtkfy.Name = "txtkfy"
         Me.txtkfy.TabIndex = 2
@@ -344,7 +343,6 @@ Partial Class Results
         'cclb_CTElementoValor
         '
         Me.cclb_CTElementoValor.Size = New System.Drawing.Size(520, 20)
-        Me.cclb_CTElementoValor.Text = ""
         Me.cclb_CTElementoValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.cclb_CTElementoValor.Name = "cclb_CTElementoValor"
         Me.cclb_CTElementoValor.TabIndex = 27
@@ -361,7 +359,6 @@ Partial Class Results
         'cclb_CTApoioEsqValor
         '
         Me.cclb_CTApoioEsqValor.Size = New System.Drawing.Size(520, 20)
-        Me.cclb_CTApoioEsqValor.Text = ""
         Me.cclb_CTApoioEsqValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.cclb_CTApoioEsqValor.Name = "cclb_CTApoioEsqValor"
         Me.cclb_CTApoioEsqValor.TabIndex = 29
@@ -378,7 +375,6 @@ Partial Class Results
         'cclb_CTApoioDirValor
         '
         Me.cclb_CTApoioDirValor.Size = New System.Drawing.Size(520, 20)
-        Me.cclb_CTApoioDirValor.Text = ""
         Me.cclb_CTApoioDirValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.cclb_CTApoioDirValor.Name = "cclb_CTApoioDirValor"
         Me.cclb_CTApoioDirValor.TabIndex = 31
@@ -394,7 +390,6 @@ Partial Class Results
         'CcLvalid
         '
         Me.CcLvalid.Size = New System.Drawing.Size(520, 20)
-        Me.CcLvalid.Text = ""
         Me.CcLvalid.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.CcLvalid.Name = "CcLvalid"
         Me.CcLvalid.TabIndex = 33
@@ -402,7 +397,6 @@ Partial Class Results
         'CcLvalid2
         '
         Me.CcLvalid2.Size = New System.Drawing.Size(520, 20)
-        Me.CcLvalid2.Text = ""
         Me.CcLvalid2.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.CcLvalid2.Name = "CcLvalid2"
         Me.CcLvalid2.TabIndex = 34

@@ -47,7 +47,7 @@ Public Class ccLabel
 
     End Sub
 
-    Private m_Text As String
+    Private m_Text As String = ""
     <System.ComponentModel.Browsable(True), _
      System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)> _
      Overrides Property Text() As String
