@@ -158,4 +158,64 @@ Public Class CrossSectionTests
 
         Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 588.5, 591.5)
     End Sub
+
+    ''' <summary>
+    ''' The report of a tension check, built through relatorio1 as the Report button builds it, names the profile and
+    ''' the critical temperature found. The report window is closed by a timer, as a user would close it.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportOfATensionCheckNamesTheProfileAndTheResult()
+        StartAnalysis()
+        opção1 = True
+        Dim f = App.Forms.CS_Tension
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton1.Checked = True
+        f.Text1.Text = "740"
+        f.Calculate()
+
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    closer.Stop()
+                                    App.Forms.Resultados_FO.Close()
+                                End Sub
+        closer.Start()
+        relatorio1()
+        opção1 = False
+
+        Assert.Contains("IPE 300", value)
+        Assert.Contains("Critical temperature: 590.3", value)
+    End Sub
+
+    ''' <summary>
+    ''' IPE 600 in S355 under compression is class 4 (web c/t = 514/12 = 42.8, above 42·0.85·√(235/355) = 29.0), so the
+    ''' details pane of CrossSectionDetails shows the web's effective widths: a reduction factor below 1.
+    ''' </summary>
+    <Fact>
+    Public Sub DetailsOfAClass4SectionShowTheEffectiveWeb()
+        StartAnalysis()
+        With profile
+            .UserDefined = False
+            .fy20 = 355
+            .E = 210000
+            .Open("IPE 600", dir_Renamed)
+            .Calculate()
+        End With
+        classe = profile.ClasseCompr()
+        Assert.Equal(4, classe)
+        isClass4 = True
+        profile.Class4_Properties(profile.SectionClass)
+        opção12 = True
+
+        Dim f = App.Forms.CrossSectionDetails
+        f.Show()
+        System.Windows.Forms.Application.DoEvents()
+        GetType(System.Windows.Forms.Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Label5, {EventArgs.Empty})
+        opção12 = False
+
+        Assert.True(f.paneDetails.Visible)
+        Assert.InRange(Val(f.txtNw_ro.Text), 0.01, 0.99)
+        f.Close()
+    End Sub
+
 End Class
