@@ -218,4 +218,67 @@ Public Class CrossSectionTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' Compression (option 14), HE 200 B in S275, class 1 (A = 78.08 cm²): Nfi,Ed = 0.5·7808·275 = 1073.6 kN gives
+    ''' μ0 = 0.5 and θcr = 590.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressionCriticalTemperature()
+        StartAnalysis()
+        opção12 = True
+        Dim f = App.Forms.CS_Compression
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S275"
+        f.Option1.Checked = True
+        f.Text1.Text = "1073.6"
+
+        f.Command3.PerformClick()
+        opção12 = False
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.5, 591.0)
+    End Sub
+
+    ''' <summary>
+    ''' Bi-axial bending (option 10) with the moment about y alone, HE 200 B in S275, class 1 (Wpl,y = 642.55 cm³):
+    ''' My,fi,Ed = 0.5·642550·275 = 88.35 kN.m gives μ0 = 0.5 and θcr = 590.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BiAxialBendingCriticalTemperature()
+        StartAnalysis()
+        opção10 = True
+        opção10b = True
+        Dim f = App.Forms.CS_BiAxialBending
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S275"
+        f.RadioButton1.Checked = True
+        f.txtMyFiEd.Text = "88.35"
+        f.txtMzFiEd.Text = "0"
+
+        f.Command3.PerformClick()
+        opção10 = False
+        opção10b = False
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.5, 591.0)
+    End Sub
+
+    ''' <summary>
+    ''' The resistance window after the compression check of HE 200 B in S275 at its θcr = 590.3 ºC (ky,θ = 0.5):
+    ''' Nfi,Rd = 0.5·7808·275 = 1073.6 kN and Mfi,y,Rd = 0.5·642550·275 = 88.35 kN.m.
+    ''' </summary>
+    <Fact>
+    Public Sub ResistanceWindowAtTheCriticalTemperature()
+        CompressionCriticalTemperature()
+        Dim f = App.Forms.CSResistance
+        f.Show()
+        System.Windows.Forms.Application.DoEvents()
+
+        Assert.InRange(Val(f.cclb_kyResistencia2.Text.Replace(",", "")), 1072.0, 1075.0)
+        Assert.InRange(Val(f.cclb_kyResistencia5.Text.Replace(",", "")), 88.1, 88.6)
+        f.Close()
+    End Sub
+
 End Class
