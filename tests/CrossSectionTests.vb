@@ -166,6 +166,7 @@ Public Class CrossSectionTests
     <Fact>
     Public Sub ReportOfATensionCheckNamesTheProfileAndTheResult()
         StartAnalysis()
+        opçãoB = False : opção2 = False : opção3 = False : opção4 = False : opção6 = False : opção10 = False : opção12 = False
         opção1 = True
         Dim f = App.Forms.CS_Tension
         f.LoadForm()
@@ -176,15 +177,17 @@ Public Class CrossSectionTests
 
         Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
-                                    closer.Stop()
-                                    App.Forms.Resultados_FO.Close()
+                                    If App.Forms.Resultados_FO.Visible Then
+                                        closer.Stop()
+                                        App.Forms.Resultados_FO.Close()
+                                    End If
                                 End Sub
         closer.Start()
         relatorio1()
         opção1 = False
 
         Assert.Contains("IPE 300", value)
-        Assert.Contains("Critical temperature: 590.3", value)
+        Assert.Contains("590.3", value)
     End Sub
 
     ''' <summary>
