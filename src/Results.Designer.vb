@@ -122,7 +122,6 @@ Partial Class Results
         'lblProfileName
         '
         Me.lblProfileName.AutoSize = True
-        Me.lblProfileName.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblProfileName.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lblProfileName.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblProfileName.Name = "lblProfileName"
@@ -131,7 +130,6 @@ Partial Class Results
         'lb_GeralCriticalTemperature
         '
         Me.lb_GeralCriticalTemperature.AutoSize = True
-        Me.lb_GeralCriticalTemperature.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_GeralCriticalTemperature.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_GeralCriticalTemperature.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_GeralCriticalTemperature.Name = "lb_GeralCriticalTemperature"
@@ -147,7 +145,6 @@ Partial Class Results
         'lblCriticalTemperatureResult2
         '
         Me.lblCriticalTemperatureResult2.AutoSize = True
-        Me.lblCriticalTemperatureResult2.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblCriticalTemperatureResult2.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblCriticalTemperatureResult2.Name = "lblCriticalTemperatureResult2"
         Me.lblCriticalTemperatureResult2.TabIndex = 3
@@ -155,7 +152,6 @@ Partial Class Results
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label1.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 4
@@ -163,7 +159,6 @@ Partial Class Results
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label5.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 5
@@ -171,7 +166,6 @@ Partial Class Results
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label10.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label10.Name = "Label10"
         Me.Label10.TabIndex = 6
@@ -179,7 +173,6 @@ Partial Class Results
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label11.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label11.Name = "Label11"
         Me.Label11.TabIndex = 7
@@ -187,7 +180,6 @@ Partial Class Results
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label13.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label13.Name = "Label13"
         Me.Label13.TabIndex = 8
@@ -195,7 +187,6 @@ Partial Class Results
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label14.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label14.Name = "Label14"
         Me.Label14.TabIndex = 9
@@ -203,7 +194,6 @@ Partial Class Results
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label16.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label16.Name = "Label16"
         Me.Label16.TabIndex = 10
@@ -211,7 +201,6 @@ Partial Class Results
         'Label18
         '
         Me.Label18.AutoSize = True
-        Me.Label18.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label18.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label18.Name = "Label18"
         Me.Label18.TabIndex = 11
@@ -219,7 +208,6 @@ Partial Class Results
         'lblEncLat
         '
         Me.lblEncLat.AutoSize = True
-        Me.lblEncLat.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblEncLat.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblEncLat.Name = "lblEncLat"
         Me.lblEncLat.TabIndex = 12
@@ -227,7 +215,6 @@ Partial Class Results
         'lblMom1
         '
         Me.lblMom1.AutoSize = True
-        Me.lblMom1.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblMom1.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMom1.Name = "lblMom1"
         Me.lblMom1.TabIndex = 13
@@ -235,7 +222,6 @@ Partial Class Results
         'lblMomSignal
         '
         Me.lblMomSignal.AutoSize = True
-        Me.lblMomSignal.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblMomSignal.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMomSignal.Name = "lblMomSignal"
         Me.lblMomSignal.TabIndex = 14
@@ -243,7 +229,6 @@ Partial Class Results
         'lblMomfiEd
         '
         Me.lblMomfiEd.AutoSize = True
-        Me.lblMomfiEd.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblMomfiEd.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMomfiEd.Name = "lblMomfiEd"
         Me.lblMomfiEd.TabIndex = 15
@@ -251,7 +236,6 @@ Partial Class Results
         'lblMomfiRd
         '
         Me.lblMomfiRd.AutoSize = True
-        Me.lblMomfiRd.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lblMomfiRd.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMomfiRd.Name = "lblMomfiRd"
         Me.lblMomfiRd.TabIndex = 16
@@ -259,7 +243,6 @@ Partial Class Results
         'lb_kyElementoTitulo
         '
         Me.lb_kyElementoTitulo.AutoSize = True
-        Me.lb_kyElementoTitulo.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyElementoTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_kyElementoTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyElementoTitulo.Name = "lb_kyElementoTitulo"
@@ -268,7 +251,6 @@ Partial Class Results
         'lb_kyElementoValidateMsg
         '
         Me.lb_kyElementoValidateMsg.AutoSize = True
-        Me.lb_kyElementoValidateMsg.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyElementoValidateMsg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyElementoValidateMsg.Name = "lb_kyElementoValidateMsg"
         Me.lb_kyElementoValidateMsg.TabIndex = 18
@@ -276,7 +258,6 @@ Partial Class Results
         'lb_kyElementoValor
         '
         Me.lb_kyElementoValor.AutoSize = True
-        Me.lb_kyElementoValor.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyElementoValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyElementoValor.Name = "lb_kyElementoValor"
         Me.lb_kyElementoValor.TabIndex = 19
@@ -284,7 +265,6 @@ Partial Class Results
         'lb_kyApoioEsqTitulo
         '
         Me.lb_kyApoioEsqTitulo.AutoSize = True
-        Me.lb_kyApoioEsqTitulo.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyApoioEsqTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_kyApoioEsqTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioEsqTitulo.Name = "lb_kyApoioEsqTitulo"
@@ -293,7 +273,6 @@ Partial Class Results
         'lb_kyApoioEsqValidateMsg
         '
         Me.lb_kyApoioEsqValidateMsg.AutoSize = True
-        Me.lb_kyApoioEsqValidateMsg.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyApoioEsqValidateMsg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioEsqValidateMsg.Name = "lb_kyApoioEsqValidateMsg"
         Me.lb_kyApoioEsqValidateMsg.TabIndex = 21
@@ -301,7 +280,6 @@ Partial Class Results
         'lb_kyApoioEsqValor
         '
         Me.lb_kyApoioEsqValor.AutoSize = True
-        Me.lb_kyApoioEsqValor.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyApoioEsqValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioEsqValor.Name = "lb_kyApoioEsqValor"
         Me.lb_kyApoioEsqValor.TabIndex = 22
@@ -309,7 +287,6 @@ Partial Class Results
         'lb_kyApoioDirTitulo
         '
         Me.lb_kyApoioDirTitulo.AutoSize = True
-        Me.lb_kyApoioDirTitulo.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyApoioDirTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_kyApoioDirTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioDirTitulo.Name = "lb_kyApoioDirTitulo"
@@ -318,7 +295,6 @@ Partial Class Results
         'lb_kyApoioDirValidateMsg
         '
         Me.lb_kyApoioDirValidateMsg.AutoSize = True
-        Me.lb_kyApoioDirValidateMsg.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyApoioDirValidateMsg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioDirValidateMsg.Name = "lb_kyApoioDirValidateMsg"
         Me.lb_kyApoioDirValidateMsg.TabIndex = 24
@@ -326,7 +302,6 @@ Partial Class Results
         'lb_kyApoioDirValor
         '
         Me.lb_kyApoioDirValor.AutoSize = True
-        Me.lb_kyApoioDirValor.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_kyApoioDirValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioDirValor.Name = "lb_kyApoioDirValor"
         Me.lb_kyApoioDirValor.TabIndex = 25
@@ -334,7 +309,6 @@ Partial Class Results
         'lb_CTElementoTitulo
         '
         Me.lb_CTElementoTitulo.AutoSize = True
-        Me.lb_CTElementoTitulo.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_CTElementoTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_CTElementoTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTElementoTitulo.Name = "lb_CTElementoTitulo"
@@ -350,7 +324,6 @@ Partial Class Results
         'lb_CTApoioEsqTitulo
         '
         Me.lb_CTApoioEsqTitulo.AutoSize = True
-        Me.lb_CTApoioEsqTitulo.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_CTApoioEsqTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_CTApoioEsqTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTApoioEsqTitulo.Name = "lb_CTApoioEsqTitulo"
@@ -366,7 +339,6 @@ Partial Class Results
         'lb_CTApoioDirTitulo
         '
         Me.lb_CTApoioDirTitulo.AutoSize = True
-        Me.lb_CTApoioDirTitulo.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_CTApoioDirTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.lb_CTApoioDirTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTApoioDirTitulo.Name = "lb_CTApoioDirTitulo"
@@ -382,7 +354,6 @@ Partial Class Results
         'lb_CTValor
         '
         Me.lb_CTValor.AutoSize = True
-        Me.lb_CTValor.MaximumSize = New System.Drawing.Size(520, 0)
         Me.lb_CTValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTValor.Name = "lb_CTValor"
         Me.lb_CTValor.TabIndex = 32
@@ -404,7 +375,6 @@ Partial Class Results
         'aquiiii
         '
         Me.aquiiii.AutoSize = True
-        Me.aquiiii.MaximumSize = New System.Drawing.Size(520, 0)
         Me.aquiiii.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.aquiiii.Name = "aquiiii"
         Me.aquiiii.TabIndex = 35
@@ -412,7 +382,6 @@ Partial Class Results
         'gggg
         '
         Me.gggg.AutoSize = True
-        Me.gggg.MaximumSize = New System.Drawing.Size(520, 0)
         Me.gggg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.gggg.Name = "gggg"
         Me.gggg.TabIndex = 36
@@ -420,7 +389,6 @@ Partial Class Results
         'hahaha
         '
         Me.hahaha.AutoSize = True
-        Me.hahaha.MaximumSize = New System.Drawing.Size(520, 0)
         Me.hahaha.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.hahaha.Name = "hahaha"
         Me.hahaha.TabIndex = 37

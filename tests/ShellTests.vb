@@ -105,14 +105,11 @@ Public Class ShellTests
     <Fact>
     Public Sub StartOpensTheMainMenu()
         Dim domain = AppDomain.CreateDomain("start", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(GetType(ShellTests).Assembly.Location)})
-        Try
-            domain.DoCallBack(AddressOf StartPath)
-            Assert.Equal(True, domain.GetData("menuVisible"))
-            Assert.Equal(False, domain.GetData("splashVisible"))
-            Assert.Equal("Version: 4.0.0", domain.GetData("version"))
-        Finally
-            AppDomain.Unload(domain)
-        End Try
+        ' The domain is not unloaded: Windows Forms in it set the process's X error handler, which must stay alive.
+        domain.DoCallBack(AddressOf StartPath)
+        Assert.Equal(True, domain.GetData("menuVisible"))
+        Assert.Equal(False, domain.GetData("splashVisible"))
+        Assert.Equal("Version: 4.0.0", domain.GetData("version"))
     End Sub
 
     Private Shared Sub StartPath()
