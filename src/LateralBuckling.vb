@@ -149,6 +149,7 @@ Public Class LateralBuckling
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         If Not Calculate() Then Exit Sub
+        EncLat = True
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
