@@ -1,5 +1,5 @@
 ''' <summary>
-''' Modal dialog for lateral-torsional buckling. The caller sets lficontr (m) and reads the public
+''' Modal dialog for lateral-torsional buckling. The caller sets lficontr (mm) and reads the public
 ''' results after OK. Mcr, MfiEd and loadvalue of a point load are in N and mm; moment is in kN.m.
 ''' </summary>
 Public Class LateralBuckling
@@ -8,7 +8,7 @@ Public Class LateralBuckling
     Public same As Boolean = True
 
     Private Sub LateralBuckling_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Label12.Text = T.T("Length between lateral restraints: ") & lficontr & " m"
+        Label12.Text = T.T("Length between lateral restraints: ") & lficontr & " mm"
         If ComboBox1.SelectedIndex < 0 Then ComboBox1.SelectedIndex = 0
         If ComboBox2.SelectedIndex < 0 Then ComboBox2.SelectedIndex = 0
         RefreshCombo1()
@@ -111,7 +111,7 @@ Public Class LateralBuckling
             End If
         End If
 
-        Dim L As Double = lficontr * 1000
+        Dim L As Double = lficontr
         Dim mcrCalc As New clsMcr(profile, dir_Renamed)
         Dim r As clsGeneric.DevolverValoresMcr
         ' The Mcr formula reads the shared zg, psi_f and zj, which CriticalMoment returns but does

@@ -13,7 +13,7 @@ Public Class SharedScreensTests
         profile = p
 
         Dim f As New LateralBuckling
-        f.lficontr = 4
+        f.lficontr = 4000
         f.ComboBox1.SelectedIndex = 0
         f.TextBox1.Text = "0.5"
         f.txtKz.Text = "1.0" : f.txtKw.Text = "1.0"
