@@ -29,6 +29,35 @@ Public Class SharedScreensTests
         Assert.Equal(0.5, psi_LT, 6)
     End Sub
 
+    ''' <summary>
+    ''' A pin-ended beam under a uniform load at the shear centre (zg = 0), kz = kw = 1: C1 = 1.13, and Mcr is C1 times
+    ''' the critical moment under uniform moment.
+    ''' </summary>
+    <Fact>
+    Public Sub LateralBuckling_UniformLoadAtShearCentre_GivesTableC1AndMcr()
+        Dim p As New clsSection
+        p.Type = clsSection.ProfileType.I
+        p.h = 300 : p.b = 150 : p.tw = 7.1 : p.tf = 10.7 : p.r = 15
+        p.Calculate()
+        p.E = 210000
+        profile = p
+
+        Dim f As New LateralBuckling
+        f.lficontr = 4000
+        f.ComboBox1.SelectedIndex = 1
+        f.ComboBox2.SelectedIndex = 0
+        f.RadioButton2.Checked = True
+        f.TextBox5.Text = "10"
+        f.txtKz.Text = "1.0" : f.txtKw.Text = "1.0"
+        Assert.True(f.Calculate())
+
+        Assert.InRange(f.C1, 1.12, 1.14)
+        Dim L As Double = 4000
+        Dim hand As Double = 1.13 * Math.PI ^ 2 * p.E * p.Inz / L ^ 2 * Math.Sqrt(p.Iw / p.Inz + L ^ 2 * (p.E / 2.6) * p.It / (Math.PI ^ 2 * p.E * p.Inz))
+        Assert.InRange(f.Mcr, 0.99 * hand, 1.01 * hand)
+        Assert.Equal(BendingMomentDiagramEnum.PinEndsAndUniformLoad, MomentDiagram)
+    End Sub
+
     <Fact>
     Public Sub OtherProfile_StoresProfileThatReloads()
         Directory.CreateDirectory(mdlGlobal.dir_Renamed)
