@@ -518,14 +518,14 @@ Partial Class fl_Incêndio
         'Label108
         '
         Me.Label108.Location = New System.Drawing.Point(24, 55)
-        Me.Label108.Text = "Average height of the openings,"
+        Me.Label108.Text = "Average height of openings,"
         Me.Label108.AutoSize = True
         Me.Label108.Name = "Label108"
         Me.Label108.TabIndex = 42
         '
         'Label85
         '
-        Me.Label85.Location = New System.Drawing.Point(184, 55)
+        Me.Label85.Location = New System.Drawing.Point(188, 55)
         Me.Label85.Text = "heq ="
         Me.Label85.AutoSize = True
         Me.Label85.Name = "Label85"
@@ -608,24 +608,24 @@ Partial Class fl_Incêndio
         '
         'CheckBox2
         '
-        Me.CheckBox2.AutoSize = True
         Me.CheckBox2.Location = New System.Drawing.Point(10, 47)
+        Me.CheckBox2.Size = New System.Drawing.Size(180, 20)
         Me.CheckBox2.Text = "Independent water supplies:"
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.TabIndex = 53
         '
         'RadioButton1
         '
-        Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Location = New System.Drawing.Point(180, 47)
+        Me.RadioButton1.Location = New System.Drawing.Point(190, 47)
+        Me.RadioButton1.Size = New System.Drawing.Size(34, 20)
         Me.RadioButton1.Text = "1"
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.TabIndex = 54
         '
         'RadioButton2
         '
-        Me.RadioButton2.AutoSize = True
-        Me.RadioButton2.Location = New System.Drawing.Point(220, 47)
+        Me.RadioButton2.Location = New System.Drawing.Point(226, 47)
+        Me.RadioButton2.Size = New System.Drawing.Size(34, 20)
         Me.RadioButton2.Text = "2"
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.TabIndex = 55

@@ -1077,4 +1077,9 @@ Public Class resFogoLocalizado
     Private Sub resFogoLocalizado_Load(sender As Object, e As EventArgs) Handles Me.Load
         Actualizar()
     End Sub
+
+    Private Sub resFogoLocalizado_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        ' Mono without a window manager raises no Activated when the hidden window is shown again.
+        If Visible Then resFogoLocalizado_Activated(sender, e)
+    End Sub
 End Class
