@@ -78,7 +78,9 @@ Public Class fl_AtingeTecto
 
 #End Region
 
-    Private Sub fl_AtingeTecto_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub fl_AtingeTecto_Activated(sender As Object, e As EventArgs) Handles Me.Activated, Me.VisibleChanged
+        ' Mono without a window manager raises no Activated when the window is shown.
+        If Not Visible Then Exit Sub
         ' Saving thermal data from this screen is offered only for a single fire.
         If fl_NumSeparated = 1 Then
             ToolStripMenuItem1.Visible = True

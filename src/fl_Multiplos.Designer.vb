@@ -116,14 +116,14 @@ Partial Class fl_Multiplos
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(290, 35)
+        Me.TextBox1.Location = New System.Drawing.Point(310, 35)
         Me.TextBox1.Size = New System.Drawing.Size(70, 20)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.TabIndex = 1
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(366, 38)
+        Me.Label2.Location = New System.Drawing.Point(386, 38)
         Me.Label2.Text = "m"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"

@@ -78,7 +78,9 @@ Public Class fl_Multiplos
         butNext.Enabled = todos
     End Sub
 
-    Private Sub fl_Multiplos_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub fl_Multiplos_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
+        ' Mono without a window manager may raise no Activated when the window is shown.
+        If Not Visible Then Exit Sub
         Me.Text = T.T("Localised Fire - Separated fires")
         UpdateInfo()
     End Sub

@@ -226,7 +226,9 @@ Public Class fl_Utilizador2
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         ExitAll()
     End Sub
-    Private Sub fl_Utilizador2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub fl_Utilizador2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
+        ' Mono without a window manager raises no Activated when the window is shown.
+        If Not Visible Then Exit Sub
         message = T.T("Localised Fire")
         ' Only a single fire shows the ceiling-height row. The form height shrinks to hide it.
         If fl_NumSeparated = fl_CurSeparated And fl_NumSeparated = 1 Then

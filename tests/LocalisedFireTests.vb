@@ -101,6 +101,8 @@ Public Class LocalisedFireTests
         F.Curvas.Option6.Checked = True
         alfaconv = 35
         Limpar()
+        ' Results are left with Back before a new calculation.
+        F.resFogoLocalizado.Hide()
     End Sub
 
     Private Shared Sub Limpar()
@@ -195,6 +197,8 @@ Public Class LocalisedFireTests
         fl_SaveAsUser_Changes = False
         Invocar(nat, "Command4_Click")
         Assert.Equal(1.5, fl_z, 9)
+        ' The results window shows this fire, also when an earlier run had shown it already.
+        Assert.StartsWith(T.T("Maximum length, Lf: ") & FormatarNum(1.7238, 2), F.resFogoLocalizado.Label38.Text)
 
         Dim tgv As Double = tg, tdv As Double = tdecay, tfv As Double = tfinal
         Dim gas As Func(Of Double, Double) =
@@ -291,6 +295,7 @@ Public Class LocalisedFireTests
         mult.Calculate()
         ' L_f = -2.04 + 0.0148·(3e6)^0.4 = 3.7291 m ≥ 2.5 m for both.
         Assert.True(fl_ChamaAtingeTecto(1) And fl_ChamaAtingeTecto(2))
+        Assert.Contains("Lf: " & FormatarNum(3.7291, 2), F.resFogoLocalizado.Label38.Text)
         ' 31682.9 + 9112.7 = 40795.6 W/m².
         Dim h As Double = Hasemi(3000000.0, 2, 2.5, 1.5) + Hasemi(3000000.0, 2, 2.5, 3)
         Assert.Equal(40795.6, h, 0)
