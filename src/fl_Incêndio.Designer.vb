@@ -609,14 +609,14 @@ Partial Class fl_Incêndio
         'CheckBox2
         '
         Me.CheckBox2.Location = New System.Drawing.Point(10, 47)
-        Me.CheckBox2.Size = New System.Drawing.Size(180, 20)
+        Me.CheckBox2.Size = New System.Drawing.Size(190, 20)
         Me.CheckBox2.Text = "Independent water supplies:"
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.TabIndex = 53
         '
         'RadioButton1
         '
-        Me.RadioButton1.Location = New System.Drawing.Point(190, 47)
+        Me.RadioButton1.Location = New System.Drawing.Point(200, 47)
         Me.RadioButton1.Size = New System.Drawing.Size(34, 20)
         Me.RadioButton1.Text = "1"
         Me.RadioButton1.Name = "RadioButton1"
@@ -624,7 +624,7 @@ Partial Class fl_Incêndio
         '
         'RadioButton2
         '
-        Me.RadioButton2.Location = New System.Drawing.Point(226, 47)
+        Me.RadioButton2.Location = New System.Drawing.Point(234, 47)
         Me.RadioButton2.Size = New System.Drawing.Size(34, 20)
         Me.RadioButton2.Text = "2"
         Me.RadioButton2.Name = "RadioButton2"

@@ -101,20 +101,12 @@ Public Class fl_Incêndio
             TextBox20.Text = ""
             TextBox18.Text = ""
             RadioButton8.Checked = True
-            ' Table E.2 of EN 1991-1-2.
-            TextBox1.Text = "0.61"
-            TextBox2.Text = "0.87"
             RadioButton1.Checked = True
-            TextBox3.Text = "0.87"
-            TextBox4.Text = "0.73"
-            TextBox5.Text = "0.87"
-            TextBox6.Text = "0.61"
-            TextBox7.Text = "0.78"
-            TextBox8.Text = "1"
-            TextBox9.Text = "1"
-            TextBox10.Text = "1"
             For Each c As CheckBox In New CheckBox() {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11}
                 c.Checked = False
+            Next
+            For Each t As TextBox In New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10}
+                t.Text = "1"
             Next
         End If
         EnableControls()
@@ -152,20 +144,19 @@ Public Class fl_Incêndio
     End Sub
 
     ''' <summary>
-    ''' δn = δn1·δn2·…·δn10 over the checked measures (EN 1991-1-2, E.1 and Table E.2). With
-    ''' CheckBox11 the normal measures δn8 to δn10 that are not checked were not foreseen and count
-    ''' 1.5 each.
+    ''' δni of Table E.2 (EN 1991-1-2) for the measures of CheckBox1 to CheckBox10 when present.
+    ''' </summary>
+    Private ReadOnly dn_Com() As String = {"0.61", "0.87", "0.87", "0.73", "0.87", "0.61", "0.78", "1", "1", "1"}
+
+    ''' <summary>
+    ''' δn = δn1·δn2·…·δn10 (EN 1991-1-2, E.1). Each box holds the δni applied, as the report
+    ''' prints it: the value of Table E.2 for a checked measure, 1 for one that is not, or 1.5 for
+    ''' the normal measures δn8 to δn10 when CheckBox11 says they were not foreseen.
     ''' </summary>
     Public Function DeltaN() As Double
         Dim d As Double = 1
-        Dim cb() As CheckBox = {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10}
-        Dim tb() As TextBox = {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10}
-        For i As Integer = 0 To 9
-            If cb(i).Checked Then
-                d = d * Val(tb(i).Text)
-            ElseIf i >= 7 And CheckBox11.Checked Then
-                d = d * 1.5
-            End If
+        For Each t As TextBox In New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10}
+            d = d * Val(t.Text)
         Next
         Return d
     End Function
@@ -205,6 +196,17 @@ Public Class fl_Incêndio
         If sender Is CheckBox4 And CheckBox4.Checked Then CheckBox3.Checked = False
         If sender Is CheckBox6 And CheckBox6.Checked Then CheckBox7.Checked = False
         If sender Is CheckBox7 And CheckBox7.Checked Then CheckBox6.Checked = False
+        Dim cb() As CheckBox = {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10}
+        Dim tb() As TextBox = {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10}
+        For i As Integer = 0 To 9
+            If sender Is cb(i) Or (sender Is CheckBox11 And i >= 7 And Not cb(i).Checked) Then
+                If cb(i).Checked Then
+                    tb(i).Text = If(i = 1 And RadioButton2.Checked, "0.7", dn_Com(i))
+                Else
+                    tb(i).Text = If(i >= 7 And CheckBox11.Checked, "1.5", "1")
+                End If
+            End If
+        Next
         EnableControls()
         UpdateQfd()
     End Sub
