@@ -393,7 +393,7 @@ Partial Class RM_Bending
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(262, 24)
+        Me.Label10.Location = New System.Drawing.Point(274, 24)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(28, 13)
         Me.Label10.TabIndex = 1
@@ -402,7 +402,7 @@ Partial Class RM_Bending
         'lblK1
         '
         Me.lblK1.AutoSize = True
-        Me.lblK1.Location = New System.Drawing.Point(294, 24)
+        Me.lblK1.Location = New System.Drawing.Point(306, 24)
         Me.lblK1.Name = "lblK1"
         Me.lblK1.Size = New System.Drawing.Size(13, 13)
         Me.lblK1.TabIndex = 2
@@ -420,7 +420,7 @@ Partial Class RM_Bending
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(262, 50)
+        Me.Label17.Location = New System.Drawing.Point(274, 50)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(28, 13)
         Me.Label17.TabIndex = 4
@@ -429,7 +429,7 @@ Partial Class RM_Bending
         'lblK2
         '
         Me.lblK2.AutoSize = True
-        Me.lblK2.Location = New System.Drawing.Point(294, 50)
+        Me.lblK2.Location = New System.Drawing.Point(306, 50)
         Me.lblK2.Name = "lblK2"
         Me.lblK2.Size = New System.Drawing.Size(13, 13)
         Me.lblK2.TabIndex = 5
@@ -696,14 +696,14 @@ Partial Class RM_Bending
         '
         Me.pnlAxis.Controls.Add(Me.optMajorAxis)
         Me.pnlAxis.Controls.Add(Me.optMinorAxis)
-        Me.pnlAxis.Location = New System.Drawing.Point(100, 87)
+        Me.pnlAxis.Location = New System.Drawing.Point(106, 87)
         Me.pnlAxis.Name = "pnlAxis"
         Me.pnlAxis.Size = New System.Drawing.Size(240, 17)
         '
         'RM_Bending
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(480, 420)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Combo1)
