@@ -2,12 +2,13 @@ Option Explicit On
 
 ''' <summary>
 ''' Behaviour shared by the cross-section screens CS_Tension, CS_Shear, CS_BendingAxial,
-''' CS_BendingAxialTemp, CS_BendingShear and CS_BendingShearAxial: the profile series / section /
-''' steel pickers read from the data files (with the "Other..." entries), the number checks of
-''' the text boxes, the menus (File, Tools, Help) and the way on to Results or to the exposure
-''' screen. Every one of those screens has controls with the same names (Combo1 to Combo3,
-''' Label1, Label2, mnuSteel and its items, Command2 and the menu items) and makes one of these
-''' in its constructor, as CS_Compression does the same work in its own code.
+''' CS_BendingAxialTemp, CS_BendingShear and CS_BendingShearAxial, and by the compression member
+''' RM_Compression: the profile series / section / steel pickers read from the data files (with
+''' the "Other..." entries), the number checks of the text boxes, the menus (File, Tools, Help)
+''' and the way on to Results or to the exposure screen. Every one of those screens has controls
+''' with the same names (Combo1 to Combo3, Label1, Label2, mnuSteel and its items, Command2 and
+''' the menu items) and makes one of these in its constructor, as CS_Compression does the same
+''' work in its own code.
 ''' </summary>
 Public Class CS_Screen
     Dim UserProfiles As New clsUserProfiles()
@@ -18,6 +19,11 @@ Public Class CS_Screen
     Private SilentComboBox As Boolean
 
     Private Frm As Form
+    ''' <summary>
+    ''' other_profile for a user-defined profile: 14 on the cross-section screens, 2 on the
+    ''' compression member.
+    ''' </summary>
+    Private OtherProfileKind As Byte
     Private Combo1, Combo2, Combo3 As ComboBox
     Private Label1, Label2 As Label
     Private mnuSteel As ContextMenuStrip
@@ -30,8 +36,9 @@ Public Class CS_Screen
     ''' mnuBack, mnuExit, mnuHowTo, mnuHowToSeparator, mnuSafetyFactors, mnuReductionFactors and
     ''' mnuAbout.
     ''' </summary>
-    Public Sub New(ByVal TheForm As Object)
+    Public Sub New(ByVal TheForm As Object, Optional ByVal OtherProfileKind As Byte = 14)
         Frm = TheForm
+        Me.OtherProfileKind = OtherProfileKind
         Combo1 = TheForm.Combo1
         Combo2 = TheForm.Combo2
         Combo3 = TheForm.Combo3
@@ -337,7 +344,7 @@ Public Class CS_Screen
             AddSSGrades()
             SelectProfileSerie(Combo3, selected_steel_name)
         Else
-            other_profile = 14
+            other_profile = OtherProfileKind
             Label1.Text = T.T("Profile Name:")
             Combo2.Items.Add(T.T("Create new..."))
             Combo2.Items.Add("=============================")

@@ -25,16 +25,16 @@ Partial Class RM_Compression
         Me.components = New System.ComponentModel.Container()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MainMenuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuBack = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HowToEvaluateTheCriticalTemperatureToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.SafetyFactorsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ReductionFactoresToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHowTo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHowToSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuSafetyFactors = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuReductionFactors = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSteel = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.mnuCarbonSteel = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator()
@@ -92,59 +92,59 @@ Partial Class RM_Compression
         '
         'ToolStripMenuItem4
         '
-        Me.ToolStripMenuItem4.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MainMenuToolStripMenuItem, Me.ToolStripSeparator2, Me.ToolStripMenuItem5})
+        Me.ToolStripMenuItem4.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuBack, Me.ToolStripSeparator2, Me.mnuExit})
         Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
         Me.ToolStripMenuItem4.Text = "File"
         '
-        'MainMenuToolStripMenuItem
+        'mnuBack
         '
-        Me.MainMenuToolStripMenuItem.Name = "MainMenuToolStripMenuItem"
-        Me.MainMenuToolStripMenuItem.Text = "Main menu"
+        Me.mnuBack.Name = "mnuBack"
+        Me.mnuBack.Text = "Main menu"
         '
         'ToolStripSeparator2
         '
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         '
-        'ToolStripMenuItem5
+        'mnuExit
         '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Text = "Exit"
+        Me.mnuExit.Name = "mnuExit"
+        Me.mnuExit.Text = "Exit"
         '
         'ToolStripMenuItem6
         '
-        Me.ToolStripMenuItem6.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HowToEvaluateTheCriticalTemperatureToolStripMenuItem, Me.ToolStripSeparator3, Me.SafetyFactorsToolStripMenuItem, Me.ReductionFactoresToolStripMenuItem})
+        Me.ToolStripMenuItem6.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHowTo, Me.mnuHowToSeparator, Me.mnuSafetyFactors, Me.mnuReductionFactors})
         Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
         Me.ToolStripMenuItem6.Text = "Tools"
         '
-        'HowToEvaluateTheCriticalTemperatureToolStripMenuItem
+        'mnuHowTo
         '
-        Me.HowToEvaluateTheCriticalTemperatureToolStripMenuItem.Name = "HowToEvaluateTheCriticalTemperatureToolStripMenuItem"
-        Me.HowToEvaluateTheCriticalTemperatureToolStripMenuItem.Text = "How to evaluate the critical temperature"
+        Me.mnuHowTo.Name = "mnuHowTo"
+        Me.mnuHowTo.Text = "How to evaluate the critical temperature"
         '
-        'ToolStripSeparator3
+        'mnuHowToSeparator
         '
-        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.mnuHowToSeparator.Name = "mnuHowToSeparator"
         '
-        'SafetyFactorsToolStripMenuItem
+        'mnuSafetyFactors
         '
-        Me.SafetyFactorsToolStripMenuItem.Name = "SafetyFactorsToolStripMenuItem"
-        Me.SafetyFactorsToolStripMenuItem.Text = "Safety factors"
+        Me.mnuSafetyFactors.Name = "mnuSafetyFactors"
+        Me.mnuSafetyFactors.Text = "Safety factors"
         '
-        'ReductionFactoresToolStripMenuItem
+        'mnuReductionFactors
         '
-        Me.ReductionFactoresToolStripMenuItem.Name = "ReductionFactoresToolStripMenuItem"
-        Me.ReductionFactoresToolStripMenuItem.Text = "Reduction factors"
+        Me.mnuReductionFactors.Name = "mnuReductionFactors"
+        Me.mnuReductionFactors.Text = "Reduction factors"
         '
         'ToolStripMenuItem7
         '
-        Me.ToolStripMenuItem7.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AboutToolStripMenuItem})
+        Me.ToolStripMenuItem7.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAbout})
         Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
         Me.ToolStripMenuItem7.Text = "Help"
         '
-        'AboutToolStripMenuItem
+        'mnuAbout
         '
-        Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
-        Me.AboutToolStripMenuItem.Text = "About"
+        Me.mnuAbout.Name = "mnuAbout"
+        Me.mnuAbout.Text = "About"
         '
         'mnuSteel
         '
@@ -539,30 +539,30 @@ Partial Class RM_Compression
     End Sub
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MainMenuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBack As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HowToEvaluateTheCriticalTemperatureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SafetyFactorsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ReductionFactoresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHowTo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHowToSeparator As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuSafetyFactors As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuReductionFactors As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSteel As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents mnuCarbonSteel As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSteel As System.Windows.Forms.ContextMenuStrip
+    Public WithEvents mnuCarbonSteel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuSSteel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuCold As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuHot1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuHot2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuBarsRodsSections As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuCold As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHot1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHot2 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBarsRodsSections As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents Combo1 As System.Windows.Forms.ComboBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Combo2 As System.Windows.Forms.ComboBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents Combo3 As System.Windows.Forms.ComboBox
+    Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Combo2 As System.Windows.Forms.ComboBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Combo3 As System.Windows.Forms.ComboBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
@@ -587,6 +587,6 @@ Partial Class RM_Compression
     Friend WithEvents CcLabel2 As Fidesc4.ccLabelUserControl.ccLabel
     Friend WithEvents Text2 As System.Windows.Forms.TextBox
     Friend WithEvents Label16 As System.Windows.Forms.Label
-    Friend WithEvents Command2 As System.Windows.Forms.Button
+    Public WithEvents Command2 As System.Windows.Forms.Button
     Friend WithEvents Command3 As System.Windows.Forms.Button
 End Class
