@@ -301,6 +301,18 @@ Module _Parametrica
     End Function
 
     ''' <summary>
+    ''' Calculate of pIncêndio and pUtilizador: heats the steel, hides the screen Frm and shows
+    ''' resParametrica.
+    ''' </summary>
+    Public Sub p_Calcular(ByVal Frm As Form)
+        If Not p_Aquecimento() Then Exit Sub
+        Frm.Hide()
+        p_calc = True
+        Curvas.CalcMechanicResponse(clsTeste.enumMechanicResponseType.Parametric)
+        p_calc = False
+    End Sub
+
+    ''' <summary>
     ''' Writes the compartment route. The line order must match pCompartimento.Open. An empty
     ''' Filename writes nothing but still clears the change flag and returns True.
     ''' </summary>

@@ -281,11 +281,7 @@ Public Class pIncêndio
             message = ""
         End If
 
-        If Not p_Aquecimento() Then Exit Sub
-        Me.Hide()
-        p_calc = True
-        Curvas.CalcMechanicResponse(clsTeste.enumMechanicResponseType.Parametric)
-        p_calc = False
+        p_Calcular(Me)
     End Sub
 
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
