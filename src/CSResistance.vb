@@ -19,7 +19,7 @@ Public Class CSResistance
             profile.Class4_Properties(profile.SectionClass)
             NfiRd = profile.A * (kfy(CTemperature, isClass4, False) * profile.fy20 / gamaMfi)
         Else
-            NfiRd = profile.A * (kfy(CTemperature, False, False) * profile.fy20 / gamaMfi)
+            NfiRd = profile.Aorig * (kfy(CTemperature, False, False) * profile.fy20 / gamaMfi)
         End If
 
         Dim shear As New clsShear(profile)

@@ -284,4 +284,32 @@ Public Class CrossSectionTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' Results' Section details, then its Cross-sectional resistance, after the compression of HE 200 B in S275 at
+    ''' 600 ºC: class 1, so the gross area, Nfi,Rd = 7808·0.47·275 = 1009.2 kN, as before the details window opened.
+    ''' </summary>
+    <Fact>
+    Public Sub ResistanceWindowAfterTheSectionDetails()
+        StartAnalysis()
+        opção12 = True
+        Dim f = App.Forms.CS_Compression
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S275"
+        f.Option2.Checked = True
+        f.Text2.Text = "600"
+        f.Command3.PerformClick()
+
+        App.Forms.Results.cmdDetails.PerformClick()
+        System.Windows.Forms.Application.DoEvents()
+        App.Forms.CrossSectionDetails.Close()
+        App.Forms.Results.cmdResistance.PerformClick()
+        System.Windows.Forms.Application.DoEvents()
+        opção12 = False
+
+        Assert.InRange(Val(App.Forms.CSResistance.cclb_kyResistencia2.Text.Replace(",", "")), 1008.5, 1010.0)
+        App.Forms.CSResistance.Close()
+    End Sub
+
 End Class
