@@ -77,8 +77,8 @@ Public Class CSResistance
         ' The 0.001 factor turns N into kN, and 0.000001 turns N·mm into kN·m.
         cclb_kyResistencia1.Text = FormatarNum(NfiRd12 * 0.001, 2) & " kN"
         cclb_kyResistencia2.Text = FormatarNum(NfiRd * 0.001, 2) & " kN (Class " & CInt(profile.ClasseCompr) & ")"
-        cclb_kyResistencia3.Text = FormatarNum(VRdz * 0.001, 2) & " kN"
-        cclb_kyResistencia4.Text = FormatarNum(VRdy * 0.001, 2) & " kN"
+        cclb_kyResistencia3.Text = FormatarNum(VRdy * 0.001, 2) & " kN"
+        cclb_kyResistencia4.Text = FormatarNum(VRdz * 0.001, 2) & " kN"
         cclb_kyResistencia5.Text = FormatarNum(MfiRdy * 0.000001, 2) & " kN.m (Class " & CInt(profile.classeMy) & ")"
         cclb_kyResistencia6.Text = FormatarNum(MfiRdz * 0.000001, 2) & " kN.m (Class " & CInt(profile.classeMz) & ")"
     End Sub
