@@ -410,10 +410,10 @@ Partial Public Class CrossSectionDetails
     ''' </summary>
     Private Sub ShowDetails()
         With profile.Class4Properties
-            ShowPlate(.N_Flange, txtNf_b, txtNf_t, txtNf_phi, txtNf_ksigma, txtNf_lambdap, txtNf_ro, txtNf_beff)
+            ShowPlate(.N_Flange, txtNf_b, txtNf_t, txtNf_phi, txtNf_ksigma, txtNf_lambdap, txtNf_ro, txtNf_beff, Nothing, TextBox10)
             ShowPlate(.N_Flange2, txtNf2_b, txtNf2_t, txtNf2_phi, txtNf2_ksigma, txtNf2_lambdap, txtNf2_ro, txtNf2_beff)
             ShowPlate(.N_Web, txtNw_b, txtNw_t, txtNw_phi, txtNw_ksigma, txtNw_lambdap, txtNw_ro, Nothing, txtNw_be1, txtNw_be2)
-            ShowPlate(.My_Flange, txtMyf_b, txtMyf_t, txtMyf_phi, txtMyf_ksigma, txtMyf_lambdap, txtMyf_ro, txtMyf_beff)
+            ShowPlate(.My_Flange, txtMyf_b, txtMyf_t, txtMyf_phi, txtMyf_ksigma, txtMyf_lambdap, txtMyf_ro, txtMyf_beff, Nothing, TextBox11)
             ShowPlate(.My_Web, txtMyw_b, txtMyw_t, txtMyw_phi, txtMyw_ksigma, txtMyw_lambdap, txtMyw_ro, txtMyw_bc, txtMyw_be1, txtMyw_be2)
             ShowPlate(.Mz_Flange, txtMzf_b, txtMzf_t, txtMzf_phi, txtMzf_ksigma, txtMzf_lambdap, txtMzf_ro, txtMzf_beff, Nothing, TextBox12)
             ShowPlate(.Mz_Web, TextBox4, TextBox5, TextBox6, TextBox8, TextBox7, TextBox9, TextBox1, TextBox3, TextBox2)
@@ -422,7 +422,7 @@ Partial Public Class CrossSectionDetails
     End Sub
 
     ''' <summary>
-    ''' One plate's row of boxes; an outstand shows its effective width ro x b in beff, an internal plate its compressed
+    ''' One plate's row of boxes; an outstand (a row without be1) shows its effective width ro x b in beff, an internal plate its compressed
     ''' width bc and the parts be1 and be2.
     ''' </summary>
     Private Sub ShowPlate(p As clsSection.Class4Plate, b As TextBox, t As TextBox, phi As TextBox, ksigma As TextBox, lambdap As TextBox, ro As TextBox, beff As TextBox, Optional be1 As TextBox = Nothing, Optional be2 As TextBox = Nothing)
@@ -432,7 +432,7 @@ Partial Public Class CrossSectionDetails
         ksigma.Text = Format(p.kSigma, g_Fmt)
         lambdap.Text = Format(p.lambdap, g_Fmt)
         ro.Text = Format(p.ro, g_Fmt)
-        If beff IsNot Nothing Then beff.Text = Format(IIf(be1 Is Nothing And be2 Is Nothing, p.ro * p.b, p.bc), g_Fmt)
+        If beff IsNot Nothing Then beff.Text = Format(IIf(be1 Is Nothing, p.ro * p.b, p.bc), g_Fmt)
         If be1 IsNot Nothing Then be1.Text = Format(p.be1, g_Fmt)
         If be2 IsNot Nothing Then be2.Text = Format(p.be2, g_Fmt)
     End Sub
