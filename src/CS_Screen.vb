@@ -639,7 +639,6 @@ Public Class CS_Screen
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, title)
                 Return False
             End Try
-            If message <> "" Then Return False
 
             classe = CStr(r.ClasseCS)
             isClass4 = (r.ClasseCS = 4)

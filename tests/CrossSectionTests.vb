@@ -160,6 +160,34 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' HE 200 B in S355, tension 300 kN, My,fi,Ed = 60, Mz,fi,Ed = 20 kN.m, Vy,fi,Ed = 200, Vz,fi,Ed = 250 kN at
+    ''' 550 ºC (ky,θ = 0.625): the interaction of EN 1993-1-1, 6.2.9 with the shear-reduced moments is below 1.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndTensionResistanceAt550()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S355"
+        f.RadioButton5.Checked = True
+        f.RadioButton3.Checked = True
+        f.TextBox1.Text = "300"
+        f.TextBox2.Text = "60"
+        f.TextBox3.Text = "20"
+        f.TextBox6.Text = "200"
+        f.TextBox7.Text = "250"
+        f.TextBox4.Text = "550"
+        App.Forms.Results.lb_GeralCriticalTemperature.Text = ""
+
+        f.Calculate()
+
+        Assert.Contains("550.0", App.Forms.Results.lb_GeralCriticalTemperature.Text)
+        Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.1, 0.99)
+    End Sub
+
+    ''' <summary>
     ''' The report of a tension check, built through relatorio1 as the Report button builds it, names the profile and
     ''' the critical temperature found. The report window is closed by a timer, as a user would close it.
     ''' </summary>
