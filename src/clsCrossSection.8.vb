@@ -15,10 +15,11 @@ Partial Public Class clsCrossSection
         results.u0 = 0.0
         results.message = ""
         results.messageInf = ""
-        ' The section counts as class 4 if either axis is class 4 for the given axial force type.
+        ' The section counts as class 4 if the y axis, or the z axis when Mz is not zero, is class 4
+        ' for the given axial force type.
         ' isClass4 is passed to kfy below, and Class4_Properties runs before any later use of
         ' Profile.
-        If (AxialForceType = AxialForceEnum.Compression And Profile.classeNMy(Ned) = 4) Or (AxialForceType = AxialForceEnum.Compression And Profile.classeNMz(Ned) = 4) Or (AxialForceType = AxialForceEnum.Tension And Profile.classeFTy(Ned, Medy) = 4) Or (AxialForceType = AxialForceEnum.Tension And Profile.classeFTz(Ned, Medz) = 4) Then
+        If (AxialForceType = AxialForceEnum.Compression And Profile.classeNMy(Ned) = 4) Or (AxialForceType = AxialForceEnum.Compression And Medz <> 0 And Profile.classeNMz(Ned) = 4) Or (AxialForceType = AxialForceEnum.Tension And Profile.classeFTy(Ned, Medy) = 4) Or (AxialForceType = AxialForceEnum.Tension And Medz <> 0 And Profile.classeFTz(Ned, Medz) = 4) Then
             isClass4 = True
             Profile.Class4_Properties(Profile.SectionClass)
         Else
@@ -170,7 +171,7 @@ Partial Public Class clsCrossSection
 
 
         '****************************** class 4 parte *************************************
-        If (AxialForceType = AxialForceEnum.Compression And Profile.classeNMy(Ned) = 4) Or (AxialForceType = AxialForceEnum.Compression And Profile.classeNMz(Ned) = 4) Or (AxialForceType = AxialForceEnum.Tension And Profile.classeFTy(Ned, Medy) = 4) Or (AxialForceType = AxialForceEnum.Tension And Profile.classeFTz(Ned, Medz) = 4) Then
+        If (AxialForceType = AxialForceEnum.Compression And Profile.classeNMy(Ned) = 4) Or (AxialForceType = AxialForceEnum.Compression And Medz <> 0 And Profile.classeNMz(Ned) = 4) Or (AxialForceType = AxialForceEnum.Tension And Profile.classeFTy(Ned, Medy) = 4) Or (AxialForceType = AxialForceEnum.Tension And Medz <> 0 And Profile.classeFTz(Ned, Medz) = 4) Then
             message = T.T("This is a class 4 profile! The program only verifies the resistance for bending, shear and axial force for class 1, 2 or 3 sections.")
             Err.Raise(1022, , message)
 

@@ -188,6 +188,40 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' Compression 200 kN, My,fi,Ed = 80 kN.m, Mz = 0, Vy,fi,Ed = 150 kN at 550 ºC (ky,θ = 0.625): class 1 about y
+    ''' (the web, class 4 in pure compression, counts only with Mz). ρ = (2·150/254.8 − 1)² = 0.031, My,V,Rd =
+    ''' (628360 − 0.031·137774)·171.9 = 107.3 kN.m; n = 200/924.9 = 0.216, a = 0.403: MN,V,Rd = 107.3·(1 −
+    ''' n)/(1 − 0.5a) = 105.3 kN.m, utilisation 80/105.3 = 0.760. A message box, had one opened, is closed.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndCompressionResistanceAt550()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton6.Checked = True
+        f.RadioButton3.Checked = True
+        f.TextBox1.Text = "200"
+        f.TextBox2.Text = "80"
+        f.TextBox3.Text = "0"
+        f.TextBox6.Text = "150"
+        f.TextBox7.Text = "0"
+        f.TextBox4.Text = "550"
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
+                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        closer.Start()
+
+        f.Calculate()
+        closer.Stop()
+
+        Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.755, 0.765)
+    End Sub
+
+    ''' <summary>
     ''' The report of a tension check, built through relatorio1 as the Report button builds it, names the profile and
     ''' the critical temperature found. The report window is closed by a timer, as a user would close it.
     ''' </summary>
