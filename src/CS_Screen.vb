@@ -629,6 +629,11 @@ Public Class CS_Screen
 
         ResultsReset()
         Dim cs As New clsCrossSection(profile)
+        ' The checks with shear (NMV) leave ClasseCS unset; the class they use is the higher class
+        ' of the axes that carry a moment.
+        Dim ShearClass As Short = 0
+        If Medy <> 0 Then ShearClass = If(Tension, profile.classeFTy(N * 1000, Medy * 1000000), profile.classeNMy(N * 1000))
+        If Medz <> 0 Then ShearClass = Math.Max(ShearClass, If(Tension, profile.classeFTz(N * 1000, Medz * 1000000), profile.classeNMz(N * 1000)))
 
         If ResistanceMode Then
             Dim r As clsGeneric.DevolverResultados
@@ -640,7 +645,7 @@ Public Class CS_Screen
                 Return False
             End Try
 
-            classe = CStr(r.ClasseCS)
+            classe = CStr(If(Vy <> 0 Or Vz <> 0, ShearClass, r.ClasseCS))
             isClass4 = (r.ClasseCS = 4)
             ResultsTemperature(T.T("Temperature: "), CTemperature)
             Results.lb_kyApoioEsqValidateMsg.Text = r.message
@@ -663,7 +668,7 @@ Public Class CS_Screen
             If message <> "" Then Return False
             CTemperature = r.tc
 
-            classe = CStr(r.ClasseCS)
+            classe = CStr(If(Vy <> 0 Or Vz <> 0, ShearClass, r.ClasseCS))
             isClass4 = (r.ClasseCS = 4)
             ResultsTemperature(T.T("Critical temperature: "), CTemperature)
             Results.lb_kyApoioEsqValidateMsg.Visible = False

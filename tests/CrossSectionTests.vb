@@ -222,6 +222,29 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' The same effects, critical temperature: Results names the class the check used, class 1, with θcr = 584.0 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndCompressionCriticalTemperatureShowsTheClass()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton6.Checked = True
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "200"
+        f.TextBox2.Text = "80"
+        f.TextBox3.Text = "0"
+        f.TextBox6.Text = "150"
+        f.TextBox7.Text = "0"
+
+        f.Calculate()
+
+        Assert.Equal("IPE 300 (Class 1)", App.Forms.Results.lblProfileName.Text)
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 583.5, 584.5)
+    End Sub
+
+    ''' <summary>
     ''' The report of a tension check, built through relatorio1 as the Report button builds it, names the profile and
     ''' the critical temperature found. The report window is closed by a timer, as a user would close it.
     ''' </summary>
