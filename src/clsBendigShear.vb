@@ -667,7 +667,7 @@ Public Class clsBendigShear
                         If Sigma1_Ved_fi <= 1 And Sigma2_Ved_20 <= 1 Then
                             'maximum local ratio
                             temp_Ares.u0 = Max(Sigma2_Ved_20, Sigma1_Ved_fi)
-                            temp_Ares.tc = tempcrit(u0, isClass4)
+                            temp_Ares.tc = tempcrit(temp_Ares.u0, isClass4)
                             If temp_Ares.u0 = Sigma2_Ved_20 Then
                                 temp_Ares.TextRes = T.T("bending moment, taking into account the effect of shear.")
                             Else

@@ -137,6 +137,30 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' HE 200 B in S355, minor axis, k1 = k2 = 1.0, Vfi,Ed = 300 kN and Mfi,Ed = 50 kN.m: the shear-reduced
+    ''' moment gives the governing ratio μ0 = 0.462 (class 1, 4.2.3.3 with EN 1993-1-1, 6.2.8), θcr = 603.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndShearMinorAxisCriticalTemperature()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShear
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S355"
+        f.RadioButton9.Checked = True
+        f.Label30.Text = "1.0"
+        f.Label31.Text = "1.0"
+        f.RadioButton7.Checked = True
+        f.TextBox2.Text = "300"
+        f.TextBox3.Text = "50"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 602.5, 604.0)
+    End Sub
+
+    ''' <summary>
     ''' Tension 50 kN, My,fi,Ed = 86.4 kN.m and Vz,fi,Ed = 20 kN: the shear is below half the
     ''' shear resistance, so neither it nor the axial force reduces My, and θcr = 590.3 ºC.
     ''' </summary>
