@@ -498,7 +498,7 @@ Public Class clsBendigShear
                         Else
                             'bending resistance of the cross-section reduced due to the shear 
                             'value lower than the value obtained in referred clause 6.2.8 but in the safe side
-                            MplRd_fi = (MplRd(k1, k2, temp_Ares.tc) - ro * W * Profile.fy20 * kfy(temp_Ares.tc, isClass4)) / (k1 * k2 * gamaMfi)
+                            MplRd_fi = MplRd(k1, k2, temp_Ares.tc) - ro * W * Profile.fy20 * kfy(temp_Ares.tc, isClass4) / (k1 * k2 * gamaMfi)
                             MfRd_fi = MfRd(k1, k2, temp_Ares.tc)
 
                             ' The flange-only moment floors the reduced moment, and the class
@@ -1062,9 +1062,9 @@ Public Class clsBendigShear
                     Else
                         'plastic beam verification
                         ro = (2 * Ved / VplfiRd - 1) ^ 2
-                        ' The reduced moment subtracts ro*W*fy*kfy from MplRd. The difference is
-                        ' then divided by k1*k2*gamaMfi.
-                        MplRdV_fi = (MplRd(k1, k2, temperature) - ro * W * Profile.fy20 * kfy(temperature, isClass4)) / (k1 * k2 * gamaMfi)
+                        ' The reduced moment subtracts ro*W*fy*kfy/(k1*k2*gamaMfi) from MplRd,
+                        ' which is already divided by k1*k2*gamaMfi.
+                        MplRdV_fi = MplRd(k1, k2, temperature) - ro * W * Profile.fy20 * kfy(temperature, isClass4) / (k1 * k2 * gamaMfi)
                         MfRdV_fi = MfRd(k1, k2, temperature)
                         Mrd1h = Max(MplRdV_fi, MfRdV_fi)
                         If MajorAxis And Profile.classeVMy >= 3 Then

@@ -161,6 +161,30 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' Major axis, k1 = 0.7, k2 = 1.0, Vfi,Ed = 100 kN at 650 ºC (ky,θ = 0.35): Vpl,fi = 0.35·2568·275/√3 = 142.7 kN,
+    ''' ρ = (2·100/142.7 − 1)² = 0.161, Mfi,Rd = (Wpl,y − ρ·Aw²/4tw)·ky,θ·fy/(k1·k2) =
+    ''' (628360 − 0.161·137774)·0.35·275/0.7 = 83.35 kN.m, divided once by k1·k2.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndShearResistanceWithAdaptationFactor()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShear
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton8.Checked = True
+        f.Label30.Text = "0.7"
+        f.Label31.Text = "1.0"
+        f.RadioButton6.Checked = True
+        f.TextBox2.Text = "100"
+        f.TextBox3.Text = "80"
+        f.Text2.Text = "650"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_kyApoioEsqValidateMsg.Text), 83.2, 83.5)
+    End Sub
+
+    ''' <summary>
     ''' Tension 50 kN, My,fi,Ed = 86.4 kN.m and Vz,fi,Ed = 20 kN: the shear is below half the
     ''' shear resistance, so neither it nor the axial force reduces My, and θcr = 590.3 ºC.
     ''' </summary>
