@@ -90,11 +90,11 @@ Partial Public Class clsSection
                     ' A user-defined section with no radius deducts two wall thicknesses from the
                     ' width; every other case deducts three.
                     If r = 0 And UserDefined Then
-                        cWeb = h - tWall * 2
-                        cFlange = b - tWall * 2
+                        cWeb = b - tWall * 2
+                        cFlange = h - tWall * 2
                     Else
-                        cWeb = h - tWall * 3
-                        cFlange = b - tWall * 3
+                        cWeb = b - tWall * 3
+                        cFlange = h - tWall * 3
                     End If
                     ' A class needs both web and flange within its limits, so the returned class
                     ' equals the larger of the two part classes stored below.

@@ -402,6 +402,32 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' RHS 200x100x6.3 in S355 H bent about z: the compressed wall is the 200 mm side, c/t = (200 − 3·6.3)/6.3 =
+    ''' 28.7 above 38ε = 26.3 (ε = 0.85·√(235/355)), so class 3; My,fi,Ed = 30, Mz,fi,Ed = 10 kN.m on the elastic
+    ''' moduli (Wel,y = 182.89, Wel,z = 122.51 cm³) give 245.7 N/mm², μ0 = 245.7/355 = 0.692 and θcr = 528.4 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BiAxialBendingOfAHollowSectionCriticalTemperature()
+        StartAnalysis()
+        opção10 = True
+        opção10b = True
+        Dim f = App.Forms.CS_BiAxialBending
+        f.LoadForm()
+        f.Combo1.SelectedItem = "RHS"
+        f.Combo2.SelectedItem = "RHS 200x100x6.3"
+        f.Combo3.SelectedItem = "S355 H (EN 10210-1)"
+        f.RadioButton1.Checked = True
+        f.txtMyFiEd.Text = "30"
+        f.txtMzFiEd.Text = "10"
+
+        f.Command3.PerformClick()
+        opção10 = False
+        opção10b = False
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 527.5, 529.5)
+    End Sub
+
+    ''' <summary>
     ''' The resistance window after the compression check of HE 200 B in S275 at its θcr = 590.3 ºC (ky,θ = 0.5):
     ''' Nfi,Rd = 0.5·7808·275 = 1073.6 kN and Mfi,y,Rd = 0.5·642550·275 = 88.35 kN.m.
     ''' </summary>
