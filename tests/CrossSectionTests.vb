@@ -137,6 +137,54 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' HE 200 B in S355, minor axis, k1 = k2 = 1.0, Vfi,Ed = 300 kN and Mfi,Ed = 50 kN.m: the shear-reduced
+    ''' moment gives the governing ratio μ0 = 0.462 (class 1, 4.2.3.3 with EN 1993-1-1, 6.2.8), θcr = 603.3 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndShearMinorAxisCriticalTemperature()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShear
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S355"
+        f.RadioButton9.Checked = True
+        f.Label30.Text = "1.0"
+        f.Label31.Text = "1.0"
+        f.RadioButton7.Checked = True
+        f.TextBox2.Text = "300"
+        f.TextBox3.Text = "50"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 602.5, 604.0)
+    End Sub
+
+    ''' <summary>
+    ''' Major axis, k1 = 0.7, k2 = 1.0, Vfi,Ed = 100 kN at 650 ºC (ky,θ = 0.35): Vpl,fi = 0.35·2568·275/√3 = 142.7 kN,
+    ''' ρ = (2·100/142.7 − 1)² = 0.161, Mfi,Rd = (Wpl,y − ρ·Aw²/4tw)·ky,θ·fy/(k1·k2) =
+    ''' (628360 − 0.161·137774)·0.35·275/0.7 = 83.35 kN.m, divided once by k1·k2.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndShearResistanceWithAdaptationFactor()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShear
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton8.Checked = True
+        f.Label30.Text = "0.7"
+        f.Label31.Text = "1.0"
+        f.RadioButton6.Checked = True
+        f.TextBox2.Text = "100"
+        f.TextBox3.Text = "80"
+        f.Text2.Text = "650"
+
+        f.Calculate()
+
+        Assert.InRange(Number(App.Forms.Results.lb_kyApoioEsqValidateMsg.Text), 83.2, 83.5)
+    End Sub
+
+    ''' <summary>
     ''' Tension 50 kN, My,fi,Ed = 86.4 kN.m and Vz,fi,Ed = 20 kN: the shear is below half the
     ''' shear resistance, so neither it nor the axial force reduces My, and θcr = 590.3 ºC.
     ''' </summary>
@@ -157,6 +205,91 @@ Public Class CrossSectionTests
         f.Calculate()
 
         Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 588.5, 591.5)
+    End Sub
+
+    ''' <summary>
+    ''' HE 200 B in S355, tension 300 kN, My,fi,Ed = 60, Mz,fi,Ed = 20 kN.m, Vy,fi,Ed = 200, Vz,fi,Ed = 250 kN at
+    ''' 550 ºC (ky,θ = 0.625): the interaction of EN 1993-1-1, 6.2.9 with the shear-reduced moments is below 1.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndTensionResistanceAt550()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S355"
+        f.RadioButton5.Checked = True
+        f.RadioButton3.Checked = True
+        f.TextBox1.Text = "300"
+        f.TextBox2.Text = "60"
+        f.TextBox3.Text = "20"
+        f.TextBox6.Text = "200"
+        f.TextBox7.Text = "250"
+        f.TextBox4.Text = "550"
+        App.Forms.Results.lb_GeralCriticalTemperature.Text = ""
+
+        f.Calculate()
+
+        Assert.Contains("550.0", App.Forms.Results.lb_GeralCriticalTemperature.Text)
+        Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.1, 0.99)
+    End Sub
+
+    ''' <summary>
+    ''' Compression 200 kN, My,fi,Ed = 80 kN.m, Mz = 0, Vy,fi,Ed = 150 kN at 550 ºC (ky,θ = 0.625): class 1 about y
+    ''' (the web, class 4 in pure compression, counts only with Mz). ρ = (2·150/254.8 − 1)² = 0.031, My,V,Rd =
+    ''' (628360 − 0.031·137774)·171.9 = 107.3 kN.m; n = 200/924.9 = 0.216, a = 0.403: MN,V,Rd = 107.3·(1 −
+    ''' n)/(1 − 0.5a) = 105.3 kN.m, utilisation 80/105.3 = 0.760. A message box, had one opened, is closed.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndCompressionResistanceAt550()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton6.Checked = True
+        f.RadioButton3.Checked = True
+        f.TextBox1.Text = "200"
+        f.TextBox2.Text = "80"
+        f.TextBox3.Text = "0"
+        f.TextBox6.Text = "150"
+        f.TextBox7.Text = "0"
+        f.TextBox4.Text = "550"
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
+                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        closer.Start()
+
+        f.Calculate()
+        closer.Stop()
+
+        Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.755, 0.765)
+    End Sub
+
+    ''' <summary>
+    ''' The same effects, critical temperature: Results names the class the check used, class 1, with θcr = 584.0 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndCompressionCriticalTemperatureShowsTheClass()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        f.RadioButton6.Checked = True
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "200"
+        f.TextBox2.Text = "80"
+        f.TextBox3.Text = "0"
+        f.TextBox6.Text = "150"
+        f.TextBox7.Text = "0"
+
+        f.Calculate()
+
+        Assert.Equal("IPE 300 (Class 1)", App.Forms.Results.lblProfileName.Text)
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 583.5, 584.5)
     End Sub
 
     ''' <summary>
@@ -266,6 +399,32 @@ Public Class CrossSectionTests
         opção10b = False
 
         Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.5, 591.0)
+    End Sub
+
+    ''' <summary>
+    ''' RHS 200x100x6.3 in S355 H bent about z: the compressed wall is the 200 mm side, c/t = (200 − 3·6.3)/6.3 =
+    ''' 28.7 above 38ε = 26.3 (ε = 0.85·√(235/355)), so class 3; My,fi,Ed = 30, Mz,fi,Ed = 10 kN.m on the elastic
+    ''' moduli (Wel,y = 182.89, Wel,z = 122.51 cm³) give 245.7 N/mm², μ0 = 245.7/355 = 0.692 and θcr = 528.4 ºC.
+    ''' </summary>
+    <Fact>
+    Public Sub BiAxialBendingOfAHollowSectionCriticalTemperature()
+        StartAnalysis()
+        opção10 = True
+        opção10b = True
+        Dim f = App.Forms.CS_BiAxialBending
+        f.LoadForm()
+        f.Combo1.SelectedItem = "RHS"
+        f.Combo2.SelectedItem = "RHS 200x100x6.3"
+        f.Combo3.SelectedItem = "S355 H (EN 10210-1)"
+        f.RadioButton1.Checked = True
+        f.txtMyFiEd.Text = "30"
+        f.txtMzFiEd.Text = "10"
+
+        f.Command3.PerformClick()
+        opção10 = False
+        opção10b = False
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 527.5, 529.5)
     End Sub
 
     ''' <summary>
