@@ -245,6 +245,32 @@ Public Class FireTests
     End Sub
 
     <Fact>
+    Public Sub ProteccaoVariavel_ValoresEscritosComoDizemOsCabecalhos()
+        Preparar()
+        protecção = True
+        ' Each value typed in the column whose header names it: density 500, conductivity 0.1, specific heat 1000.
+        Dim rv As revTemperatura = F.revTemperatura
+        rv.TextBox1.Text = "Board"
+        rv.TextBox2.Text = "0"
+        Dim grelha As System.Windows.Forms.DataGridView = rv.DataGridView1
+        Dim coluna = Function(nome As String) grelha.Columns.Cast(Of System.Windows.Forms.DataGridViewColumn)().First(Function(c) c.HeaderText.StartsWith(nome)).Index
+        grelha.Rows.Clear()
+        For Each temperatura As String In {"20", "1200"}
+            Dim linha(3) As Object
+            linha(coluna("Temperature")) = temperatura
+            linha(coluna("Density")) = "500"
+            linha(coluna("Thermal conductivity")) = "0.1"
+            linha(coluna("Specific heat")) = "1000"
+            grelha.Rows.Add(linha)
+        Next
+        Invocar(rv, "Command3_Click")
+        F.dlgEspessura.Hide()
+        Assert.Equal(500.0, revTemp(1, 0), 9)
+        Assert.Equal(0.1, revTemp(2, 0), 9)
+        Assert.Equal(1000.0, revTemp(3, 0), 9)
+    End Sub
+
+    <Fact>
     Public Sub AtrasoPorHumidade_AdiaOTempoCritico()
         Preparar()
         protecção = True
