@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The outcome of a cross-section or member calculation. The analysis screens fill its labels and show it; the
-''' report (relatorio1) reads them back.
+''' report (relatorio4) reads them back.
 ''' </summary>
 Public Class Results
 
@@ -41,7 +41,7 @@ Public Class Results
 
     Private Sub cmdReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReport.Click
         Call HideWindow(Me)
-        Call relatorio1()
+        Call relatorio4()
         Me.Show()
         Me.BringToFront()
     End Sub

@@ -160,8 +160,8 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
-    ''' The report of a tension check, built through relatorio1 as the Report button builds it, names the profile and
-    ''' the critical temperature found. The report window is closed by a timer, as a user would close it.
+    ''' The report of a tension check, built by the Report button of Results, names the profile and the critical
+    ''' temperature found, and no heating. The report window is closed by a timer, as a user would close it.
     ''' </summary>
     <Fact>
     Public Sub ReportOfATensionCheckNamesTheProfileAndTheResult()
@@ -183,11 +183,12 @@ Public Class CrossSectionTests
                                     End If
                                 End Sub
         closer.Start()
-        relatorio1()
+        App.Forms.Results.cmdReport.PerformClick()
         opção1 = False
 
         Assert.Contains("IPE 300", value)
         Assert.Contains("590.3", value)
+        Assert.DoesNotContain("EXPOSURE", value)
     End Sub
 
     ''' <summary>
