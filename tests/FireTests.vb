@@ -304,4 +304,15 @@ Public Class FireTests
         res.Hide()
     End Sub
 
+    <Fact>
+    Public Sub RelatorioResNormal_FactorComSombraComASuaLegenda()
+        Preparar()
+        CTemperature = 550
+        Invocar(F.Curvas, "Calcular", True)
+        value = ""
+        r_resNormal(False)
+        F.resNormal.Hide()
+        Assert.Contains("\par Shadow effect k\dn3", value)
+    End Sub
+
 End Class
