@@ -35,7 +35,8 @@ Public Class dlgUpdate
 
     End Sub
 
-    Private Sub dlgUpdate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub dlgUpdate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
+        ' Mono without a window manager raises no Activated when the window is shown.
         If isDownloading Then Return
         isDownloading = True
         Me.Show()

@@ -17,6 +17,7 @@ Public Class ShellTests
         IO.Directory.CreateDirectory(folder)
         IO.File.WriteAllText(IO.Path.Combine(folder, "fidesc4_updateversion.txt"),
                              "ver=" & version & vbCrLf & "url=http://updates.example/fidesc4/fidesc4_setup.exe" & vbCrLf & "filename=fidesc4_setup.exe" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "fidesc4_setup.exe"), "setup")
         Dim psi As New ProcessStartInfo("python3", """" & IO.Path.Combine(dir.FullName, "stubs", "update_server.py") & """ """ & folder & """ --port 0")
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
@@ -28,12 +29,13 @@ Public Class ShellTests
     End Function
 
     ''' <summary>
-    ''' Answers every message box that this thread opens (No, which also closes an OK box) and
+    ''' Answers every message box that this thread opens (No, which also closes an OK box, or Yes to the text YesTo) and
     ''' keeps its text. Mono's message box is a form whose text is in its msgbox_text field.
     ''' </summary>
     Private Class MessageWatcher
         Implements IDisposable
         Public ReadOnly Seen As New List(Of String)
+        Public YesTo As String
         Private WithEvents tmr As New Timer With {.Interval = 200}
 
         Public Sub New()
@@ -45,7 +47,7 @@ Public Class ShellTests
                 If f.Modal AndAlso Not f.InvokeRequired Then
                     Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     Seen.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
-                    f.DialogResult = DialogResult.No
+                    f.DialogResult = If(Seen.Last() = YesTo, DialogResult.Yes, DialogResult.No)
                 End If
             Next
         End Sub
@@ -77,7 +79,7 @@ Public Class ShellTests
     End Function
 
     ''' <summary>Runs File > Check for updates on the main menu and returns the messages it showed.</summary>
-    Private Shared Function CheckForUpdates(ByVal serverVersion As String) As List(Of String)
+    Private Shared Function CheckForUpdates(ByVal serverVersion As String, Optional ByVal yesTo As String = Nothing) As List(Of String)
         Dim folder As String = Nothing
         Dim server As Process = StartUpdateServer(serverVersion, folder)
         Try
@@ -85,7 +87,7 @@ Public Class ShellTests
             menu.Show()
             Application.DoEvents()
             Dim strip = CType(menu.Controls.Find("MenuStrip1", True)(0), MenuStrip)
-            Using watcher As New MessageWatcher()
+            Using watcher As New MessageWatcher() With {.YesTo = yesTo}
                 FindMenuItem(strip.Items, "VerificarActualizaçõesToolStripMenuItem").PerformClick()
                 Return watcher.Seen
             End Using
@@ -135,5 +137,19 @@ Public Class ShellTests
     Public Sub UpdateCheckFindsUpToDate()
         Dim seen = CheckForUpdates(Application.ProductVersion)
         Assert.Contains("Your version of FIDESC4 is up to date", seen)
+    End Sub
+
+    ''' <summary>
+    ''' Yes to the newer version: dlgUpdate downloads the setup into the data folder's setup\ (which Splash makes at
+    ''' start) and asks whether to install it; No keeps the file.
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateDownloadsTheSetupAndAsksToInstall()
+        Dim setup As String = dir_Renamed & "\setup\fidesc4_setup.exe"
+        IO.Directory.CreateDirectory(dir_Renamed & "\setup")
+        IO.File.Delete(setup)
+        Dim seen = CheckForUpdates("99.0.0.0", "There is a new version of FIDESC4 available. Do you wish to update?")
+        Assert.Contains("Do you wish to install the application now? (Program will close)", seen)
+        Assert.True(IO.File.Exists(setup))
     End Sub
 End Class
