@@ -160,6 +160,8 @@ Partial Public Class RM_BendingCompression
             Results.cclb_CTApoioEsqValor.Text = DesignValues
             Results.cclb_CTApoioDirValor.Text = ""
             Results.lb_CTValor.Text = tc.message
+            Results.lb_CTApoioEsqTitulo.Visible = True
+            Results.cclb_CTApoioEsqValor.Visible = True
 
         Else
 
@@ -187,8 +189,10 @@ Partial Public Class RM_BendingCompression
             Results.lb_kyApoioEsqValidateMsg.Text = "Nfi,Ed = " & FormatarNum(NfiEd, 3) & " kN;  My,fi,Ed = " &
                 FormatarNum(Math.Abs(Medy) * 0.000001, 3) & " kNm;  Mz,fi,Ed = " & FormatarNum(Math.Abs(Medz) * 0.000001, 3) & " kNm"
             Results.lb_kyApoioDirValor.Text = ""
+            Results.lb_kyElementoTitulo.Visible = True
             Results.lb_kyElementoValidateMsg.Visible = True
             Results.lb_kyElementoValor.Visible = True
+            Results.lb_kyApoioEsqTitulo.Visible = True
             Results.lb_kyApoioEsqValidateMsg.Visible = True
 
         End If

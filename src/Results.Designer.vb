@@ -134,6 +134,7 @@ Partial Class Results
         Me.lb_GeralCriticalTemperature.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_GeralCriticalTemperature.Name = "lb_GeralCriticalTemperature"
         Me.lb_GeralCriticalTemperature.TabIndex = 1
+        Me.lb_GeralCriticalTemperature.Visible = False
         '
         'txtkfy
         '
@@ -141,6 +142,7 @@ Partial Class Results
         Me.txtkfy.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.txtkfy.Name = "txtkfy"
         Me.txtkfy.TabIndex = 2
+        Me.txtkfy.Visible = False
         '
         'lblCriticalTemperatureResult2
         '
@@ -148,6 +150,7 @@ Partial Class Results
         Me.lblCriticalTemperatureResult2.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblCriticalTemperatureResult2.Name = "lblCriticalTemperatureResult2"
         Me.lblCriticalTemperatureResult2.TabIndex = 3
+        Me.lblCriticalTemperatureResult2.Visible = False
         '
         'Label1
         '
@@ -155,6 +158,7 @@ Partial Class Results
         Me.Label1.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 4
+        Me.Label1.Visible = False
         '
         'Label5
         '
@@ -162,6 +166,7 @@ Partial Class Results
         Me.Label5.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 5
+        Me.Label5.Visible = False
         '
         'Label10
         '
@@ -169,6 +174,7 @@ Partial Class Results
         Me.Label10.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label10.Name = "Label10"
         Me.Label10.TabIndex = 6
+        Me.Label10.Visible = False
         '
         'Label11
         '
@@ -176,6 +182,7 @@ Partial Class Results
         Me.Label11.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label11.Name = "Label11"
         Me.Label11.TabIndex = 7
+        Me.Label11.Visible = False
         '
         'Label13
         '
@@ -183,6 +190,7 @@ Partial Class Results
         Me.Label13.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label13.Name = "Label13"
         Me.Label13.TabIndex = 8
+        Me.Label13.Visible = False
         '
         'Label14
         '
@@ -190,6 +198,7 @@ Partial Class Results
         Me.Label14.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label14.Name = "Label14"
         Me.Label14.TabIndex = 9
+        Me.Label14.Visible = False
         '
         'Label16
         '
@@ -197,6 +206,7 @@ Partial Class Results
         Me.Label16.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label16.Name = "Label16"
         Me.Label16.TabIndex = 10
+        Me.Label16.Visible = False
         '
         'Label18
         '
@@ -204,6 +214,7 @@ Partial Class Results
         Me.Label18.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.Label18.Name = "Label18"
         Me.Label18.TabIndex = 11
+        Me.Label18.Visible = False
         '
         'lblEncLat
         '
@@ -211,6 +222,7 @@ Partial Class Results
         Me.lblEncLat.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblEncLat.Name = "lblEncLat"
         Me.lblEncLat.TabIndex = 12
+        Me.lblEncLat.Visible = False
         '
         'lblMom1
         '
@@ -218,6 +230,7 @@ Partial Class Results
         Me.lblMom1.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMom1.Name = "lblMom1"
         Me.lblMom1.TabIndex = 13
+        Me.lblMom1.Visible = False
         '
         'lblMomSignal
         '
@@ -225,6 +238,7 @@ Partial Class Results
         Me.lblMomSignal.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMomSignal.Name = "lblMomSignal"
         Me.lblMomSignal.TabIndex = 14
+        Me.lblMomSignal.Visible = False
         '
         'lblMomfiEd
         '
@@ -232,6 +246,7 @@ Partial Class Results
         Me.lblMomfiEd.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMomfiEd.Name = "lblMomfiEd"
         Me.lblMomfiEd.TabIndex = 15
+        Me.lblMomfiEd.Visible = False
         '
         'lblMomfiRd
         '
@@ -239,6 +254,7 @@ Partial Class Results
         Me.lblMomfiRd.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lblMomfiRd.Name = "lblMomfiRd"
         Me.lblMomfiRd.TabIndex = 16
+        Me.lblMomfiRd.Visible = False
         '
         'lb_kyElementoTitulo
         '
@@ -247,6 +263,7 @@ Partial Class Results
         Me.lb_kyElementoTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyElementoTitulo.Name = "lb_kyElementoTitulo"
         Me.lb_kyElementoTitulo.TabIndex = 17
+        Me.lb_kyElementoTitulo.Visible = False
         '
         'lb_kyElementoValidateMsg
         '
@@ -254,6 +271,7 @@ Partial Class Results
         Me.lb_kyElementoValidateMsg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyElementoValidateMsg.Name = "lb_kyElementoValidateMsg"
         Me.lb_kyElementoValidateMsg.TabIndex = 18
+        Me.lb_kyElementoValidateMsg.Visible = False
         '
         'lb_kyElementoValor
         '
@@ -261,6 +279,7 @@ Partial Class Results
         Me.lb_kyElementoValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyElementoValor.Name = "lb_kyElementoValor"
         Me.lb_kyElementoValor.TabIndex = 19
+        Me.lb_kyElementoValor.Visible = False
         '
         'lb_kyApoioEsqTitulo
         '
@@ -269,6 +288,7 @@ Partial Class Results
         Me.lb_kyApoioEsqTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioEsqTitulo.Name = "lb_kyApoioEsqTitulo"
         Me.lb_kyApoioEsqTitulo.TabIndex = 20
+        Me.lb_kyApoioEsqTitulo.Visible = False
         '
         'lb_kyApoioEsqValidateMsg
         '
@@ -276,6 +296,7 @@ Partial Class Results
         Me.lb_kyApoioEsqValidateMsg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioEsqValidateMsg.Name = "lb_kyApoioEsqValidateMsg"
         Me.lb_kyApoioEsqValidateMsg.TabIndex = 21
+        Me.lb_kyApoioEsqValidateMsg.Visible = False
         '
         'lb_kyApoioEsqValor
         '
@@ -283,6 +304,7 @@ Partial Class Results
         Me.lb_kyApoioEsqValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioEsqValor.Name = "lb_kyApoioEsqValor"
         Me.lb_kyApoioEsqValor.TabIndex = 22
+        Me.lb_kyApoioEsqValor.Visible = False
         '
         'lb_kyApoioDirTitulo
         '
@@ -291,6 +313,7 @@ Partial Class Results
         Me.lb_kyApoioDirTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioDirTitulo.Name = "lb_kyApoioDirTitulo"
         Me.lb_kyApoioDirTitulo.TabIndex = 23
+        Me.lb_kyApoioDirTitulo.Visible = False
         '
         'lb_kyApoioDirValidateMsg
         '
@@ -298,6 +321,7 @@ Partial Class Results
         Me.lb_kyApoioDirValidateMsg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioDirValidateMsg.Name = "lb_kyApoioDirValidateMsg"
         Me.lb_kyApoioDirValidateMsg.TabIndex = 24
+        Me.lb_kyApoioDirValidateMsg.Visible = False
         '
         'lb_kyApoioDirValor
         '
@@ -305,6 +329,7 @@ Partial Class Results
         Me.lb_kyApoioDirValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_kyApoioDirValor.Name = "lb_kyApoioDirValor"
         Me.lb_kyApoioDirValor.TabIndex = 25
+        Me.lb_kyApoioDirValor.Visible = False
         '
         'lb_CTElementoTitulo
         '
@@ -313,6 +338,7 @@ Partial Class Results
         Me.lb_CTElementoTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTElementoTitulo.Name = "lb_CTElementoTitulo"
         Me.lb_CTElementoTitulo.TabIndex = 26
+        Me.lb_CTElementoTitulo.Visible = False
         '
         'cclb_CTElementoValor
         '
@@ -320,6 +346,7 @@ Partial Class Results
         Me.cclb_CTElementoValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.cclb_CTElementoValor.Name = "cclb_CTElementoValor"
         Me.cclb_CTElementoValor.TabIndex = 27
+        Me.cclb_CTElementoValor.Visible = False
         '
         'lb_CTApoioEsqTitulo
         '
@@ -328,6 +355,7 @@ Partial Class Results
         Me.lb_CTApoioEsqTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTApoioEsqTitulo.Name = "lb_CTApoioEsqTitulo"
         Me.lb_CTApoioEsqTitulo.TabIndex = 28
+        Me.lb_CTApoioEsqTitulo.Visible = False
         '
         'cclb_CTApoioEsqValor
         '
@@ -335,6 +363,7 @@ Partial Class Results
         Me.cclb_CTApoioEsqValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.cclb_CTApoioEsqValor.Name = "cclb_CTApoioEsqValor"
         Me.cclb_CTApoioEsqValor.TabIndex = 29
+        Me.cclb_CTApoioEsqValor.Visible = False
         '
         'lb_CTApoioDirTitulo
         '
@@ -343,6 +372,7 @@ Partial Class Results
         Me.lb_CTApoioDirTitulo.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTApoioDirTitulo.Name = "lb_CTApoioDirTitulo"
         Me.lb_CTApoioDirTitulo.TabIndex = 30
+        Me.lb_CTApoioDirTitulo.Visible = False
         '
         'cclb_CTApoioDirValor
         '
@@ -350,6 +380,7 @@ Partial Class Results
         Me.cclb_CTApoioDirValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.cclb_CTApoioDirValor.Name = "cclb_CTApoioDirValor"
         Me.cclb_CTApoioDirValor.TabIndex = 31
+        Me.cclb_CTApoioDirValor.Visible = False
         '
         'lb_CTValor
         '
@@ -357,6 +388,7 @@ Partial Class Results
         Me.lb_CTValor.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.lb_CTValor.Name = "lb_CTValor"
         Me.lb_CTValor.TabIndex = 32
+        Me.lb_CTValor.Visible = False
         '
         'CcLvalid
         '
@@ -364,6 +396,7 @@ Partial Class Results
         Me.CcLvalid.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.CcLvalid.Name = "CcLvalid"
         Me.CcLvalid.TabIndex = 33
+        Me.CcLvalid.Visible = False
         '
         'CcLvalid2
         '
@@ -371,6 +404,7 @@ Partial Class Results
         Me.CcLvalid2.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.CcLvalid2.Name = "CcLvalid2"
         Me.CcLvalid2.TabIndex = 34
+        Me.CcLvalid2.Visible = False
         '
         'aquiiii
         '
@@ -378,6 +412,7 @@ Partial Class Results
         Me.aquiiii.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.aquiiii.Name = "aquiiii"
         Me.aquiiii.TabIndex = 35
+        Me.aquiiii.Visible = False
         '
         'gggg
         '
@@ -385,6 +420,7 @@ Partial Class Results
         Me.gggg.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.gggg.Name = "gggg"
         Me.gggg.TabIndex = 36
+        Me.gggg.Visible = False
         '
         'hahaha
         '
@@ -392,6 +428,7 @@ Partial Class Results
         Me.hahaha.Margin = New System.Windows.Forms.Padding(3, 3, 3, 3)
         Me.hahaha.Name = "hahaha"
         Me.hahaha.TabIndex = 37
+        Me.hahaha.Visible = False
         '
         'cmdBack
         '

@@ -1685,6 +1685,8 @@ Module mdlGlobal
         Results.Label10.Visible = True
         Results.lb_CTElementoTitulo.Visible = False
         Results.lb_CTApoioEsqTitulo.Visible = False
+        Results.lb_kyElementoTitulo.Visible = False
+        Results.lb_kyApoioEsqTitulo.Visible = False
         Results.lblCriticalTemperatureResult2.Visible = False
         Results.lb_CTValor.Visible = False
         Results.Label13.Visible = False

@@ -50,6 +50,34 @@ Public Class MemberTests
     End Sub
 
     ''' <summary>
+    ''' Results opens with the member's result in view: HE 200 B in S355, Ly = Lz = 3000 mm, both ratios 1, 500 ºC:
+    ''' λz,θ = 0.883, φ = 1.124, χz,fi = 0.550, Nb,fi,θ,Rd = 0.550 · 7808 · 0.78 · 355 = 1188.5 kN, on a line inside
+    ''' the visible part of the results panel.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressionMemberResultIsInView()
+        StartAnalysis()
+        opção2 = True
+        Dim f = App.Forms.RM_Compression
+        f.LoadForm()
+        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
+        f.Combo3.SelectedItem = "S355"
+        f.TextBox2.Text = "3000"
+        f.TextBox4.Text = "3000"
+        f.Option3.Checked = True
+        f.Text4.Text = "1"
+        f.TextBox1.Text = "1"
+        f.Option2.Checked = True
+        f.Text2.Text = "500"
+
+        f.Calcular()
+
+        Dim line = App.Forms.Results.lb_kyApoioEsqValidateMsg
+        Assert.Contains("1188.5 kN", line.Text)
+        Assert.InRange(line.Bottom, 0, App.Forms.Results.FlowLayoutPanel1.ClientSize.Height)
+    End Sub
+
+    ''' <summary>
     ''' IPE 300, major axis, no lateral-torsional buckling, k1 = 0.7 and k2 = 1.0 set through
     ''' AdaptationFactors, Mfi,Ed = 100 kN.m: Mfi,0,Rd = Wpl,y·fy/(k1·k2) = 628400·275/0.7 =
     ''' 246.9 kN.m, μ0 = 0.4051, and between 600 ºC (ky = 0.47) and 700 ºC (ky = 0.23) of table
