@@ -152,6 +152,10 @@ Partial Public Class RM_BendingCompression
             Results.txtkfy.Visible = True
             Results.lb_kyElementoValor.Text = tc.message
             Results.lb_kyElementoValor.Visible = True
+            Results.lb_kyElementoTitulo.Visible = False
+            Results.lb_kyElementoValidateMsg.Visible = False
+            Results.lb_kyApoioEsqTitulo.Visible = False
+            Results.lb_kyApoioEsqValidateMsg.Visible = False
 
             ' Read back by the report for this analysis.
             Results.lb_CTElementoTitulo.Text = T.T("Member in bending and compression")
@@ -194,6 +198,13 @@ Partial Public Class RM_BendingCompression
             Results.lb_kyElementoValor.Visible = True
             Results.lb_kyApoioEsqTitulo.Visible = True
             Results.lb_kyApoioEsqValidateMsg.Visible = True
+            Results.lb_CTApoioEsqTitulo.Visible = False
+            Results.cclb_CTApoioEsqValor.Visible = False
+            Results.lb_CTElementoTitulo.Text = ""
+            Results.cclb_CTElementoValor.Text = ""
+            Results.lb_CTApoioEsqTitulo.Text = ""
+            Results.cclb_CTApoioEsqValor.Text = ""
+            Results.lb_CTValor.Text = ""
 
         End If
 

@@ -150,4 +150,40 @@ Public Class MemberTests
         Assert.InRange(Val(text.Split(":"c)(1)), 0.811, 0.828)
     End Sub
 
+    ''' <summary>
+    ''' HE 200 B, Ly = Lz = 3000 mm, y only, Nfi,Ed = 300 kN, end moments 50 and 0 kN.m on y: a critical temperature
+    ''' run after a resistance run no longer shows the resistance run's verdict, and a resistance run leaves no
+    ''' critical temperature in the lines its report reads.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndCompressionMemberRunsDropTheOtherRunsLines()
+        StartAnalysis()
+        opção6 = True
+        Dim f = App.Forms.RM_BendingCompression
+        f.LoadForm()
+        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
+        f.TextBox4.Text = "3000"
+        f.TextBox5.Text = "3000"
+        f.Option1.Checked = True
+        f.txtBuckY.Text = "1"
+        f.TextBox3.Text = "300"
+        App.Forms.Loads.Label1.Text = "y,fi,Ed"
+        App.Forms.EndMoments.Show()
+        App.Forms.EndMoments.TextBox1.Text = "50"
+        App.Forms.EndMoments.TextBox2.Text = "0"
+        App.Forms.EndMoments.Button2.PerformClick()
+
+        f.RadioButton7.Checked = True
+        f.Text2.Text = "500"
+        f.Calcular(False)
+        f.RadioButton5.Checked = True
+        f.Calcular(False)
+        Assert.False(App.Forms.Results.lb_kyElementoValidateMsg.Visible)
+
+        f.RadioButton7.Checked = True
+        f.Text2.Text = "500"
+        f.Calcular(False)
+        Assert.Equal("", App.Forms.Results.cclb_CTElementoValor.Text)
+    End Sub
+
 End Class
