@@ -39,6 +39,7 @@ Class Splash
         End If
 
         kfy_calc = My.Settings.HowToEvaluateTemperature
+        HowToEvaluateCriticalTemperature = CType(kfy_calc, HowToEvaluateCriticalTemperatureEnum)
 
         ComboBox3SelectedIndex = 0
         profile.FireCondition = True

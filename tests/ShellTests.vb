@@ -125,6 +125,28 @@ Public Class ShellTests
         CloseAllForms()
     End Sub
 
+    ''' <summary>
+    ''' Start restores the way of evaluating the temperature saved by Tools > Options (here the analytical expression)
+    ''' for the whole program: the calculation, the Options dialog and the ky,θ of Results and Steel properties.
+    ''' </summary>
+    <Fact>
+    Public Sub StartRestoresTheSavedTemperatureMethod()
+        Dim settings = Global.Fidesc4.My.MySettings.Default
+        Dim kept As Byte = settings.HowToEvaluateTemperature
+        Dim s As New Splash()
+        Try
+            settings.HowToEvaluateTemperature = 1
+            s.GetType().GetMethod("Button2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal(HowToEvaluateCriticalTemperatureEnum.Expression, HowToEvaluateCriticalTemperature)
+        Finally
+            settings.HowToEvaluateTemperature = kept
+            kfy_calc = 0
+            HowToEvaluateCriticalTemperature = HowToEvaluateCriticalTemperatureEnum.Interpolation
+            Global.Fidesc4.My.MyProject.Forms.InitialMenu.Hide()
+            s.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UpdateCheckFindsNewerVersion()
         Dim seen = CheckForUpdates("99.0.0.0")
