@@ -152,6 +152,10 @@ Partial Public Class RM_BendingCompression
             Results.txtkfy.Visible = True
             Results.lb_kyElementoValor.Text = tc.message
             Results.lb_kyElementoValor.Visible = True
+            Results.lb_kyElementoTitulo.Visible = False
+            Results.lb_kyElementoValidateMsg.Visible = False
+            Results.lb_kyApoioEsqTitulo.Visible = False
+            Results.lb_kyApoioEsqValidateMsg.Visible = False
 
             ' Read back by the report for this analysis.
             Results.lb_CTElementoTitulo.Text = T.T("Member in bending and compression")
@@ -160,6 +164,8 @@ Partial Public Class RM_BendingCompression
             Results.cclb_CTApoioEsqValor.Text = DesignValues
             Results.cclb_CTApoioDirValor.Text = ""
             Results.lb_CTValor.Text = tc.message
+            Results.lb_CTApoioEsqTitulo.Visible = True
+            Results.cclb_CTApoioEsqValor.Visible = True
 
         Else
 
@@ -187,9 +193,18 @@ Partial Public Class RM_BendingCompression
             Results.lb_kyApoioEsqValidateMsg.Text = "Nfi,Ed = " & FormatarNum(NfiEd, 3) & " kN;  My,fi,Ed = " &
                 FormatarNum(Math.Abs(Medy) * 0.000001, 3) & " kNm;  Mz,fi,Ed = " & FormatarNum(Math.Abs(Medz) * 0.000001, 3) & " kNm"
             Results.lb_kyApoioDirValor.Text = ""
+            Results.lb_kyElementoTitulo.Visible = True
             Results.lb_kyElementoValidateMsg.Visible = True
             Results.lb_kyElementoValor.Visible = True
+            Results.lb_kyApoioEsqTitulo.Visible = True
             Results.lb_kyApoioEsqValidateMsg.Visible = True
+            Results.lb_CTApoioEsqTitulo.Visible = False
+            Results.cclb_CTApoioEsqValor.Visible = False
+            Results.lb_CTElementoTitulo.Text = ""
+            Results.cclb_CTElementoValor.Text = ""
+            Results.lb_CTApoioEsqTitulo.Text = ""
+            Results.cclb_CTApoioEsqValor.Text = ""
+            Results.lb_CTValor.Text = ""
 
         End If
 
