@@ -688,7 +688,7 @@ Partial Class RM_BendingCompression
         'RadioButton7
         '
         Me.RadioButton7.AutoSize = True
-        Me.RadioButton7.Location = New System.Drawing.Point(150, 18)
+        Me.RadioButton7.Location = New System.Drawing.Point(200, 18)
         Me.RadioButton7.Name = "RadioButton7"
         Me.RadioButton7.Size = New System.Drawing.Size(200, 17)
         Me.RadioButton7.TabIndex = 1
@@ -707,7 +707,7 @@ Partial Class RM_BendingCompression
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(370, 20)
+        Me.Label6.Location = New System.Drawing.Point(440, 20)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(70, 13)
         Me.Label6.TabIndex = 3
@@ -717,7 +717,7 @@ Partial Class RM_BendingCompression
         'Label41
         '
         Me.Label41.AutoSize = True
-        Me.Label41.Location = New System.Drawing.Point(445, 20)
+        Me.Label41.Location = New System.Drawing.Point(505, 20)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(22, 13)
         Me.Label41.TabIndex = 4
@@ -726,16 +726,16 @@ Partial Class RM_BendingCompression
         '
         'Text2
         '
-        Me.Text2.Location = New System.Drawing.Point(470, 17)
+        Me.Text2.Location = New System.Drawing.Point(526, 17)
         Me.Text2.Name = "Text2"
-        Me.Text2.Size = New System.Drawing.Size(55, 20)
+        Me.Text2.Size = New System.Drawing.Size(50, 20)
         Me.Text2.TabIndex = 5
         Me.Text2.Visible = False
         '
         'Label43
         '
         Me.Label43.AutoSize = True
-        Me.Label43.Location = New System.Drawing.Point(530, 20)
+        Me.Label43.Location = New System.Drawing.Point(578, 20)
         Me.Label43.Name = "Label43"
         Me.Label43.Size = New System.Drawing.Size(18, 13)
         Me.Label43.TabIndex = 6
@@ -745,7 +745,7 @@ Partial Class RM_BendingCompression
         'Label45
         '
         Me.Label45.AutoSize = True
-        Me.Label45.Location = New System.Drawing.Point(370, 40)
+        Me.Label45.Location = New System.Drawing.Point(440, 40)
         Me.Label45.Name = "Label45"
         Me.Label45.Size = New System.Drawing.Size(160, 13)
         Me.Label45.TabIndex = 7
