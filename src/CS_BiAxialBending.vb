@@ -868,7 +868,7 @@ Public Class CS_BiAxialBending
 
                 Dim rresult = Results
                 Results.lb_GeralCriticalTemperature.Visible = True
-                rresult.lb_GeralCriticalTemperature.Text = "Critical temperature: " & FormatarNum(CTemperature, 1) & " ºC"
+                rresult.lb_GeralCriticalTemperature.Text = "Temperature: " & FormatarNum(CTemperature, 1) & " ºC"
                 Results.lb_kyApoioEsqValidateMsg.Visible = True
                 Results.lb_kyApoioEsqValor.Visible = True
                 Results.txtkfy.Visible = True

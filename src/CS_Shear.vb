@@ -40,7 +40,6 @@ Public Class CS_Shear
     ''' The Calculate button. Forces are typed in kN and passed in N.
     ''' </summary>
     Public Sub Calculate()
-        Dim MajorAxis As Boolean
         Dim resultado As clsGeneric.DevolverResultadosS
 
         If Not Screen.CheckValues() Then Exit Sub

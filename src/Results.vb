@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The outcome of a cross-section or member calculation. The analysis screens fill its labels and show it; the
-''' report (relatorio4) reads them back.
+''' report (relatorio4, or relatorio5 for a bending and compression member's resistance) reads them back.
 ''' </summary>
 Public Class Results
 
@@ -41,7 +41,12 @@ Public Class Results
 
     Private Sub cmdReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReport.Click
         Call HideWindow(Me)
-        Call relatorio4()
+        ' The bending and compression member's resistance lines have their own report (relatorio5).
+        If opção6 And RM_BendingCompression.RadioButton7.Checked Then
+            Call relatorio5()
+        Else
+            Call relatorio4()
+        End If
         Me.Show()
         Me.BringToFront()
     End Sub

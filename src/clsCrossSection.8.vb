@@ -374,7 +374,7 @@ Partial Public Class clsCrossSection
             If (Vedy <= 0.5 * VplymedT) And (Vedz <= 0.5 * VplzmedT) Then
 
                 '***************vou verificar M com V *************************************
-                ReductionFactor_NM(AxialForceType, Ned, Medy, Medz, temperature, True)
+                results = ReductionFactor_NM(AxialForceType, Ned, Medy, Medz, temperature, True)
                 message = T.T("bending moment. It was not necessary to take into account the effect of shear.")
 
 

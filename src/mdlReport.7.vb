@@ -27,7 +27,7 @@ Partial Module mdlReport
         End Select
 
         value &= "\par\par " + a.Label9.Text + " V\dn3\fs15 fi,Ed\up0\fs18  = " & FormatarNum(VfiEd, 3) & " kN"
-        value &= "\par\par " + a.Label25.Text + " M\dn3\fs15 fi,Ed\up0\fs18  = " & FormatarNum(MfiEd, 3) & " kN"
+        value &= "\par\par " + a.Label25.Text + " M\dn3\fs15 fi,Ed\up0\fs18  = " & FormatarNum(MfiEd, 3) & " kNm"
 
         value &= "\par\par{\ul " + a.Frame1.Text + "}"
         value &= "\par " & a.Label4.Text & ": k\dn3\fs15 1\up0\fs18  = " & a.Label30.Text

@@ -236,6 +236,32 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' HE 200 B in S355, compression 500 kN, My,fi,Ed = 50 kN.m and a shear force too small to count (Vz,fi,Ed = 100
+    ''' kN) at 550 ºC: the verdict is that of bending and axial force alone, 50.0 < 114.7 kN.m as option 5 gives.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndCompressionWithoutShearEffectShowsTheVerdict()
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        f.Combo1.SelectedItem = "HE"
+        f.Combo2.SelectedItem = "HE 200 B"
+        f.Combo3.SelectedItem = "S355"
+        f.RadioButton6.Checked = True
+        f.RadioButton3.Checked = True
+        f.TextBox1.Text = "500"
+        f.TextBox2.Text = "50"
+        f.TextBox3.Text = "0"
+        f.TextBox6.Text = "0"
+        f.TextBox7.Text = "100"
+        f.TextBox4.Text = "550"
+
+        f.Calculate()
+
+        Assert.Contains("114.7", App.Forms.Results.lb_kyApoioEsqValor.Text)
+    End Sub
+
+    ''' <summary>
     ''' Compression 200 kN, My,fi,Ed = 80 kN.m, Mz = 0, Vy,fi,Ed = 150 kN at 550 ºC (ky,θ = 0.625): class 1 about y
     ''' (the web, class 4 in pure compression, counts only with Mz). ρ = (2·150/254.8 − 1)² = 0.031, My,V,Rd =
     ''' (628360 − 0.031·137774)·171.9 = 107.3 kN.m; n = 200/924.9 = 0.216, a = 0.403: MN,V,Rd = 107.3·(1 −
