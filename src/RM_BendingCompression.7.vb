@@ -125,6 +125,8 @@ Partial Public Class RM_BendingCompression
         calctemp = False
         res_label9 = True
         res_label5 = False
+        Results.Label5.Visible = False
+        Results.Label10.Visible = False
 
         Dim Medy As Double = BC.MfiEd(Ly, DiagramY, momY_M1 * 1000000, momY_M2 * 1000000, momY_carga)
         Dim Medz As Double = BC.MfiEd(Lz, DiagramZ, momZ_M1 * 1000000, momZ_M2 * 1000000, momZ_carga)

@@ -127,6 +127,8 @@ Public Class RM_Compression
         calctemp = False
         res_label9 = True
         res_label5 = False
+        Results.Label5.Visible = False
+        Results.Label10.Visible = False
         classe = profile.ClasseCompr()
 
         If Option1.Checked Then
@@ -176,7 +178,7 @@ Public Class RM_Compression
 
             ' nb.Nrd is in N and shown in kN.
             Results.lb_GeralCriticalTemperature.Text = T.T("Temperature: ") & FormatarNum(CTemperature, 1) & " ºC"
-            Results.lb_kyApoioEsqValidateMsg.Text = T.T("Design buckling resistance: ") & FormatarNum(nb.Nrd * 0.001, 1) & " kN  (" & nb.message & ")"
+            Results.lb_kyApoioEsqValidateMsg.Text = T.T("Design buckling resistance: ") & FormatarNum(nb.Nrd * 0.001, 1) & " kN" & If(nb.message <> "", "  (" & nb.message & ")", "")
         End If
 
         Results.lb_GeralCriticalTemperature.Visible = True
