@@ -597,11 +597,11 @@ Partial Class RM_Bending
         '
         'optCriticalTemperatureFunctionLoads
         '
-        Me.optCriticalTemperatureFunctionLoads.AutoSize = True
+        Me.optCriticalTemperatureFunctionLoads.AutoSize = False
         Me.optCriticalTemperatureFunctionLoads.Checked = True
         Me.optCriticalTemperatureFunctionLoads.Location = New System.Drawing.Point(12, 308)
         Me.optCriticalTemperatureFunctionLoads.Name = "optCriticalTemperatureFunctionLoads"
-        Me.optCriticalTemperatureFunctionLoads.Size = New System.Drawing.Size(235, 17)
+        Me.optCriticalTemperatureFunctionLoads.Size = New System.Drawing.Size(292, 17)
         Me.optCriticalTemperatureFunctionLoads.TabIndex = 12
         Me.optCriticalTemperatureFunctionLoads.TabStop = True
         Me.optCriticalTemperatureFunctionLoads.Text = "Critical temperature for a given moment"
@@ -609,9 +609,9 @@ Partial Class RM_Bending
         '
         'CcLabel1
         '
-        Me.CcLabel1.Dimensions.Location = New System.Drawing.Point(262, 308)
+        Me.CcLabel1.Dimensions.Location = New System.Drawing.Point(300, 308)
         Me.CcLabel1.Dimensions.MySize = New System.Drawing.Size(50, 18)
-        Me.CcLabel1.Location = New System.Drawing.Point(262, 308)
+        Me.CcLabel1.Location = New System.Drawing.Point(300, 308)
         Me.CcLabel1.Name = "CcLabel1"
         Me.CcLabel1.Size = New System.Drawing.Size(50, 18)
         Me.CcLabel1.TabIndex = 13
@@ -620,7 +620,7 @@ Partial Class RM_Bending
         '
         'Text1
         '
-        Me.Text1.Location = New System.Drawing.Point(320, 306)
+        Me.Text1.Location = New System.Drawing.Point(352, 306)
         Me.Text1.Name = "Text1"
         Me.Text1.Size = New System.Drawing.Size(70, 20)
         Me.Text1.TabIndex = 14
@@ -628,7 +628,7 @@ Partial Class RM_Bending
         'Label38
         '
         Me.Label38.AutoSize = True
-        Me.Label38.Location = New System.Drawing.Point(396, 309)
+        Me.Label38.Location = New System.Drawing.Point(428, 309)
         Me.Label38.Name = "Label38"
         Me.Label38.Size = New System.Drawing.Size(30, 13)
         Me.Label38.TabIndex = 15
@@ -636,19 +636,19 @@ Partial Class RM_Bending
         '
         'optLoadFunctionTemperature
         '
-        Me.optLoadFunctionTemperature.AutoSize = True
+        Me.optLoadFunctionTemperature.AutoSize = False
         Me.optLoadFunctionTemperature.Location = New System.Drawing.Point(12, 336)
         Me.optLoadFunctionTemperature.Name = "optLoadFunctionTemperature"
-        Me.optLoadFunctionTemperature.Size = New System.Drawing.Size(235, 17)
+        Me.optLoadFunctionTemperature.Size = New System.Drawing.Size(292, 17)
         Me.optLoadFunctionTemperature.TabIndex = 16
         Me.optLoadFunctionTemperature.Text = "Moment resistance at a given temperature"
         Me.optLoadFunctionTemperature.UseVisualStyleBackColor = True
         '
         'CcLabel2
         '
-        Me.CcLabel2.Dimensions.Location = New System.Drawing.Point(262, 336)
+        Me.CcLabel2.Dimensions.Location = New System.Drawing.Point(300, 336)
         Me.CcLabel2.Dimensions.MySize = New System.Drawing.Size(50, 18)
-        Me.CcLabel2.Location = New System.Drawing.Point(262, 336)
+        Me.CcLabel2.Location = New System.Drawing.Point(300, 336)
         Me.CcLabel2.Name = "CcLabel2"
         Me.CcLabel2.Size = New System.Drawing.Size(50, 18)
         Me.CcLabel2.TabIndex = 17
@@ -658,7 +658,7 @@ Partial Class RM_Bending
         '
         'Text2
         '
-        Me.Text2.Location = New System.Drawing.Point(320, 334)
+        Me.Text2.Location = New System.Drawing.Point(352, 334)
         Me.Text2.Name = "Text2"
         Me.Text2.Size = New System.Drawing.Size(70, 20)
         Me.Text2.TabIndex = 18
@@ -667,7 +667,7 @@ Partial Class RM_Bending
         'Label26
         '
         Me.Label26.AutoSize = True
-        Me.Label26.Location = New System.Drawing.Point(396, 337)
+        Me.Label26.Location = New System.Drawing.Point(428, 337)
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(18, 13)
         Me.Label26.TabIndex = 19
