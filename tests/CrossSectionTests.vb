@@ -21,11 +21,57 @@ Public Class CrossSectionTests
         profile.FireCondition = True
     End Sub
 
-    Private Shared Sub ChooseIPE300(ByVal series As System.Windows.Forms.ComboBox, ByVal section As System.Windows.Forms.ComboBox, ByVal steel As System.Windows.Forms.ComboBox)
-        series.SelectedItem = "IPE"
-        section.SelectedItem = "IPE 300"
-        steel.SelectedItem = "S275"
+    ''' <summary>
+    ''' Picks the profile series, section and steel grade on a screen's Combo1, Combo2 and Combo3.
+    ''' </summary>
+    Private Shared Sub ChooseSection(ByVal f As Object, ByVal series As String, ByVal section As String, ByVal steel As String)
+        f.Combo1.SelectedItem = series
+        f.Combo2.SelectedItem = section
+        f.Combo3.SelectedItem = steel
     End Sub
+
+    ''' <summary>
+    ''' Fills the bending, shear and axial force screen (option 11), with the forces in kN, the moments in kN.m and the
+    ''' steel temperature ("" for the critical temperature), and presses its Calculate.
+    ''' </summary>
+    Private Shared Sub BendingShearAxial(ByVal series As String, ByVal section As String, ByVal steel As String, ByVal tension As Boolean,
+                                         ByVal N As String, ByVal MyfiEd As String, ByVal MzfiEd As String, ByVal Vy As String, ByVal Vz As String,
+                                         ByVal temperature As String)
+        StartAnalysis()
+        Dim f = App.Forms.CS_BendingShearAxial
+        f.LoadForm()
+        ChooseSection(f, series, section, steel)
+        If tension Then f.RadioButton5.Checked = True Else f.RadioButton6.Checked = True
+        If temperature = "" Then f.RadioButton1.Checked = True Else f.RadioButton3.Checked = True
+        f.TextBox1.Text = N
+        f.TextBox2.Text = MyfiEd
+        f.TextBox3.Text = MzfiEd
+        f.TextBox6.Text = Vy
+        f.TextBox7.Text = Vz
+        f.TextBox4.Text = temperature
+        f.Calculate()
+    End Sub
+
+    ''' <summary>
+    ''' The critical temperature of a bi-axial bending check (option 10) for the moments in kN.m.
+    ''' </summary>
+    Private Shared Function BiAxialCriticalTemperature(ByVal series As String, ByVal section As String, ByVal steel As String,
+                                                       ByVal MyfiEd As String, ByVal MzfiEd As String) As Double
+        StartAnalysis()
+        opção10 = True
+        opção10b = True
+        Dim f = App.Forms.CS_BiAxialBending
+        f.LoadForm()
+        ChooseSection(f, series, section, steel)
+        f.RadioButton1.Checked = True
+        f.txtMyFiEd.Text = MyfiEd
+        f.txtMzFiEd.Text = MzfiEd
+
+        f.Command3.PerformClick()
+        opção10 = False
+        opção10b = False
+        Return Number(App.Forms.Results.lb_GeralCriticalTemperature.Text)
+    End Function
 
     ''' <summary>
     ''' The number after the colon of a Results line such as "Critical temperature: 590.2 ºC".
@@ -42,7 +88,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_Tension
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton1.Checked = True
         f.Text1.Text = "740"
 
@@ -60,7 +106,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_Shear
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton1.Checked = True
         f.Option2.Checked = True
         f.Text2.Text = "600"
@@ -79,7 +125,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_BendingAxial
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton5.Checked = True
         f.RadioButton1.Checked = True
         f.TextBox1.Text = "50"
@@ -101,7 +147,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_BendingAxialTemp
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton5.Checked = True
         f.RadioButton1.Checked = True
         f.TextBox1.Text = "50"
@@ -122,7 +168,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_BendingShear
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton8.Checked = True
         f.Label30.Text = "1.0"
         f.Label31.Text = "1.0"
@@ -145,9 +191,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_BendingShear
         f.LoadForm()
-        f.Combo1.SelectedItem = "HE"
-        f.Combo2.SelectedItem = "HE 200 B"
-        f.Combo3.SelectedItem = "S355"
+        ChooseSection(f, "HE", "HE 200 B", "S355")
         f.RadioButton9.Checked = True
         f.Label30.Text = "1.0"
         f.Label31.Text = "1.0"
@@ -170,7 +214,7 @@ Public Class CrossSectionTests
         StartAnalysis()
         Dim f = App.Forms.CS_BendingShear
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton8.Checked = True
         f.Label30.Text = "0.7"
         f.Label31.Text = "1.0"
@@ -190,19 +234,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BendingShearAndTensionCriticalTemperature()
-        StartAnalysis()
-        Dim f = App.Forms.CS_BendingShearAxial
-        f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
-        f.RadioButton5.Checked = True
-        f.RadioButton1.Checked = True
-        f.TextBox1.Text = "50"
-        f.TextBox2.Text = "86.4"
-        f.TextBox3.Text = "0"
-        f.TextBox6.Text = "0"
-        f.TextBox7.Text = "20"
-
-        f.Calculate()
+        BendingShearAxial("IPE", "IPE 300", "S275", True, "50", "86.4", "0", "0", "20", "")
 
         Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 588.5, 591.5)
     End Sub
@@ -213,23 +245,9 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BendingShearAndTensionResistanceAt550()
-        StartAnalysis()
-        Dim f = App.Forms.CS_BendingShearAxial
-        f.LoadForm()
-        f.Combo1.SelectedItem = "HE"
-        f.Combo2.SelectedItem = "HE 200 B"
-        f.Combo3.SelectedItem = "S355"
-        f.RadioButton5.Checked = True
-        f.RadioButton3.Checked = True
-        f.TextBox1.Text = "300"
-        f.TextBox2.Text = "60"
-        f.TextBox3.Text = "20"
-        f.TextBox6.Text = "200"
-        f.TextBox7.Text = "250"
-        f.TextBox4.Text = "550"
         App.Forms.Results.lb_GeralCriticalTemperature.Text = ""
 
-        f.Calculate()
+        BendingShearAxial("HE", "HE 200 B", "S355", True, "300", "60", "20", "200", "250", "550")
 
         Assert.Contains("550.0", App.Forms.Results.lb_GeralCriticalTemperature.Text)
         Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.1, 0.99)
@@ -241,22 +259,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BendingShearAndCompressionWithoutShearEffectShowsTheVerdict()
-        StartAnalysis()
-        Dim f = App.Forms.CS_BendingShearAxial
-        f.LoadForm()
-        f.Combo1.SelectedItem = "HE"
-        f.Combo2.SelectedItem = "HE 200 B"
-        f.Combo3.SelectedItem = "S355"
-        f.RadioButton6.Checked = True
-        f.RadioButton3.Checked = True
-        f.TextBox1.Text = "500"
-        f.TextBox2.Text = "50"
-        f.TextBox3.Text = "0"
-        f.TextBox6.Text = "0"
-        f.TextBox7.Text = "100"
-        f.TextBox4.Text = "550"
-
-        f.Calculate()
+        BendingShearAxial("HE", "HE 200 B", "S355", False, "500", "50", "0", "0", "100", "550")
 
         Assert.Contains("114.7", App.Forms.Results.lb_kyApoioEsqValor.Text)
     End Sub
@@ -269,18 +272,6 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BendingShearAndCompressionResistanceAt550()
-        StartAnalysis()
-        Dim f = App.Forms.CS_BendingShearAxial
-        f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
-        f.RadioButton6.Checked = True
-        f.RadioButton3.Checked = True
-        f.TextBox1.Text = "200"
-        f.TextBox2.Text = "80"
-        f.TextBox3.Text = "0"
-        f.TextBox6.Text = "150"
-        f.TextBox7.Text = "0"
-        f.TextBox4.Text = "550"
         Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
                                     For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
@@ -289,7 +280,7 @@ Public Class CrossSectionTests
                                 End Sub
         closer.Start()
 
-        f.Calculate()
+        BendingShearAxial("IPE", "IPE 300", "S275", False, "200", "80", "0", "150", "0", "550")
         closer.Stop()
 
         Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.755, 0.765)
@@ -300,19 +291,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BendingShearAndCompressionCriticalTemperatureShowsTheClass()
-        StartAnalysis()
-        Dim f = App.Forms.CS_BendingShearAxial
-        f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
-        f.RadioButton6.Checked = True
-        f.RadioButton1.Checked = True
-        f.TextBox1.Text = "200"
-        f.TextBox2.Text = "80"
-        f.TextBox3.Text = "0"
-        f.TextBox6.Text = "150"
-        f.TextBox7.Text = "0"
-
-        f.Calculate()
+        BendingShearAxial("IPE", "IPE 300", "S275", False, "200", "80", "0", "150", "0", "")
 
         Assert.Equal("IPE 300 (Class 1)", App.Forms.Results.lblProfileName.Text)
         Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 583.5, 584.5)
@@ -329,7 +308,7 @@ Public Class CrossSectionTests
         opção1 = True
         Dim f = App.Forms.CS_Tension
         f.LoadForm()
-        ChooseIPE300(f.Combo1, f.Combo2, f.Combo3)
+        ChooseSection(f, "IPE", "IPE 300", "S275")
         f.RadioButton1.Checked = True
         f.Text1.Text = "740"
         f.Calculate()
@@ -391,9 +370,7 @@ Public Class CrossSectionTests
         opção12 = True
         Dim f = App.Forms.CS_Compression
         f.LoadForm()
-        f.Combo1.SelectedItem = "HE"
-        f.Combo2.SelectedItem = "HE 200 B"
-        f.Combo3.SelectedItem = "S275"
+        ChooseSection(f, "HE", "HE 200 B", "S275")
         f.Option1.Checked = True
         f.Text1.Text = "1073.6"
 
@@ -409,23 +386,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BiAxialBendingCriticalTemperature()
-        StartAnalysis()
-        opção10 = True
-        opção10b = True
-        Dim f = App.Forms.CS_BiAxialBending
-        f.LoadForm()
-        f.Combo1.SelectedItem = "HE"
-        f.Combo2.SelectedItem = "HE 200 B"
-        f.Combo3.SelectedItem = "S275"
-        f.RadioButton1.Checked = True
-        f.txtMyFiEd.Text = "88.35"
-        f.txtMzFiEd.Text = "0"
-
-        f.Command3.PerformClick()
-        opção10 = False
-        opção10b = False
-
-        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 589.5, 591.0)
+        Assert.InRange(BiAxialCriticalTemperature("HE", "HE 200 B", "S275", "88.35", "0"), 589.5, 591.0)
     End Sub
 
     ''' <summary>
@@ -435,23 +396,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BiAxialBendingOfAHollowSectionCriticalTemperature()
-        StartAnalysis()
-        opção10 = True
-        opção10b = True
-        Dim f = App.Forms.CS_BiAxialBending
-        f.LoadForm()
-        f.Combo1.SelectedItem = "RHS"
-        f.Combo2.SelectedItem = "RHS 200x100x6.3"
-        f.Combo3.SelectedItem = "S355 H (EN 10210-1)"
-        f.RadioButton1.Checked = True
-        f.txtMyFiEd.Text = "30"
-        f.txtMzFiEd.Text = "10"
-
-        f.Command3.PerformClick()
-        opção10 = False
-        opção10b = False
-
-        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 527.5, 529.5)
+        Assert.InRange(BiAxialCriticalTemperature("RHS", "RHS 200x100x6.3", "S355 H (EN 10210-1)", "30", "10"), 527.5, 529.5)
     End Sub
 
     ''' <summary>
@@ -480,9 +425,7 @@ Public Class CrossSectionTests
         opção12 = True
         Dim f = App.Forms.CS_Compression
         f.LoadForm()
-        f.Combo1.SelectedItem = "HE"
-        f.Combo2.SelectedItem = "HE 200 B"
-        f.Combo3.SelectedItem = "S275"
+        ChooseSection(f, "HE", "HE 200 B", "S275")
         f.Option2.Checked = True
         f.Text2.Text = "600"
         f.Command3.PerformClick()

@@ -23,20 +23,17 @@ Public Class MemberTests
     End Sub
 
     ''' <summary>
-    ''' HE 200 B, Ly = Lz = 4000 mm, ly,fi/Ly = lz,fi/Lz = 1, θ = 500 ºC (ky,θ = 0.78, kE,θ = 0.60):
-    ''' λz = √(A·fy/Ncr,z) = 0.910, λz,θ = 0.910·√(0.78/0.60) = 1.037, α = 0.65·√(235/275) = 0.601,
-    ''' φ = 1.350, χz,fi = 0.452 (governs; χy,fi = 0.669),
-    ''' Nb,fi,θ,Rd = 0.452 · 7808 · 0.78 · 275 = 756.8 kN.
+    ''' A compression member (option 2) of HE 200 B, both buckling length ratios 1 and Ly = Lz, at 500 ºC.
     ''' </summary>
-    <Fact>
-    Public Sub CompressionMemberBucklingResistanceAt500()
+    Private Shared Sub CompressionMemberAt500(ByVal steel As String, ByVal length As String)
         StartAnalysis()
         opção2 = True
         Dim f = App.Forms.RM_Compression
         f.LoadForm()
         ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
-        f.TextBox2.Text = "4000"
-        f.TextBox4.Text = "4000"
+        f.Combo3.SelectedItem = steel
+        f.TextBox2.Text = length
+        f.TextBox4.Text = length
         f.Option3.Checked = True
         f.Text4.Text = "1"
         f.TextBox1.Text = "1"
@@ -44,6 +41,17 @@ Public Class MemberTests
         f.Text2.Text = "500"
 
         f.Calcular()
+    End Sub
+
+    ''' <summary>
+    ''' HE 200 B, Ly = Lz = 4000 mm, ly,fi/Ly = lz,fi/Lz = 1, θ = 500 ºC (ky,θ = 0.78, kE,θ = 0.60):
+    ''' λz = √(A·fy/Ncr,z) = 0.910, λz,θ = 0.910·√(0.78/0.60) = 1.037, α = 0.65·√(235/275) = 0.601,
+    ''' φ = 1.350, χz,fi = 0.452 (governs; χy,fi = 0.669),
+    ''' Nb,fi,θ,Rd = 0.452 · 7808 · 0.78 · 275 = 756.8 kN.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressionMemberBucklingResistanceAt500()
+        CompressionMemberAt500("S275", "4000")
 
         Dim text As String = App.Forms.Results.lb_kyApoioEsqValidateMsg.Text
         Assert.InRange(Val(text.Split(":"c)(1)), 749.0, 764.0)
@@ -56,21 +64,7 @@ Public Class MemberTests
     ''' </summary>
     <Fact>
     Public Sub CompressionMemberResultIsInView()
-        StartAnalysis()
-        opção2 = True
-        Dim f = App.Forms.RM_Compression
-        f.LoadForm()
-        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
-        f.Combo3.SelectedItem = "S355"
-        f.TextBox2.Text = "3000"
-        f.TextBox4.Text = "3000"
-        f.Option3.Checked = True
-        f.Text4.Text = "1"
-        f.TextBox1.Text = "1"
-        f.Option2.Checked = True
-        f.Text2.Text = "500"
-
-        f.Calcular()
+        CompressionMemberAt500("S355", "3000")
 
         Dim line = App.Forms.Results.lb_kyApoioEsqValidateMsg
         Assert.Contains("1188.5 kN", line.Text)

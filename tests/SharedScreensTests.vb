@@ -3,14 +3,29 @@ Imports Xunit
 
 Public Class SharedScreensTests
 
-    <Fact>
-    Public Sub LateralBuckling_EndMoments_GivesTableC1AndMcr()
+    ''' <summary>
+    ''' An I section of IPE 300's dimensions, E = 210000 N/mm², made the current profile.
+    ''' </summary>
+    Private Shared Function IProfile() As clsSection
         Dim p As New clsSection
         p.Type = clsSection.ProfileType.I
         p.h = 300 : p.b = 150 : p.tw = 7.1 : p.tf = 10.7 : p.r = 15
         p.Calculate()
         p.E = 210000
         profile = p
+        Return p
+    End Function
+
+    ''' <summary>
+    ''' C1 times the elastic critical moment under uniform moment of a member of length L, kz = kw = 1.
+    ''' </summary>
+    Private Shared Function Mcr(ByVal C1 As Double, ByVal p As clsSection, ByVal L As Double) As Double
+        Return C1 * Math.PI ^ 2 * p.E * p.Inz / L ^ 2 * Math.Sqrt(p.Iw / p.Inz + L ^ 2 * (p.E / 2.6) * p.It / (Math.PI ^ 2 * p.E * p.Inz))
+    End Function
+
+    <Fact>
+    Public Sub LateralBuckling_EndMoments_GivesTableC1AndMcr()
+        Dim p = IProfile()
 
         Dim f As New LateralBuckling
         f.lficontr = 4000
@@ -22,8 +37,7 @@ Public Class SharedScreensTests
         ' psi = 0.5, kz = 1: C1 = 1.31 and C2 = 0 (end of the 0.75..0.5 band).
         Assert.Equal(1.31, f.C1, 3)
         Assert.Equal(0.0, f.C2, 6)
-        Dim L As Double = 4000
-        Dim hand As Double = 1.31 * Math.PI ^ 2 * p.E * p.Inz / L ^ 2 * Math.Sqrt(p.Iw / p.Inz + L ^ 2 * (p.E / 2.6) * p.It / (Math.PI ^ 2 * p.E * p.Inz))
+        Dim hand As Double = Mcr(1.31, p, 4000)
         Assert.Equal(hand, f.Mcr, 0)
         Assert.Equal(BendingMomentDiagramEnum.EndMomentLoad, MomentDiagram)
         Assert.Equal(0.5, psi_LT, 6)
@@ -35,12 +49,7 @@ Public Class SharedScreensTests
     ''' </summary>
     <Fact>
     Public Sub LateralBuckling_UniformLoadAtShearCentre_GivesTableC1AndMcr()
-        Dim p As New clsSection
-        p.Type = clsSection.ProfileType.I
-        p.h = 300 : p.b = 150 : p.tw = 7.1 : p.tf = 10.7 : p.r = 15
-        p.Calculate()
-        p.E = 210000
-        profile = p
+        Dim p = IProfile()
 
         Dim f As New LateralBuckling
         f.lficontr = 4000
@@ -52,8 +61,7 @@ Public Class SharedScreensTests
         Assert.True(f.Calculate())
 
         Assert.InRange(f.C1, 1.12, 1.14)
-        Dim L As Double = 4000
-        Dim hand As Double = 1.13 * Math.PI ^ 2 * p.E * p.Inz / L ^ 2 * Math.Sqrt(p.Iw / p.Inz + L ^ 2 * (p.E / 2.6) * p.It / (Math.PI ^ 2 * p.E * p.Inz))
+        Dim hand As Double = Mcr(1.13, p, 4000)
         Assert.InRange(f.Mcr, 0.99 * hand, 1.01 * hand)
         Assert.Equal(BendingMomentDiagramEnum.PinEndsAndUniformLoad, MomentDiagram)
     End Sub
