@@ -123,12 +123,7 @@ Public Class RM_Compression
 
         Dim cc As New clsCompression(profile)
 
-        calctempo = True
-        calctemp = False
-        res_label9 = True
-        res_label5 = False
-        Results.Label5.Visible = False
-        Results.Label10.Visible = False
+        Screen.ResultsReset()
         classe = profile.ClasseCompr()
 
         If Option1.Checked Then
