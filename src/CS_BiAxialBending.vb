@@ -175,9 +175,10 @@ Public Class CS_BiAxialBending
     ''' ADVANCED and COMPLICATED CARBON STEEL OPTIONS.
     ''' </summary>
     Private Sub AddSSGrades()
-        ' Items are appended, never replaced. Each call adds the five grades again unless Combo3
-        ' was refilled by one of the SteelList methods just before.
+        ' Items are appended, never replaced. A call adds the five grades only when Combo3 does
+        ' not already hold them.
         If (SSActive = False) Then Return
+        If (Combo3.Items.Contains("Grade 1.4301")) Then Return
 
         Combo3.Items.Add("Grade 1.4301")
         Combo3.Items.Add("Grade 1.4401 / 1.4404")
@@ -475,6 +476,7 @@ Public Class CS_BiAxialBending
                     Else
                         Combo2.SelectedIndex = 2
                     End If
+                    Exit Sub
                 End If
 
                 profile = UserProfiles.GetProfileProps(Combo2.Text)                             'Load the custom created profile
