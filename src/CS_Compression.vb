@@ -423,12 +423,10 @@ Public Class CS_Compression
             Combo2.Items.Add("=============================")
             UserProfiles.PopulateComboBox(Combo2)
             SelectProfileSerie(Combo2, selected_section_name)
-            ' Leaves before the grade and menu rebuild at the end, which only standard series
-            ' need.
+            ' Leaves before the menu rebuild at the end, which only standard series need.
             Exit Sub
         End If
 
-        AddSSGrades()
         AddMenus()
     End Sub
 
@@ -453,6 +451,7 @@ Public Class CS_Compression
                     Else
                         Combo2.SelectedIndex = 2
                     End If
+                    Exit Sub
                 End If
 
                 profile = UserProfiles.GetProfileProps(Combo2.Text)
@@ -523,7 +522,7 @@ Public Class CS_Compression
         selected_section_name = Combo2.Text
 
         SelectProfileSerie(Combo2, selected_section_name)
-        AddSSGrades()
+        If Not Combo3.Items.Contains("Grade 1.4301") Then AddSSGrades()
         AddMenus()
     End Sub
 
