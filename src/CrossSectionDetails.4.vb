@@ -82,6 +82,7 @@ Partial Public Class CrossSectionDetails
         Dim sUnitsWidth = gr.MeasureString(sUnits, fontT).Width
         ' Units are right-aligned 10 pixels from the right edge and placed near the bottom.
         gr.DrawString(sUnits, fontT, Drawing.Brushes.Black, New Drawing.PointF(W - sUnitsWidth - margin, H - margin * 2 + deltaY))
+        fontT.Dispose()
     End Sub
 
     Public Sub DrawEffectiveRatio(gr As Drawing.Graphics, W As Single, H As Single)
@@ -104,6 +105,7 @@ Partial Public Class CrossSectionDetails
         Dim deltaYUnits = (margin - gr.MeasureString("O" & vbNewLine & "O", fontT).Height) / 2
         Dim strWidth = gr.MeasureString(str, fontT).Width
         gr.DrawString(str, fontT, Drawing.Brushes.Black, New Drawing.PointF((W - strWidth) / 2, H - margin * 2 + deltaY))
+        fontT.Dispose()
 
 
     End Sub
@@ -121,6 +123,7 @@ Partial Public Class CrossSectionDetails
             gr.FillRectangle(Brush_Effective, New Drawing.Rectangle(New Drawing.Point(10, H - margin * 1.5), New Drawing.Size(margin, margin)))
             gr.DrawString("NON-EFFECTIVE".ToLower & " SECTION".ToLower, fontT, Drawing.Brushes.Black, New Drawing.PointF(15 + margin, H - margin * 1.5 + deltaY))
         End If
+        fontT.Dispose()
 
     End Sub
 
@@ -156,6 +159,7 @@ Partial Public Class CrossSectionDetails
         ' The subtitle goes directly under the designation, 7 pixels below the top of the first
         ' line's measured height.
         gr.DrawString(str, fontT, Drawing.Brushes.Black, (New Drawing.PointF((w - strSize2.Width) / 2, strSize.Height + 7)))
+        fontT.Dispose()
 
     End Sub
 
@@ -210,7 +214,7 @@ Partial Public Class CrossSectionDetails
         Dim fontA As New Drawing.Font("Times New Roman", 8)
         Dim strSize As SizeF = gr.MeasureString(text, fontA)
 
-        Dim x = EndPoint.X - 20
+        Dim x = EndPoint.X - 12 - strSize.Width
         gr.DrawString(text, fontA, theBrush, x, EndPoint.Y - strSize.Height / 2)
 
     End Sub
@@ -290,6 +294,7 @@ Partial Public Class CrossSectionDetails
         ' Point, ahead of the text.
         gr.DrawRectangle(pen, New Drawing.Rectangle(New Drawing.Point(Point.X + 7, Point.Y - 2), New Drawing.Size(8, 4)))
         gr.DrawLine(pen, New Drawing.Point(Point.X + 12, Point.Y - 5), New Drawing.Point(Point.X + 10, Point.Y + 5))
+        pen.Dispose()
 
         gr.DrawString(Text, fontA, theBrush, Point.X + ArrowHeight, Point.Y - strSize.Height / 2)
 
@@ -378,6 +383,8 @@ Partial Public Class CrossSectionDetails
         gr.DrawString(text, fontA, Brush_SectionDimensions, 0, 0)
         gr.ScaleTransform(m_Zoom, m_Zoom)
         gr.TranslateTransform(-XShift, -1 * ((endP.Y + startP.Y) / 2 - strSize.Height / m_Zoom / 2))
+        ac.Dispose()
+        fontA.Dispose()
 
     End Sub
     Public Sub DrawLegendaTotalB(gr As Drawing.Graphics, BottomLeftCorner As PointF, BottomRightCorner As PointF, text As String, ratio As Single, TextOnTop As Boolean, Optional ByVal IgnoreB As Boolean = False)
@@ -438,6 +445,8 @@ Partial Public Class CrossSectionDetails
         gr.DrawString(text, fontA, Brush_SectionDimensions, 0, 0)
         gr.ScaleTransform(m_Zoom, m_Zoom)
         gr.TranslateTransform(-(endP.X + startP.X) / 2 + strSize.Width / m_Zoom / 2, -YShift)
+        ac.Dispose()
+        fontA.Dispose()
 
     End Sub
 
