@@ -5,6 +5,11 @@ Partial Public Class CrossSectionDetails
 #Region "Local"
     'Variable to know what type of section to draw
 
+    ' Designer positions of Label5 and picSelectDetails, saved before the Iass layout moves them.
+    Private m_DetailsPositionSaved As Boolean = False
+    Private m_Label5Left As Integer
+    Private m_picSelectDetailsLeft As Integer
+
 
 
 #End Region
@@ -38,7 +43,7 @@ Partial Public Class CrossSectionDetails
                     pos = True
                 End If
             ElseIf TypeOf ctrl Is ccLabelUserControl.ccLabel Then
-                If ctrl.Name = Name & "_cclbl" Then
+                If ctrl.Name = Name & "_cclbl" Or ctrl.Name = Name & "_lbl" Then
                     ctrl.Visible = isVisible
                 End If
             ElseIf TypeOf ctrl Is Windows.Forms.Label Then
@@ -161,6 +166,18 @@ Partial Public Class CrossSectionDetails
     End Sub
 
     ''' <summary>
+    ''' Disposes every control held by the given panel, which also removes it from the panel, and
+    ''' the font a control was given of its own.
+    ''' </summary>
+    Private Sub DisposePanelControls(ByVal c As Panel)
+        For i As Integer = c.Controls.Count - 1 To 0 Step -1
+            Dim f As Font = c.Controls(i).Font
+            c.Controls(i).Dispose()
+            If f IsNot c.Font Then f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Show cross-section properties
     ''' </summary>
     ''' <remarks></remarks>
@@ -199,6 +216,7 @@ Partial Public Class CrossSectionDetails
         End If
 
         ' The properties panel is emptied on every call, so every row below is created fresh.
+        DisposePanelControls(panelProperties)
         panelProperties.Controls.Clear()
 
         'Start by displaying the Geometrical Properties
@@ -319,8 +337,6 @@ Partial Public Class CrossSectionDetails
 
             End If
 
-            AddInfoLabel1("profileWeffy", "W <sub>eff,y,min</sub>=", FormatarNum(sect.Class4Properties.WyEff * 1, 0), "mm<sup>3</sup>", True)
-
         Else
             AddInfoLabel1("profileWely", "W <sub>el,y</sub>=", FormatarNum(sect.Class4Properties.Wy * 1, 0), "mm<sup>3</sup>", True)
             If isClass4 Then
@@ -363,6 +379,13 @@ Partial Public Class CrossSectionDetails
         picSelectDetails.Visible = isClass4
         Label2.Visible = isClass4
         Label3.Visible = isClass4
+        If Not m_DetailsPositionSaved Then
+            m_Label5Left = Label5.Left
+            m_picSelectDetailsLeft = picSelectDetails.Left
+            m_DetailsPositionSaved = True
+        End If
+        Label5.Left = m_Label5Left
+        picSelectDetails.Left = m_picSelectDetailsLeft
         If profile.Type = clsSection.ProfileType.I Or profile.Type = clsSection.ProfileType.RHS_or_SHS Then
             Label4.Visible = isClass4
             Label5.Visible = isClass4
