@@ -6,6 +6,7 @@ Partial Public Class CrossSectionDetails
         ' The panel is emptied only when the profile type has changed. On other calls, the
         ' labels already in the panel stay.
         If ProfileTypeChanged() Then
+            DisposePanelControls(panelClassification20C)
             panelClassification20C.Controls.Clear()
         End If
         If profile.FireCondition Then
@@ -127,10 +128,11 @@ Partial Public Class CrossSectionDetails
                             AddInfoLabel2()
                             AddInfoLabel2("lbl5", "Under Bending z-z w/Tension", False)
                             AddInfoLabel2("NMz_Flange", "section is ", "Class " & CInt(profile.classeFTz(NfiEd * 1000, MzfiEd * 1000000)), , False)
+                            m_AddInfoLabel2Y = 20
                             Exit Sub
                         ElseIf profile.Type = clsSection.ProfileType.RHS_or_SHS Then
                             AddInfoLabel2("lbl4", "Under Bending z-z w/Tension", bClassEffZ)
-                            If Not profile.SectionClass.FTMz_Flange = clsSection.ClassMember.NotClassified Then
+                            If Not profile.SectionClass.FTMz_Web = clsSection.ClassMember.NotClassified Then
                                 ' The value is shown with every occurrence of the digits of
                                 ' NotClassified replaced by "n.a.", so a class equal to
                                 ' NotClassified reads "Class n.a." rather than a number.
@@ -151,6 +153,7 @@ Partial Public Class CrossSectionDetails
                                 AddInfoLabel2("NMz_Flange", "flange is ", "in tension", , False)
                             End If
                             AddInfoLabel2("NMz_Web", "web is ", "Class " & CInt(profile.SectionClass.FTMz_Flange), , False)
+                            m_AddInfoLabel2Y = 20
                             Exit Sub
                         Else
                             AddInfoLabel2("lbl4", "Under Bending z-z w/Tension", bClassEffZ)
@@ -169,6 +172,7 @@ Partial Public Class CrossSectionDetails
                                 AddInfoLabel2("NMz_Flange", "flange is ", "in tension", , False)
                             End If
                             AddInfoLabel2("NMz_Web", "web is ", "Class " & CInt(profile.SectionClass.NMz_Web), , False)
+                            m_AddInfoLabel2Y = 20
                             Exit Sub
                         End If
 
@@ -219,8 +223,8 @@ Partial Public Class CrossSectionDetails
                 End If
             End If
         End If
-        ' This reset to 20 runs only when none of the Exit Sub branches above has returned.
-        ' After those branches, m_AddInfoLabel2Y keeps the value it had.
+        ' This reset to 20 runs when none of the Exit Sub branches above has returned.
+        ' Those branches set m_AddInfoLabel2Y to 20 themselves before returning.
         m_AddInfoLabel2Y = 20
     End Sub
 
