@@ -364,7 +364,6 @@ Partial Class CrossSectionDetails
         '
         Me.WhatToDrawToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GrossCrossSectionToolStripMenuItem, Me.EffectiveNToolStripMenuItem, Me.EffectiveMyToolStripMenuItem, Me.EffectiveMzToolStripMenuItem, Me.ToolStripMenuItem2, Me.SectionDetailsToolStripMenuItem})
         Me.WhatToDrawToolStripMenuItem.Name = "WhatToDrawToolStripMenuItem"
-        Me.WhatToDrawToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.D1), System.Windows.Forms.Keys)
         Me.WhatToDrawToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.WhatToDrawToolStripMenuItem.Text = "View"
         '
