@@ -259,7 +259,7 @@ Public Class Curvas
             Dim Mfi1C_Ed As Double
             Dim Mfi2C_Ed As Double
             Dim respot As clsGeneric.DevolverResultados
-            If opção10 And CS_BendingAxialTemp.RadioButton4.Checked Then
+            If Not opção10b Then
                 Esf2Req = Val(CS_BendingAxialTemp.TextBox1.Text)
                 Mfi1C_Ed = Val(CS_BendingAxialTemp.TextBox2.Text)
                 Mfi2C_Ed = Val(CS_BendingAxialTemp.TextBox3.Text)
@@ -637,8 +637,9 @@ Public Class Curvas
     End Sub
 
     Private Sub Curvas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Close is always cancelled, so this instance is never disposed by closing; a user close
-        ' goes through ExitAll instead.
+        ' Close is cancelled except on shutdown, a task-manager close or application exit, so this
+        ' instance is otherwise never disposed by closing; a user close goes through ExitAll instead.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
 
@@ -803,9 +804,8 @@ Public Class Curvas
         Dialog4.Label1.Text = message
         Dialog4.Text = Title
         dg = Dialog4.ShowDialog()  'Yes - restart, No - don´t restart
-        ' Any result other than No restarts, so closing Dialog4 any other way also discards the
-        ' data.
-        If dg <> Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts; closing Dialog4 any other way keeps the data.
+        If dg = Windows.Forms.DialogResult.Yes Then
             reiniciarTUDO()
             InitialMenu.Show()
             InitialMenu.BringToFront()
@@ -835,9 +835,10 @@ Public Class Curvas
                 Dim s As String = ""
                 Dim header As String
                 Try
-                    ' An empty file makes ReadLine return Nothing, so ToLower throws; the Finally
-                    ' block still closes the reader.
+                    ' An empty file makes ReadLine return Nothing, and then nothing else happens;
+                    ' the Finally block still closes the reader.
                     s = sr.ReadLine()
+                    If s Is Nothing Then Exit Sub
                     header = s.ToLower
 
                     ' Headers are matched exactly after lowercasing; a file with any other first
@@ -862,7 +863,7 @@ Public Class Curvas
                             If dgx = Windows.Forms.DialogResult.Cancel Then Exit Sub
                             alfaconv = xlTT.TextBox1.Text
 
-
+                            message = ""
                             Calcular()
 
                         End If
