@@ -45,6 +45,7 @@ Public Class Dialog5
                 Try
                     Dim O_File As String = ""
                     O_File = FileReader.ReadLine
+                    If O_File Is Nothing Then O_File = ""
 
                     ' Only the first line is read, compared case-insensitively; Yes tells the
                     ' caller the user-defined editor loaded it, No the compartment editor.
