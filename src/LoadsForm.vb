@@ -18,6 +18,7 @@ Partial Public Class Loads
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
+                closewindow = False
                 Me.Show()
                 Return
             End If
@@ -37,6 +38,7 @@ Partial Public Class Loads
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
+                closewindow = False
                 Me.Show()
                 Return
             End If
@@ -58,6 +60,7 @@ Partial Public Class Loads
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
+                closewindow = False
                 Me.Show()
                 Return
             End If
