@@ -252,6 +252,8 @@ Partial Public Class RM_Bending
             C1 = tempMcr2.C1
             C2 = tempMcr2.C2
             C3 = tempMcr2.C3
+            TextBox1.Text = FormatarNum(C1, 3)
+            TextBox2.Text = FormatarNum(C2, 3)
             ' Mcr = C1·π²·E·Inz/(kz·lficontr)² · [√((kz/kw)²·Iw/Inz +
             ' (kz·lficontr)²·G·It/(π²·E·Inz) + (C2·zg − C3·zj)²) − (C2·zg − C3·zj)], with G taken
             ' as E/2.6, which is E/(2(1+ν)) for ν = 0.3. kz, kw, lficontr and Inz must be nonzero;
@@ -273,7 +275,7 @@ Partial Public Class RM_Bending
             C1 = tempMcr.C1
             C2 = tempMcr.C2
 
-            ' Only this branch writes C1 and C2 to TextBox1 and TextBox2; C3 is read only for Iass
+            ' Both branches write C1 and C2 to TextBox1 and TextBox2; C3 is read only for Iass
             ' sections.
             TextBox1.Text = FormatarNum(C1, 3)
             TextBox2.Text = FormatarNum(C2, 3)
@@ -328,6 +330,7 @@ Partial Public Class RM_Bending
                     If Combo2.Items.Count = 2 Then
                         Combo2.SelectedIndex = 0
                         MsgBox("teste")
+                        Exit Sub
                     Else
                         Combo2.SelectedIndex = 2
                     End If
@@ -461,7 +464,7 @@ Partial Public Class RM_Bending
                 .Frame1.Visible = False
                 .GroupBox1.Visible = True
                 ' These show C1 and C2 from the previous refresh; refreshC1C2Mcr below overwrites
-                ' the boxes only for non-Iass sections.
+                ' the boxes.
                 .TextBox1.Text = FormatarNum(C1, 3)
                 .TextBox2.Text = FormatarNum(C2, 3)
                 .Show()
