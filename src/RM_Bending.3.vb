@@ -15,6 +15,8 @@ Partial Public Class RM_Bending
     Public WithEvents Label38 As System.Windows.Forms.Label
     Friend WithEvents optLoadFunctionTemperature As System.Windows.Forms.RadioButton
     Friend WithEvents optCriticalTemperatureFunctionLoads As System.Windows.Forms.RadioButton
+    Private ReadOnly optionCheckedFont As New Font("arial narrow", 8.0!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+    Private ReadOnly optionUncheckedFont As New Font("arial", 8.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDefine.Click
         If Not CheckValues(False) Then Exit Sub
@@ -138,6 +140,7 @@ Partial Public Class RM_Bending
 
                 txtMcr.Text = FormatarNum(System.Math.Abs(Mcr * (10 ^ -6)), 3)
             End If
+            DxfrmLateralBuckling.Dispose()
         End If
     End Sub
 
@@ -236,7 +239,7 @@ Partial Public Class RM_Bending
 
     Private Sub RadioButton7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optLoadFunctionTemperature.CheckedChanged, optCriticalTemperatureFunctionLoads.CheckedChanged
         If sender.Checked Then
-            sender.Font = New Font("arial narrow", 8.0!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+            sender.Font = optionCheckedFont
 
             Select Case True
                 Case sender.Equals(optCriticalTemperatureFunctionLoads)
@@ -249,7 +252,7 @@ Partial Public Class RM_Bending
                     Text2.Visible = True
             End Select
         Else
-            sender.Font = New Font("arial", 8.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+            sender.Font = optionUncheckedFont
             Select Case True
                 Case sender.Equals(optCriticalTemperatureFunctionLoads)
                     CcLabel1.Visible = False
@@ -308,8 +311,10 @@ Partial Public Class RM_Bending
     End Sub
 
     Private Sub Shear_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled. A user close goes through ExitAll, and any other close
-        ' reason keeps the form shown.
+        ' A Windows shutdown, task manager close or application exit proceeds; otherwise closing is
+        ' cancelled. A user close goes through ExitAll, and any other close reason keeps the form
+        ' shown.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
@@ -324,6 +329,7 @@ Partial Public Class RM_Bending
     Private Sub ComoCalcularATemperaturaCríticaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
         Dim f As New optTemperature1
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click, ToolStripMenuItem5.Click
@@ -340,6 +346,7 @@ Partial Public Class RM_Bending
     Private Sub ReductionFactorsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
         Dim r As New ReductionFactors
         r.ShowDialog()
+        r.Dispose()
     End Sub
 
     Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
