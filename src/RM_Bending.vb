@@ -31,7 +31,7 @@ Partial Public Class RM_Bending
     Private Function CheckValues(Optional ByVal Silent As Boolean = False) As Boolean
         If HasInvalidValue(Me) Then
             message = T.T("Please enter a valid number!")
-            MsgBox(message, MsgBoxStyle.Exclamation)
+            If Not Silent Then MsgBox(message, MsgBoxStyle.Exclamation)
             message = ""
             Return False
         End If
@@ -198,18 +198,18 @@ Partial Public Class RM_Bending
             ' The carbon menu takes only the items ahead of the first stainless grade, so
             ' AddSSGrades must run before this. When SSActive is False, no grade is present and
             ' every item, including Other..., goes into this menu.
-            If Element.Contains(T.T("Grade")) Then Exit For
+            If Element.Contains("Grade") Then Exit For
 
             ToolStripItem = mnuCarbonSteel.DropDownItems.Add(Element)
             AddHandler ToolStripItem.Click, AddressOf CarbonSteel
         Next
 
         Dim StainlessSteel As New Collection
-        StainlessSteel.Add(T.T("Grade 1.4301"))
-        StainlessSteel.Add(T.T("Grade 1.4401 / 1.4404"))
-        StainlessSteel.Add(T.T("Grade 1.4571"))
-        StainlessSteel.Add(T.T("Grade 1.4003"))
-        StainlessSteel.Add(T.T("Grade 1.4462"))
+        StainlessSteel.Add("Grade 1.4301")
+        StainlessSteel.Add("Grade 1.4401 / 1.4404")
+        StainlessSteel.Add("Grade 1.4571")
+        StainlessSteel.Add("Grade 1.4003")
+        StainlessSteel.Add("Grade 1.4462")
 
         ' The same grade names go into all four menus. Which menu is clicked, not the text,
         ' decides the steel type set in profile.ActualTipoAco.
