@@ -562,7 +562,7 @@ Partial Public Class RM_BendingCompression
         ' Only runs when SSActive. These entries go after the carbon grades already in Combo3.
         If Not SSActive Then Exit Sub
 
-        ' AddMenus stops filling the carbon menu at the first item containing T.T("Grade"). These
+        ' AddMenus stops filling the carbon menu at the first item containing "Grade". These
         ' entries must contain that text and come after every carbon entry, or they end up in the
         ' carbon menu.
         Me.Combo3.Items.Add("Grade 1.4301")
@@ -585,18 +585,18 @@ Partial Public Class RM_BendingCompression
 
         ' Every item in Combo3 must be a String, or this loop throws InvalidCastException.
         For Each str As String In Me.Combo3.Items
-            If str.Contains(T.T("Grade")) Then
+            If str.Contains("Grade") Then
                 Exit For
             End If
             Item0 = Me.mnuCarbonSteel.DropDownItems.Add(str)
             AddHandler Item0.Click, AddressOf CarbonSteel
         Next
         Dim SteelColl As New Collection
-        SteelColl.Add(T.T("Grade 1.4301"))
-        SteelColl.Add(T.T("Grade 1.4401 / 1.4404"))
-        SteelColl.Add(T.T("Grade 1.4571"))
-        SteelColl.Add(T.T("Grade 1.4003"))
-        SteelColl.Add(T.T("Grade 1.4462"))
+        SteelColl.Add("Grade 1.4301")
+        SteelColl.Add("Grade 1.4401 / 1.4404")
+        SteelColl.Add("Grade 1.4571")
+        SteelColl.Add("Grade 1.4003")
+        SteelColl.Add("Grade 1.4462")
 
         ' Each grade appears in all four stainless submenus. The handler attached to it decides
         ' which stainless type is set.
