@@ -202,9 +202,13 @@ Partial Public Class RM_BendingCompression
         'update the value of fyd:
         profile.calcfy(1, True)
 
-        ' Val returns 0 for a blank or non-numeric length. With lficontr = 0 the Mcr line divides
-        ' by zero in Double arithmetic, which gives Infinity or NaN rather than an exception.
+        ' Val returns 0 for a blank or non-numeric length. With lficontr = 0 no Mcr is computed
+        ' and txtMcr is cleared.
         lficontr = Val(txtEncLatL.Text)
+        If lficontr = 0 Then
+            txtMcr.Text = ""
+            Exit Sub
+        End If
 
         ' depends on the loading position
         If position_zg = PointOfLoadEnum.UpperFlange Then
@@ -249,14 +253,15 @@ Partial Public Class RM_BendingCompression
 
                 ' Index 1 is the separator line, so picking it moves the selection to the first
                 ' user profile, or back to "Create new..." when there are none. Setting
-                ' SelectedIndex raises this handler again before the outer call continues with the
-                ' new Combo2.Text.
+                ' SelectedIndex raises this handler again, which handles the new Combo2.Text, so
+                ' the outer call stops there.
                 If Combo2.SelectedIndex = 1 Then
                     If Combo2.Items.Count = 2 Then
                         Combo2.SelectedIndex = 0
                     Else
                         Combo2.SelectedIndex = 2
                     End If
+                    Exit Sub
                 End If
 
                 profile = UserProfiles.GetProfileProps(Combo2.Text)
