@@ -20,6 +20,8 @@ Partial Public Class RM_BendingCompression
     Public WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Frame2 As System.Windows.Forms.GroupBox
     Friend WithEvents optNO_LTB As System.Windows.Forms.RadioButton
+    Private ReadOnly optionRegularFont As New System.Drawing.Font("microsoft sans serif", 8, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+    Private ReadOnly optionBoldFont As New System.Drawing.Font("microsoft sans serif", 8, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
 
     ' declare module's private variables
 
@@ -217,6 +219,7 @@ Partial Public Class RM_BendingCompression
             EncLat = False
             Me.optNO_LTB.Checked = True
 
+            ltb.Dispose()
             Me.Show() : Exit Sub
         ElseIf result = DialogResult.Abort Then
         ElseIf result = DialogResult.OK Then
@@ -233,6 +236,7 @@ Partial Public Class RM_BendingCompression
             same = ltb.same
             moment = ltb.moment
         End If
+        ltb.Dispose()
 
         '1.6.4.1.6       Show the Mcr values
         Me.TextBox9.Text = FormatarNum(C1, 3) : Me.TextBox8.Text = FormatarNum(C2, 3)
@@ -374,10 +378,10 @@ Partial Public Class RM_BendingCompression
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Option3.CheckedChanged, Option2.CheckedChanged, Option1.CheckedChanged
 
         ' make bold the selected option
-        Option1.Font = New System.Drawing.Font("microsoft sans serif", 8, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        Option2.Font = New System.Drawing.Font("microsoft sans serif", 8, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        Option3.Font = New System.Drawing.Font("microsoft sans serif", 8, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        sender.Font = New System.Drawing.Font("microsoft sans serif", 8, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+        Option1.Font = optionRegularFont
+        Option2.Font = optionRegularFont
+        Option3.Font = optionRegularFont
+        sender.Font = optionBoldFont
 
         ' enable controls
         Label13.Enabled = True
