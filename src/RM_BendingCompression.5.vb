@@ -10,6 +10,8 @@ Partial Public Class RM_BendingCompression
     Public WithEvents Label45 As System.Windows.Forms.Label
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Private ReadOnly radioOptionCheckedFont As New System.Drawing.Font("Arial Narrow", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Private ReadOnly radioOptionUncheckedFont As New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 
     ' ----------------------------------------------------------------------
     '   BENDING MOMENTS ABOUT THE MAJOR AXIS
@@ -185,7 +187,7 @@ Partial Public Class RM_BendingCompression
         If sender.Checked Then
             ' The checked option is shown bold and narrow, the unchecked one regular, so only one
             ' appears emphasised.
-            sender.Font = New System.Drawing.Font("Arial Narrow", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            sender.Font = radioOptionCheckedFont
             If True = sender.Equals(RadioButton7) Then
                 Label6.Visible = True
                 Label41.Visible = True
@@ -194,7 +196,7 @@ Partial Public Class RM_BendingCompression
                 Text2.Visible = True
             End If
         Else
-            sender.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            sender.Font = radioOptionUncheckedFont
             If True = sender.Equals(RadioButton7) Then
                 Label6.Visible = False
                 Label41.Visible = False
@@ -252,8 +254,10 @@ Partial Public Class RM_BendingCompression
     End Sub
 
     Private Sub BendingCompression_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The close is always cancelled, so this form is never disposed; a user close goes through
-        ' ExitAll, any other close reason just shows the form again.
+        ' A Windows shutdown, task manager close or application exit proceeds; otherwise the close
+        ' is cancelled, so this form is not disposed; a user close goes through ExitAll, any other
+        ' close reason just shows the form again.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
@@ -269,8 +273,9 @@ Partial Public Class RM_BendingCompression
     End Sub
 
     Private Sub ComoCalcularATemperaturaCríticaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
-        Dim frm As New optTemperature1
-        frm.ShowDialog()
+        Using frm As New optTemperature1
+            frm.ShowDialog()
+        End Using
 
     End Sub
 
@@ -290,8 +295,9 @@ Partial Public Class RM_BendingCompression
     End Sub
 
     Private Sub ReductionFactorsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
-        Dim frm = New ReductionFactors
-        frm.ShowDialog()
+        Using frm As New ReductionFactors
+            frm.ShowDialog()
+        End Using
     End Sub
 
 End Class
