@@ -58,7 +58,7 @@ Partial Public Class RM_BendingCompression
         'First Check of errors
         If HasInvalidValue(Me) Then
             message = T.T("Please enter a valid number!")
-            MsgBox(message, MsgBoxStyle.Exclamation)
+            If Not Silent Then MsgBox(message, MsgBoxStyle.Exclamation)
             ' The shared message is cleared so later code does not see this text.
             message = ""
             Return False
