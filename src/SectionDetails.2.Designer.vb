@@ -446,7 +446,7 @@ Partial Class SectionDetails
         'WhatToDrawToolStripMenuItem
         Me.WhatToDrawToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GrossCrossSectionToolStripMenuItem, Me.EffectiveNToolStripMenuItem, Me.EffectiveMyToolStripMenuItem, Me.EffectiveMzToolStripMenuItem, Me.ToolStripMenuItem2, Me.SectionDetailsToolStripMenuItem, Me.CrosssectionalResistanceToolStripMenuItem})
         Me.WhatToDrawToolStripMenuItem.Name = "WhatToDrawToolStripMenuItem"
-        Me.WhatToDrawToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.D1), System.Windows.Forms.Keys)
+        Me.WhatToDrawToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.WhatToDrawToolStripMenuItem.Size = New System.Drawing.Size(41, 20)
         Me.WhatToDrawToolStripMenuItem.Text = "View"
         'GrossCrossSectionToolStripMenuItem
