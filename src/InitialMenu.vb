@@ -335,7 +335,8 @@ Public Class InitialMenu
             Next
 
             'compare versions
-            If txtVersion <> Application.ProductVersion Then
+            Dim serverVersion As Version = Nothing
+            If Version.TryParse(txtVersion, serverVersion) AndAlso serverVersion > New Version(Application.ProductVersion.Split("+"c)(0)) Then
                 Dim rslt = MsgBox("There is a new version of FIDESC4 available. Do you wish to update?", vbYesNo)
                 If rslt = vbNo Then Exit Sub
                 dlgUpdate.ShowDialog()

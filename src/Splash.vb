@@ -135,7 +135,8 @@ Class Splash
                         dlgUpdate.SaveFile = dir_Renamed & "\setup\" & IO.Path.GetFileName(dataVersions(1))
                 End Select
             Next
-            If lastVersion <> Application.ProductVersion Then
+            Dim serverVersion As Version = Nothing
+            If Version.TryParse(lastVersion, serverVersion) AndAlso serverVersion > New Version(Application.ProductVersion) Then
                 If MsgBox("There is a new version of FIDESC4 available. Do you wish to update?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                     Exit Sub
                 End If
