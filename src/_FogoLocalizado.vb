@@ -428,9 +428,8 @@ Module _FogoLocalizado
         'areas e raios
         Dim AfiDef As Boolean = False
 
-        ' Only the area maximum is cleared here. fl_MaxDiam keeps the largest value from earlier
-        ' calls as well.
-        fl_MaxArea(fl_CurSeparated) = 0
+        ' Only the diameter maximum is cleared here. fl_MaxArea keeps the value from graph_Area.
+        fl_MaxDiam(fl_CurSeparated) = 0
 
         tdec = tdecay
 
@@ -720,10 +719,11 @@ Module _FogoLocalizado
             For i = 0 To tabelaQ.GetLength(1) - 1
 
                 ' Interpolates between the first entry later than t and the entry before it, so
-                ' table times must ascend. When no entry is later than t, the result stays 0.
+                ' table times must ascend. When no entry is later than t, or t is before the first
+                ' entry, the result stays 0.
                 If tabelaQ(0, i) > t Then
 
-                    calc_Q = interpol(tabelaQ(0, i - 1), t, tabelaQ(0, i), tabelaQ(1, i - 1), tabelaQ(1, i)) * (1000 * 1000)
+                    If i > 0 Then calc_Q = interpol(tabelaQ(0, i - 1), t, tabelaQ(0, i), tabelaQ(1, i - 1), tabelaQ(1, i)) * (1000 * 1000)
 
                     Exit For
 
@@ -776,9 +776,10 @@ Module _FogoLocalizado
             End If
 
             ' In table mode tfinal is the last table time converted from minutes to seconds, and
-            ' Qmax is the largest RHR converted from MW to W. tg and tdecay are not changed here
-            ' and keep their earlier values.
+            ' Qmax is the largest RHR converted from MW to W. tdecay is set to 0 so that the area
+            ' grows until tfinal. tg is not changed here and keeps its earlier value.
             tfinal = tabelaQ(0, tabelaQ.GetLength(1) - 1) * 60
+            tdecay = 0
 
             For i = 0 To tabelaQ.GetLength(1) - 1
 
