@@ -66,9 +66,8 @@ Public Class cExposiçãoC
                 Form10.BringToFront()
             Case opção9_3
                 CS_BendingShear.Show()
-            Case opção10 And Not CS_BendingAxial.RadioButton1.Checked
-                ' When opção10temp is set, nothing is shown and the user is left with this form
-                ' hidden.
+            Case opção10 And Not opção10temp And Not CS_BendingAxial.RadioButton1.Checked
+                ' When opção10temp is set, the next case shows the temperature form.
                 If Not opção10temp Then
                     CS_BendingAxial.Show()
                     CS_BendingAxial.BringToFront()
@@ -77,6 +76,9 @@ Public Class cExposiçãoC
                 If Not opção10temp Then
                     CS_BendingAxial.Show()
                     CS_BendingAxial.BringToFront()
+                Else
+                    CS_BendingAxialTemp.Show()
+                    CS_BendingAxialTemp.BringToFront()
                 End If
             Case opção10b And Not CS_BiAxialBending.RadioButton1.Checked
                 CS_BiAxialBending.Show()
@@ -170,8 +172,9 @@ Public Class cExposiçãoC
     End Sub
 
     Private Sub cExposiçãoC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so this form is never disposed this way; a user close runs
-        ' ExitAll instead, and any other close reason just keeps the form shown.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit; a user
+        ' close runs ExitAll instead, and any other close reason just keeps the form shown.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Show()
@@ -191,10 +194,9 @@ Public Class cExposiçãoC
         message = T.T("Some data will be lost. Are you sure you want to restart calculation?") : title = T.T("Warning")
         Dialog4.Label1.Text = message
         Dialog4.Text = title
-        ' Every result other than No, including closing the dialog, restarts the whole
-        ' calculation.
+        ' Only Yes restarts the whole calculation; No or closing the dialog keeps the data.
         Select Case Dialog4.ShowDialog()
-            Case System.Windows.Forms.DialogResult.No
+            Case System.Windows.Forms.DialogResult.No, System.Windows.Forms.DialogResult.Cancel
                 Exit Sub
             Case Else
                 reiniciarTUDO()
