@@ -16,7 +16,7 @@ Public Class cExposiçãoIH
     Public Shared Property DefInstance() As cExposiçãoIH
         Get
             ' Builds a new instance on first use or after disposal. The closing handler cancels
-            ' every close, so normally the same instance is reused.
+            ' every close but shutdown and exit, so normally the same instance is reused.
             If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
                 m_InitializingDefInstance = True
                 m_vb6FormDefInstance = New cExposiçãoIH()
@@ -46,6 +46,7 @@ Public Class cExposiçãoIH
         Option5.Enabled = True
         Option1.Checked = True
         Option3.Checked = True
+        RadioButton2.Checked = True
         opção3a = False
 
         ' Select Case True takes the first case that holds, so the order of these cases decides
@@ -59,9 +60,9 @@ Public Class cExposiçãoIH
                 RM_BendingCompression.Show()
                 RM_BendingCompression.BringToFront()
                 Exit Sub
-            ' When opção10temp is True, this case and the next one show no form. The handler still
-            ' exits, and this screen stays hidden.
-            Case opção10 And CS_BendingAxial.RadioButton1.Checked = False
+            ' This case holds only when opção10temp is False. When it is True, the next case shows the
+            ' temperature form.
+            Case opção10 And opção10temp = False And CS_BendingAxial.RadioButton1.Checked = False
                 If opção10temp = False Then
                     CS_BendingAxial.Show()
                     CS_BendingAxial.BringToFront()
@@ -71,6 +72,9 @@ Public Class cExposiçãoIH
                 If opção10temp = False Then
                     CS_BendingAxial.Show()
                     CS_BendingAxial.BringToFront()
+                Else
+                    CS_BendingAxialTemp.Show()
+                    CS_BendingAxialTemp.BringToFront()
                 End If
                 Exit Sub
             Case opção10b And CS_BiAxialBending.RadioButton1.Checked = False
@@ -399,8 +403,10 @@ Public Class cExposiçãoIH
     End Sub
 
     Private Sub cExposiçãoIH_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form is never closed, so DefInstance keeps its state. A close by the user goes
-        ' through ExitAll. Any other close reason just shows the form again.
+        ' The form is only closed on shutdown, a task-manager close or application exit, so
+        ' DefInstance keeps its state. A close by the user goes through ExitAll. Any other close
+        ' reason just shows the form again.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
@@ -423,9 +429,9 @@ Public Class cExposiçãoIH
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim result As DialogResult = Dialog4.ShowDialog()
-        ' Only No keeps the data. Any other result, including closing the dialog, restarts
-        ' everything and returns to InitialMenu.
-        If result = Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts everything and returns to InitialMenu. No or closing the dialog keeps
+        ' the data.
+        If result <> Windows.Forms.DialogResult.Yes Then
 
         Else
             reiniciarTUDO()
