@@ -48,7 +48,7 @@ Public Class cExposiçãoSR
             Case opção9_3
                 CS_BendingShear.Show()
                 CS_BendingShear.BringToFront()
-            Case opção10 And (CS_BendingAxial.RadioButton1.Checked = False)
+            Case opção10 And (opção10temp = False) And (CS_BendingAxial.RadioButton1.Checked = False)
 
                 If opção10temp = False Then
                     CS_BendingAxial.Show()
@@ -57,7 +57,10 @@ Public Class cExposiçãoSR
 
             Case opção10 And (CS_BendingAxialTemp.RadioButton1.Checked = False)
 
-                If opção10temp = False Then
+                If opção10temp = True Then
+                    CS_BendingAxialTemp.Show()
+                    CS_BendingAxialTemp.BringToFront()
+                Else
                     CS_BendingAxial.Show()
                     CS_BendingAxial.BringToFront()
                 End If
@@ -291,8 +294,10 @@ Public Class cExposiçãoSR
     End Sub
 
     Private Sub cExposiçãoSR_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form is never really closed, so DefInstance keeps returning the same instance; a
-        ' user close ends the whole program through ExitAll.
+        ' The form is only really closed on shutdown, a task-manager close or application exit, so
+        ' DefInstance keeps returning the same instance; a user close ends the whole program through
+        ' ExitAll.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If (e.CloseReason = CloseReason.UserClosing) Then
             Me.Show()
@@ -319,8 +324,8 @@ Public Class cExposiçãoSR
         Dim calcul As System.Windows.Forms.DialogResult
         calcul = Dialog4.ShowDialog()
 
-        ' Only No cancels; any other result of Dialog4 restarts the calculation.
-        If calcul = DialogResult.No Then Exit Sub
+        ' Only Yes restarts the calculation; No or closing Dialog4 cancels.
+        If calcul <> DialogResult.Yes Then Exit Sub
 
         reiniciarTUDO()
         InitialMenu.Show()
@@ -342,6 +347,7 @@ Public Class cExposiçãoSR
             Dim myBrush As Brush = Brushes.Black
             Dim myRectangle As New RectangleF(43, 50, 48, 68)
             myGraphic.FillRectangle(myBrush, myRectangle)
+            myGraphic.Dispose()
         End If
 
 
