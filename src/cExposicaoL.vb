@@ -96,8 +96,9 @@ Public Class cExposiçãoL
         RefreshOptions()
     End Sub
     Private Sub cExposiçãoL_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so this form is never disposed here; a user close goes
-        ' through ExitAll, and any other close reason just shows the form again.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit; a user
+        ' close goes through ExitAll, and any other close reason just shows the form again.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If (e.CloseReason = CloseReason.UserClosing) Then
             Me.Show()
@@ -118,8 +119,8 @@ Public Class cExposiçãoL
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim ret = Dialog4.ShowDialog
-        ' Any result other than No goes on to restart.
-        If ret = Windows.Forms.DialogResult.No Then
+        ' Only Yes goes on to restart; No or closing the dialog keeps the data.
+        If ret <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
         Else
             reiniciarTUDO()
