@@ -61,7 +61,9 @@ Public Class ccLabel
             m_Text = Value
             Me.Refresh()
             ' Drawing directly here also re-applies the size for the new text right away.
-            RedrawContents(Me.CreateGraphics)
+            Using g As Graphics = Me.CreateGraphics
+                RedrawContents(g)
+            End Using
         End Set
     End Property
 
@@ -119,6 +121,8 @@ Public Class ccLabel
             txt = Replace(txt, vbCrLf, "\line ")
             ' Entities are unescaped after the tag replacements, so escaped brackets are never
             ' turned into RTF codes.
+            txt = Replace(txt, "&lt;", "<")
+            txt = Replace(txt, "&gt;", ">")
             txt = Replace(txt, "&lt", "<")
             txt = Replace(txt, "&gt", ">")
             ' "≠" becomes a SYMBOL field in the Symbol font.
@@ -313,47 +317,47 @@ Public Class ccLabel
                                 End If
                             Case "s", "sym"
                                 If .NodeType = Xml.XmlNodeType.Element Then
-                                    currFont = New Font("symbol", currFont.Size)
+                                    ReplaceCurrFont(currFont, New Font("symbol", currFont.Size))
                                 Else
-                                    currFont = New Font(Me.Font.Name, currFont.Size)
+                                    ReplaceCurrFont(currFont, New Font(Me.Font.Name, currFont.Size))
                                 End If
                             ' Subscript lowers the baseline by half the base font size, e.g. 4.5
                             ' for a 9 pt font. The closing tag subtracts the same amount and
                             ' returns to the base size.
                             Case "sub"
                                 If .NodeType = Xml.XmlNodeType.Element Then
-                                    currFont = New Font(currFont.Name, currFont.Size * 0.8)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size * 0.8!, currFont.Style))
                                     textSize = TextRenderer.MeasureText(e, "O", currFont)
                                     space = space + Me.Font.Size / 2!
                                 Else
                                     space = space - Me.Font.Size / 2!
-                                    currFont = New Font(currFont.Name, Me.Font.Size)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, Me.Font.Size, currFont.Style))
                                 End If
                             ' Superscript only shrinks the font and doesn't move the baseline.
                             Case "sup"
                                 If .NodeType = Xml.XmlNodeType.Element Then
-                                    currFont = New Font(currFont.Name, currFont.Size * 0.7)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size * 0.7!, currFont.Style))
                                 Else
-                                    currFont = New Font(currFont.Name, Me.Font.Size)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, Me.Font.Size, currFont.Style))
                                 End If
                             ' Bold is added only to regular or italic text. The closing tag resets
                             ' to regular, which also drops italic.
                             Case "b"
                                 If .NodeType = Xml.XmlNodeType.Element Then
                                     If currFont.Style = FontStyle.Regular Then
-                                        currFont = New Font(currFont.Name, currFont.Size, FontStyle.Bold)
+                                        ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size, FontStyle.Bold))
                                     ElseIf currFont.Style = FontStyle.Italic Then
-                                        currFont = New Font(currFont.Name, currFont.Size, FontStyle.Bold Or FontStyle.Italic)
+                                        ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size, FontStyle.Bold Or FontStyle.Italic))
                                     End If
                                 Else
-                                    currFont = New Font(currFont.Name, currFont.Size, FontStyle.Regular)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size, FontStyle.Regular))
                                 End If
                             ' Italic replaces the style outright, so it drops bold.
                             Case "i"
                                 If .NodeType = Xml.XmlNodeType.Element Then
-                                    currFont = New Font(currFont.Name, currFont.Size, FontStyle.Italic)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size, FontStyle.Italic))
                                 Else
-                                    currFont = New Font(currFont.Name, currFont.Size, FontStyle.Regular)
+                                    ReplaceCurrFont(currFont, New Font(currFont.Name, currFont.Size, FontStyle.Regular))
                                 End If
 
                             ' <br></br> gives both an Element and an EndElement. Acting only on
@@ -371,6 +375,7 @@ Public Class ccLabel
                 End Select
             Loop
         End With
+        currFont.Dispose()
         ' Width comes from the end of the last line: LinePos 120 gives Width 126 and a minimum
         ' width of 123. Height always follows the laid-out text.
         If m_AutoSize = True Then
@@ -382,6 +387,12 @@ Public Class ccLabel
         End If
     End Sub
 
+
+    Private Sub ReplaceCurrFont(ByRef target As Font, ByVal newFont As Font)
+        Dim oldFont As Font = target
+        target = newFont
+        If oldFont IsNot Nothing Then oldFont.Dispose()
+    End Sub
 
     Private Sub ccLabel_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
