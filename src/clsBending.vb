@@ -389,7 +389,7 @@ ByVal k1 As Double, ByVal k2 As Double, ByVal LTB As Boolean) As Double
     ''' 20 °C resistance with k1 = k2 = 1 and the kfy factor applied.
     ''' </summary>
     Public Function MrdClasse12(ByVal MajorAxis As Boolean, ByVal Mcr As Double, ByVal LTB As Boolean, Optional ByVal AmbientTemperature As Boolean = False, Optional ByVal InitialTime As Boolean = False) As Double
-        Return MrdClasse12(MajorAxis, Mcr, 1, 1, LTB, 20, False, False)
+        Return MrdClasse12(MajorAxis, Mcr, 1, 1, LTB, 20, AmbientTemperature, False)
     End Function
 
     ''' <summary>
@@ -432,7 +432,7 @@ ByVal k1 As Double, ByVal k2 As Double, ByVal LTB As Boolean) As Double
         Return MrdClasse3(MajorAxis, Mcr, k1, k2, LTB, 20, False, True)
     End Function
     Public Function MrdClasse3(ByVal MajorAxis As Boolean, ByVal Mcr As Double, ByVal LTB As Boolean, Optional ByVal AmbientTemperature As Boolean = False, Optional ByVal InitialTime As Boolean = False) As Double
-        Return MrdClasse3(MajorAxis, Mcr, 1, 1, LTB, 20, False, False)
+        Return MrdClasse3(MajorAxis, Mcr, 1, 1, LTB, 20, AmbientTemperature, False)
     End Function
     Public Function MrdClasse3(ByVal MajorAxis As Boolean, ByVal Mcr As Double, ByVal k1 As Double, ByVal k2 As Double, ByVal LTB As Boolean, ByVal temperature As Double, Optional ByVal AmbientTemperature As Boolean = False, Optional ByVal InitialTime As Boolean = False) As Double
         Dim WpCurr, alphaLT As Double
@@ -499,7 +499,7 @@ ByVal k1 As Double, ByVal k2 As Double, ByVal LTB As Boolean) As Double
     End Function
 
     Public Function Mrd(ByVal MajorAxis As Boolean, ByVal k1 As Double, ByVal k2 As Double, ByVal LTB As Boolean, ByVal temperature As Double, Optional ByVal AmbientTemperature As Boolean = False) As Double
-        Return Mrd(MajorAxis, 0, k1, k2, LTB, temperature, False)
+        Return Mrd(MajorAxis, 0, k1, k2, LTB, temperature, AmbientTemperature)
     End Function
     ''' <summary>
     ''' Dispatches on section class like CriticalTemperature but returns a resistance, not a
@@ -526,13 +526,13 @@ ByVal k1 As Double, ByVal k2 As Double, ByVal LTB As Boolean) As Double
             If (MajorAxis And Me.Profile.classeMy() >= 3) Or (Not MajorAxis And Me.Profile.classeMz() >= 3) Then
                 ' At exactly 20 the 5-argument overload is used, so k1 and k2 are replaced by 1.
                 If temperature = 20 Then
-                    returnvalue = MrdClasse3(MajorAxis, Mcr, LTB, True, False)
+                    returnvalue = MrdClasse3(MajorAxis, Mcr, LTB, False, False)
                 Else
                     returnvalue = MrdClasse3(MajorAxis, Mcr, k1, k2, LTB, temperature, False, False)
                 End If
             Else
                 If temperature = 20 Then
-                    returnvalue = MrdClasse12(MajorAxis, Mcr, LTB, True, False)
+                    returnvalue = MrdClasse12(MajorAxis, Mcr, LTB, False, False)
                 Else
                     returnvalue = MrdClasse12(MajorAxis, Mcr, k1, k2, LTB, temperature, False, False)
                 End If
