@@ -84,7 +84,9 @@ Public Class clsBendingCompression
 
         If BendingDiagrams_y = BendingDiagramsEnum.NoMoments Then
             momdef_y = False
+            momdef_z = Not (BendingDiagrams_z = BendingDiagramsEnum.NoMoments)
         Else
+            momdef_y = True
             If BendingDiagrams_z = BendingDiagramsEnum.NoMoments Then
                 momdef_z = False
             Else
@@ -141,7 +143,9 @@ Public Class clsBendingCompression
 
         If BendingDiagrams_y = BendingDiagramsEnum.NoMoments Then
             momdef_y = False
+            momdef_z = Not (BendingDiagrams_z = BendingDiagramsEnum.NoMoments)
         Else
+            momdef_y = True
             If BendingDiagrams_z = BendingDiagramsEnum.NoMoments Then
                 momdef_z = False
             Else
@@ -786,7 +790,7 @@ Public Class clsBendingCompression
     Public Function MfiEd(ByVal L As Double, ByVal BendingDiagrams As BendingDiagramsEnum, ByVal M1 As Double, ByVal M2 As Double, ByVal load As Double) As Double
 
         ' Largest moment modulus along the member for one axis, and 0 for NoMoments. The
-        ' lateral-load-only cases return load*L/4 and load*L²/8 carrying the sign of load.
+        ' lateral-load-only cases return the modulus of load*L/4 and load*L²/8.
         MfiEd = 0
 
         Dim Mmax As Double
@@ -801,10 +805,10 @@ Public Class clsBendingCompression
                 MfiEd = Math.Max(Math.Abs(M1), Math.Abs(M2))
 
             Case BendingDiagramsEnum.MomentsDueToInPlaneLateralLoads_PointLoad
-                MfiEd = load * L / 4
+                MfiEd = Math.Abs(load * L / 4)
 
             Case BendingDiagramsEnum.MomentsDueToInPlaneLateralLoads_UniformLoad
-                MfiEd = load * L ^ 2 / 8
+                MfiEd = Math.Abs(load * L ^ 2 / 8)
 
             Case BendingDiagramsEnum.MomentsDueToInPlaneLateralLoadsAndEndMoments_PointLoad
 
@@ -1186,7 +1190,7 @@ Public Class clsBendingCompression
         End If
 
         'Select the most restrictive condition
-        If tNM_LTB < tNM Then
+        If LTB And tNM_LTB < tNM Then
             ' The message names 4.21b when the lateral-torsional temperature is the lower one.
             NMclasse12.message = T.T("The critical temperature was conditioned by the interaction formula (4.21b) from EN 1993-1-2.")
         Else
@@ -1521,7 +1525,7 @@ Public Class clsBendingCompression
                         Else
                             fi_lt = 0.5 * (1 + alpha_cr * lambda_ltt + lambda_ltt ^ 2)
                         End If
-                        chi_lt = Math.Min(1, 1 / (fi_lt + Math.Sqrt(fi_lt ^ 2 - lambda_ltt ^ 2)))
+                        chi_lt = Math.Min(1, 1 / factorF / (fi_lt + Math.Sqrt(fi_lt ^ 2 - lambda_ltt ^ 2)))
 
 
                         lambda_zt = lambda_z * Math.Sqrt(kfy(n, isClass4) / kE(n))
@@ -1551,7 +1555,7 @@ Public Class clsBendingCompression
 
                         If uNM > kfy(20, isClass4) Then
                             If n = 20 Then
-                                Err.Raise(1016, , T.T("Interaction formula gives a value greater than %0!", FormatarNum(kfy(20, False), 1)) & vbCr & vbCr & T.T("Select another profile or take another yield strength."))
+                                Err.Raise(1016, , T.T("Interaction formula gives a value greater than %0!", FormatarNum(kfy(20, isClass4), 1)) & vbCr & vbCr & T.T("Select another profile or take another yield strength."))
                                 Exit Function
                             Else
                                 tNM_LTB = n - 1
@@ -1576,7 +1580,7 @@ Public Class clsBendingCompression
 
         End If
 
-        If tNM_LTB < tNM Then
+        If LTB And tNM_LTB < tNM Then
             ' The message names 4.21d when the lateral-torsional temperature is the lower one.
             NMclasse3.message = T.T("The critical temperature was conditioned by the interaction formula (4.21d) from EN 1993-1-2.")
         Else
@@ -1910,6 +1914,8 @@ Public Class clsBendingCompression
             ElseIf My.Settings.HowToCalculateLTB = 1 And isClass4 Then
                 fi_lt = 0.5 * (1 + alpha_cr * (lambda_lt - 0.2) + lambda_lt ^ 2)          ' EQ. 37 OF 20.0 RCA
 
+            Else
+                fi_lt = 0.5 * (1 + alpha_cr * lambda_lt + lambda_lt ^ 2)
             End If
 
             chi_lt = Math.Min(1, 1 / factorF / (fi_lt + Math.Sqrt(fi_lt ^ 2 - lambda_lt ^ 2)))
@@ -1994,6 +2000,8 @@ Public Class clsBendingCompression
             ElseIf My.Settings.HowToCalculateLTB = 1 And isClass4 Then
                 fi_lt = 0.5 * (1 + alpha_cr * (lambda_ltt - 0.2) + lambda_ltt ^ 2)          ' EQ. 37 OF 20.0 RCA
 
+            Else
+                fi_lt = 0.5 * (1 + alpha_cr * lambda_ltt + lambda_ltt ^ 2)
             End If
 
             chi_lt = Math.Min(1, 1 / factorF / (fi_lt + Math.Sqrt(fi_lt ^ 2 - lambda_ltt ^ 2)))
