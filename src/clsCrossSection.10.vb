@@ -75,19 +75,19 @@ Partial Public Class clsCrossSection
         VbyRd0 = Profile.Av(True, eta_shear) * Profile.fy20 * kfy(temperature, isClass4) / (Sqrt(3) * gamaMfi) 'Shear area
         VbzRd0 = Profile.Av(False, eta_shear) * Profile.fy20 * kfy(temperature, isClass4) / (Sqrt(3) * gamaMfi) 'Shear area
 
-        ' Comparisons are signed and strict: a value equal to its resistance passes, and a
-        ' negative design value never sets a flag. Both axes are checked even when an axis carries
+        ' Comparisons use magnitudes and are strict: a value equal to its resistance passes, and a
+        ' negative design value is checked by its size. Both axes are checked even when an axis carries
         ' only a moment or only a shear.
-        If Medy > MbyRd0 Then
+        If Abs(Medy) > MbyRd0 Then
             permissionMy0 = True
         End If
-        If Medz > MbzRd0 Then
+        If Abs(Medz) > MbzRd0 Then
             permissionMz0 = True
         End If
-        If Vedy > VbyRd0 Then
+        If Abs(Vedy) > VbyRd0 Then
             permissionVy0 = True
         End If
-        If Vedz > VbzRd0 Then
+        If Abs(Vedz) > VbzRd0 Then
             permissionVz0 = True
         End If
 
