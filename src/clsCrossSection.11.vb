@@ -66,7 +66,7 @@ Partial Public Class clsCrossSection
             ' kfy scales fy20 to the given temperature and gamaMfi divides it, so Mply and Mplz
             ' fall as the temperature rises while the moduli stay fixed.
             Mplz = Profile.Wz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
-        ElseIf (((AxialForceType = AxialForceEnum.Compression) And (Medy <> 0) And (Profile.classeNMy(Ned) < 3)) _
+        ElseIf (Not isClass4) And (((AxialForceType = AxialForceEnum.Compression) And (Medy <> 0) And (Profile.classeNMy(Ned) < 3)) _
              Or ((AxialForceType = AxialForceEnum.Compression) And (Medz <> 0) And (Profile.classeNMz(Ned) < 3)) _
              Or ((AxialForceType = AxialForceEnum.Tension) And (Medy <> 0) And (Profile.classeFTy(Ned, Medy) < 3)) _
              Or ((AxialForceType = AxialForceEnum.Tension) And (Medz <> 0) And (Profile.classeFTz(Ned, Medz) < 3))) Then
@@ -74,9 +74,11 @@ Partial Public Class clsCrossSection
             ' 355, kfy = 1, gamaMfi = 1 gives 355000000 N·mm, shown as 355.000 kNm.
             Mply = Profile.Wply * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
             Mplz = Profile.Wplz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
+        ElseIf (Medy = 0) And (Medz = 0) Then
+            ' With no moment Mply and Mplz stay at zero and only the axial and shear
+            ' resistances below are checked.
         Else
-            ' Also reached when Medy and Medz are both zero, because every condition above needs a
-            ' nonzero moment. It is also reached when every loaded axis is class 4, so this call
+            ' Reached when a loaded axis is class 4 and no loaded axis is class 3, so this call
             ' stops with error 1022 before any resistance is computed.
             Msgerror = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
             Err.Raise(1022, , Msgerror)
@@ -104,19 +106,18 @@ Partial Public Class clsCrossSection
         If Ned > Nt Then
             ErratN = True
         End If
-        ' Like the axial check above and the shear checks below, this compares the signed value as
-        ' given with no absolute value. A negative action never sets its flag, and an action
-        ' exactly equal to its resistance passes.
-        If Medy > Mply Then
+        ' Moments and shears are compared by magnitude, while the axial check above compares Ned
+        ' as given. An action exactly equal to its resistance passes.
+        If Abs(Medy) > Mply Then
             ErratNmedy = True
         End If
-        If Medz > Mplz Then
+        If Abs(Medz) > Mplz Then
             ErratNmedz = True
         End If
-        If Vedy > VplRdy Then
+        If Abs(Vedy) > VplRdy Then
             ErratVedy = True
         End If
-        If Vedz > VplRdz Then
+        If Abs(Vedz) > VplRdz Then
             ErratVedz = True
         End If
 
@@ -128,7 +129,7 @@ Partial Public Class clsCrossSection
             ' Branches are tested top to bottom and only the first match raises. Each message
             ' lists just the checks named in its own condition, so wider combinations must stay
             ' above the narrower ones they contain.
-            If (ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz = True) Then
+            If (ErratN = False And ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz = True) Then
                 'erro 1034
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 ' The lines are joined with vbCr, and vbCrLf is used only before the standard's
@@ -149,7 +150,7 @@ Partial Public Class clsCrossSection
                 ' moment, or axial load alone. 1039 and 1040: one moment alone.
                 Err.Raise(1034, , Msgerror)
 
-            ElseIf (ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz = True) Then
+            ElseIf (ErratN = False And ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz = True) Then
                 ' This branch tests the same condition as the one above it, so the one above is
                 ' always the one that matches.
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -163,7 +164,7 @@ Partial Public Class clsCrossSection
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1034, , Msgerror)
 
-            ElseIf (ErratVedy = True And ErratNmedy = True) Then
+            ElseIf (ErratN = False And ErratVedy = True And ErratNmedy = True) Then
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the y-y axis is higher than the design")
@@ -173,7 +174,7 @@ Partial Public Class clsCrossSection
                 ' messages show Mply so the two cases read alike.
                 Err.Raise(1035, , Msgerror)
 
-            ElseIf (ErratVedz = True And ErratNmedz) Then
+            ElseIf (ErratN = False And ErratVedz = True And ErratNmedz) Then
                 Msgerror = T.T("The design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the z-z axis is higher than the design")
@@ -182,7 +183,7 @@ Partial Public Class clsCrossSection
                 ' 1036 mirrors 1035 for the z axis and shows Mplz.
                 Err.Raise(1036, , Msgerror)
 
-            ElseIf (ErratNmedy = True And ErratNmedz = True) Then
+            ElseIf (ErratN = False And ErratNmedy = True And ErratNmedz = True) Then
                 Msgerror = T.T("The design moment about the y-y axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum((Mply * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
                 Msgerror &= vbCr
@@ -193,7 +194,7 @@ Partial Public Class clsCrossSection
                 ' Mplz, each formatted to three decimals in kNm.
                 Err.Raise(1037, , Msgerror)
 
-            ElseIf (ErratVedy = True And ErratVedz = True) Then
+            ElseIf (ErratN = False And ErratVedy = True And ErratVedz = True) Then
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
@@ -201,19 +202,19 @@ Partial Public Class clsCrossSection
                 ' Shear on both axes with no moment flag. Both VplRdy and VplRdz are shown in kN.
                 Err.Raise(1038, , Msgerror)
 
-            ElseIf (ErratVedy) Then
+            ElseIf (ErratN = False And ErratVedy) Then
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
-            ElseIf (ErratVedz) Then
+            ElseIf (ErratN = False And ErratVedz) Then
                 Msgerror = T.T("The design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
-            ElseIf (ErratNmedy) Then
+            ElseIf (ErratN = False And ErratNmedy) Then
                 Msgerror = T.T("The design moment about the y-y axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum((Mply * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
@@ -221,18 +222,18 @@ Partial Public Class clsCrossSection
                 ' strength, and the same advice closes every branch.
                 Err.Raise(1039, , Msgerror)
 
-            ElseIf (ErratNmedz) Then
+            ElseIf (ErratN = False And ErratNmedz) Then
                 Msgerror = T.T("The design moment about the z-z axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum((Mplz * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
-                ' z moment alone, the last single-flag branch before those that test ErratN.
+                ' z moment alone, the last single-flag branch before those for a failed axial load.
                 Err.Raise(1040, , Msgerror)
 
             ElseIf (ErratN = True And ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz) Then
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("for time t=0 (=") & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the y-y axis is higher than the design")
@@ -247,7 +248,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("for time t=0 (=") & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the y-y axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum((Mply * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
@@ -258,7 +259,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("for time t=0 (=") & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the z-z axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum((Mplz * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
@@ -278,20 +279,29 @@ Partial Public Class clsCrossSection
                 Err.Raise(1034, , Msgerror)
 
             ElseIf (ErratN = True And ErratVedy = True And ErratVedz = True) Then
-                Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror = T.T("The axial load is higher than the resistance axial load")
+                Msgerror &= vbCr & T.T("for time t=0 (=") & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
+                Msgerror &= vbCr
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
             ElseIf (ErratN = True And ErratVedy = True) Then
-                Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror = T.T("The axial load is higher than the resistance axial load")
+                Msgerror &= vbCr & T.T("for time t=0 (=") & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
+                Msgerror &= vbCr
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
             ElseIf (ErratN = True And ErratVedz = True) Then
-                Msgerror = T.T("The design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror = T.T("The axial load is higher than the resistance axial load")
+                Msgerror &= vbCr & T.T("for time t=0 (=") & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
+                Msgerror &= vbCr
+                Msgerror &= T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
@@ -326,7 +336,7 @@ Partial Public Class clsCrossSection
         Else
             ' Fire case: same branch order and error numbers as the room temperature block above.
             ' The temperature is printed as passed in, without rounding.
-            If (ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz) Then
+            If (ErratN = False And ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz) Then
                 'erro 1034
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -339,7 +349,7 @@ Partial Public Class clsCrossSection
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1034, , Msgerror)
 
-            ElseIf (ErratVedy = True And ErratNmedy = True) Then
+            ElseIf (ErratN = False And ErratVedy = True And ErratNmedy = True) Then
                 ' Same combination as the y branch at room temperature. Only the wording changes
                 ' to show the temperature.
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -349,7 +359,7 @@ Partial Public Class clsCrossSection
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1035, , Msgerror)
 
-            ElseIf (ErratVedz = True And ErratNmedz) Then
+            ElseIf (ErratN = False And ErratVedz = True And ErratNmedz) Then
                 Msgerror = T.T("The design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the z-z axis is higher than the design")
@@ -357,7 +367,7 @@ Partial Public Class clsCrossSection
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1036, , Msgerror)
 
-            ElseIf (ErratNmedy = True And ErratNmedz = True) Then
+            ElseIf (ErratN = False And ErratNmedy = True And ErratNmedz = True) Then
                 Msgerror = T.T("The design moment about the y-y axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum((Mply * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
                 Msgerror &= vbCr
@@ -366,14 +376,14 @@ Partial Public Class clsCrossSection
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1037, , Msgerror)
 
-            ElseIf (ErratVedy = True And ErratVedz = True) Then
+            ElseIf (ErratN = False And ErratVedy = True And ErratVedz = True) Then
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
-            ElseIf (ErratVedy) Then
+            ElseIf (ErratN = False And ErratVedy) Then
                 ' Every fire message puts the temperature between the translated text and the
                 ' value. Translated strings should keep the trailing space before the temperature.
                 Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -381,26 +391,29 @@ Partial Public Class clsCrossSection
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
-            ElseIf (ErratVedz) Then
+            ElseIf (ErratN = False And ErratVedz) Then
                 Msgerror = T.T("The design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
 
-            ElseIf (ErratNmedy) Then
+            ElseIf (ErratN = False And ErratNmedy) Then
                 Msgerror = T.T("The design moment about the y-y axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum((Mply * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1039, , Msgerror)
 
-            ElseIf (ErratNmedz) Then
+            ElseIf (ErratN = False And ErratNmedz) Then
                 Msgerror = T.T("The design moment about the z-z axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum((Mplz * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1040, , Msgerror)
 
             ElseIf (ErratN = True And ErratVedy = True And ErratVedz = True And ErratNmedy = True And ErratNmedz) Then
-                Msgerror = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror = T.T("The axial load is higher than the resistance axial load")
+                Msgerror &= vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
+                Msgerror &= vbCr
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the y-y axis is higher than the design")
@@ -415,7 +428,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the y-y axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum((Mply * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
@@ -426,7 +439,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & T.T("and the design moment about the z-z axis is higher than the design")
                 Msgerror &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum((Mplz * 0.000001), 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
@@ -449,7 +462,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
@@ -459,7 +472,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdy * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
@@ -468,7 +481,7 @@ Partial Public Class clsCrossSection
                 Msgerror = T.T("The axial load is higher than the resistance axial load")
                 Msgerror &= vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum((Nt * 0.001), 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 Msgerror &= vbCr
-                Msgerror = T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
+                Msgerror &= T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum((VplRdz * 0.001), 3) & T.T(" kN) according to EN1993-1-2 ")
                 Msgerror &= vbCr
                 Msgerror &= vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1038, , Msgerror)
