@@ -52,7 +52,7 @@ Partial Public Class clsCrossSection
             ' The shift between the gross and effective centroid makes the axial load eccentric.
             ' For example, 500 000 N × 10 mm gives 5 000 000 Nmm, which is 5 kNm.
             Dim DeltaMy As Double = Profile.zgg - Profile.Class4Properties.zgg_eff
-            If Ned * DeltaMy > MyEd Then notResM = True
+            If Abs(Ned * DeltaMy) > MyEd Then notResM = True
         End If
 
         ' At 20 ºC a failure is reported only when check20 is set; otherwise it passes silently.
