@@ -176,7 +176,7 @@ Partial Public Class clsCrossSection
 
                         Wy = Profile.Wy * (kfy(NM.tc, isClass4) * Profile.fy20 / gamaMfi)
 
-                        u0 = Ned / NcRd + (Medy) / Wy
+                        u0 = Ned / NcRd + Math.Abs(Medy) / Wy
 
                     End If
 
