@@ -67,8 +67,8 @@ Partial Public Class clsCrossSection
         ShearAffect_y = False
         ShearAffect_z = False
 
-        ' Because of the ElseIf, the z axis is checked at normal temperature only when the y shear
-        ' is not high.
+        ' The z axis is checked at normal temperature whether or not the y shear
+        ' is high.
         If Vedy > 0.5 * Vplrd_y Then
             ShearAffect_y = True
             ' rho rises from 0 at half the shear resistance to 1 at full resistance, so the
@@ -81,7 +81,7 @@ Partial Public Class clsCrossSection
                 ' Example: Wply = 600,000, rho = 0.25 and hw2 = 117,600 give 570,600, about 5 %
                 ' below the full plastic modulus.
                 MRd_y_shear = (Profile.Wply - rho_y * hw2) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medy <> 0 Then
                 messRdy = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , messRdy)
             End If
@@ -95,7 +95,9 @@ Partial Public Class clsCrossSection
                 Err.Raise(1010, , messMy)
             End If
 
-        ElseIf Vedz > 0.5 * Vplrd_z Then
+        End If
+
+        If Vedz > 0.5 * Vplrd_z Then
             ShearAffect_z = True
             rho_z = (2 * Vedz / Vplrd_z - 1) ^ 2
 
@@ -103,7 +105,7 @@ Partial Public Class clsCrossSection
                 MRd_z_shear = Shear.Mrd_V_3(False, Vedz, Vplrd_z, True, False)
             ElseIf Medz <> 0 And Vedz <> 0 And Profile.classeVMz() < 3 Then
                 MRd_z_shear = (Profile.Wplz - rho_z * hwz2) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medz <> 0 Then
                 messRdz = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , messRdz)
             End If
