@@ -119,7 +119,7 @@ Partial Public Class clsCrossSection
                 ' fy20 = 275 and gamaM0 = 1, that is about 163.2 kNm.
                 MyRdV = ((Profile.Wply - ShearTemp * MpRdy) * Profile.fy20 / gamaM0)
 
-            Else
+            ElseIf Medy <> 0 Then
 
                 TextoDevuelto = T.T("This is a class 4 profile! The program only verifies the resistance for bending, shear and axial force for class 1, 2 or 3 sections.")
 
@@ -158,7 +158,7 @@ Partial Public Class clsCrossSection
                 ' MpRdz is Av(z)² / (8·tf), the part of the z modulus that shear removes.
                 MzRdV = ((Profile.Wplz - ShearTemp * MpRdz) * Profile.fy20 / gamaM0)
 
-            Else
+            ElseIf Medz <> 0 Then
 
                 TextoDevuelto = T.T("This is a class 4 profile! The program only verifies the resistance for bending, shear and axial force for class 1, 2 or 3 sections.")
 
@@ -385,8 +385,6 @@ Partial Public Class clsCrossSection
                         Exit For
 
                     ElseIf Vedz >= VzRd Then
-
-                        NMV.TextRes = T.T("shear force.")
 
                         NMV.TextRes = NMV.TextRes & T.T(" And It is due to the shear force.")
 
