@@ -44,9 +44,9 @@ Partial Public Class clsCrossSection : Inherits clsGeneric
             ' kN, zgg = 20 mm, Msup = 100000 kN·mm gives 1/(0.001 + 0.0002) ≈ 833 kN.
             Nrd2 = Math.Max(1 / (1 / Nrd1 + zgg / WyEff_sup), 0)
             ' Other fibre, with the eccentric moment opposing compression. When zgg/WyEff_inf
-            ' exceeds 1/Nrd1 the result is negative and Max clamps it to 0. The smaller of the two
+            ' exceeds 1/Nrd1 that fibre never reaches yield and Nrd2 is used. The smaller of the two
             ' results governs.
-            Nrd3 = Math.Max(1 / (1 / Nrd1 - zgg / WyEff_inf), 0)
+            Nrd3 = If(1 / Nrd1 - zgg / WyEff_inf > 0, 1 / (1 / Nrd1 - zgg / WyEff_inf), Nrd2)
             loc_Nrd = Math.Min(Nrd2, Nrd3)
             Return loc_Nrd
         Else
@@ -106,9 +106,9 @@ Partial Public Class clsCrossSection : Inherits clsGeneric
 
             ' Wy already holds fy20/gamaM0, so this compares the shift moment with the ambient
             ' elastic moment under gamaMfi. It raises 1039.
-            If (Ned) * (zgg) > Wy * gamaM0 / gamaMfi Then
+            If Math.Abs((Ned) * (zgg)) > Wy * gamaM0 / gamaMfi Then
                 message = T.T("The design moment is higher than the design resistance moment")
-                message = message & vbCr & T.T("at normal temperature (=") & FormatarNum(((Ned) * (zgg)) * gamaM0 / gamaMfi * 1E-06, 3) & T.T(" kNm) according to EN 1993-1-2!")
+                message = message & vbCr & T.T("at normal temperature (=") & FormatarNum(Wy * gamaM0 / gamaMfi * 1E-06, 3) & T.T(" kNm) according to EN 1993-1-2!")
                 message = message & vbCr & vbCr & T.T("Select another profile or take another yield strength.")
                 Err.Raise(1039, , message)
             End If
