@@ -211,6 +211,8 @@ Partial Public Class clsCrossSection
 
         Resultado.tc = 0
         Resultado.TextRes = ""
+        Medy = Math.Abs(Medy)
+        Medz = Math.Abs(Medz)
 
         ' A moment counts toward Class 4 only when it is nonzero.
         If (Medy <> 0 And Profile.classeMy = 4) Or (Medz <> 0 And Profile.classeMz = 4) Then
@@ -351,7 +353,8 @@ Partial Public Class clsCrossSection
                 Else
                     If (tolerance < 0) Then Delta = Delta / 10
                     alphaMy_Npl = Profile.Wply * Profile.fy20 / (gamaM0) * kMcomp * gamaM0 / gamaMfi
-                    Me.u0 = Medy / (alphaMy_Npl)
+                    alphaMz_Npl = Mz_fd * kMcomp * gamaM0 / gamaMfi
+                    Me.u0 = (Medy / alphaMy_Npl + Medz / alphaMz_Npl) * kMcomp
                 End If
 
                 tolerance = kMcomp - Me.u0
