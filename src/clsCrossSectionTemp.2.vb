@@ -52,14 +52,14 @@ Partial Public Class clsCrossSectionTemp
 
             Dim Mdyv_ini As Double
             ' Class 3 uses Shear.Mrd_V_3. Classes 1 and 2 use the plastic modulus reduced by
-            ' pw_init. Every other case, including Medy = 0 with high shear, raises error 1022.
+            ' pw_init. Every other case with a non-zero Medy raises error 1022.
             If Medy <> 0 And Vedy <> 0 And Profile.classeVMy = 3 Then
                 Mdyv_ini = Shear.Mrd_V_3(True, Vedy, Vplyd_ini, True, False)
             ElseIf Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3 Then
                 ' The normal temperature check divides by gamaM0, not gamaMfi. Moments are in
                 ' N·mm.
                 Mdyv_ini = (Profile.Wply - pw_init * Map) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medy <> 0 Then
                 Dim Unsuitable As String = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Unsuitable)
             End If
@@ -85,7 +85,7 @@ Partial Public Class clsCrossSectionTemp
                 Mdzv_ini = Shear.Mrd_V_3(False, Vedz, Vplzd_ini, True, False)
             ElseIf Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3 Then
                 Mdzv_ini = (Profile.Wplz - pw_init * Maf) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medz <> 0 Then
                 Dim Unsuitable As String = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Unsuitable)
             End If
@@ -332,6 +332,8 @@ Partial Public Class clsCrossSectionTemp
 
             End If
 
+            If MsgShear <> "" Then NMV.TextRes &= vbCr & MsgShear
+
         ElseIf (AxialForceType = AxialForceEnum.Compression And Medy <> 0 And Profile.classeNMy(Ned) < 3) Or _
                (AxialForceType = AxialForceEnum.Compression And Medz <> 0 And Profile.classeNMz(Ned) < 3) Or _
                (AxialForceType = AxialForceEnum.Tension And Medy <> 0 And Profile.classeFTy(Ned, Medy) < 3) Or _
@@ -466,11 +468,11 @@ Partial Public Class clsCrossSectionTemp
                         If Profile.Type = clsSection.ProfileType.CHS Then
 
                             ' Circular hollow sections override the capped values above with M *
-                            ' (1 - ratio^1.7), using the same value on both axes and exponents of
+                            ' (1 - ratio^1.7) on each axis, with exponents of
                             ' 2. A ratio of 0.364 gives 0.364^1.7 ≈ 0.179, so the factor is about
                             ' 0.821.
                             MdyN = MdydV_tc * (1 - NEd_Npl_tc ^ 1.7)
-                            MdzN = MdyN
+                            MdzN = MdzdV_tc * (1 - NEd_Npl_tc ^ 1.7)
                             alfay = 2
                             betay = 2
 
@@ -635,7 +637,7 @@ Partial Public Class clsCrossSectionTemp
                         If Profile.Type = clsSection.ProfileType.CHS Then
 
                             MdyN = MdyN_ini * (1 - NEd_Npl_tc ^ 1.7)
-                            MdzN = MdyN
+                            MdzN = MdzdV * (1 - NEd_Npl_tc ^ 1.7)
                             alfay = 2
                             betay = 2
 
@@ -799,7 +801,7 @@ Partial Public Class clsCrossSectionTemp
                         If Profile.Type = clsSection.ProfileType.CHS Then
 
                             MdyN = MdyV * (1 - NEd_Npl_tc ^ 1.7)
-                            MdzN = MdyN
+                            MdzN = MdzN_ini * (1 - NEd_Npl_tc ^ 1.7)
                             alfay = 2
                             betay = 2
 
@@ -878,6 +880,8 @@ Partial Public Class clsCrossSectionTemp
                 Next tc
 
             End If
+
+            If MsgShear <> "" Then NMV.TextRes &= vbCr & MsgShear
 
         Else
 
