@@ -63,6 +63,7 @@ Partial Public Class clsCrossSectionTemp
             ' is compared with ky·fy, so with N and mm units it reads in MPa.
             Dim Rdfi As Double = tolerancia / (Profile.A / gamaMfi) + Medy / (Profile.Wy / gamaMfi) + Medz / (Profile.Wz / gamaMfi)
             Dim limiteFI As Double = kyTheta * Profile.fy20
+            u0 = Rdfi / limiteFI
             If Rdfi > limiteFI Then
                 Message = T.T("Cross-sectional resistance is not verified!")
                 Message = Message & vbCr & T.T("(Eq. 6.42, EN 1993-1-1, adapted for fire situation)")
