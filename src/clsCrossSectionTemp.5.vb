@@ -49,10 +49,11 @@ Partial Public Class clsCrossSectionTemp
         M0Ed = ""
 
         ' The web limit is 72·ε/η on (h - 2tf)/tw. With ε = 1 and η = 1.2 the limit is 60, and the
-        ' example web further down gives 39.2. Exceeding it only writes a notice into M0Ed; the
-        ' check continues.
+        ' example web further down gives 39.2. Exceeding it adds a notice to the returned message;
+        ' the check continues.
+        Dim shearBucklingNote As String = ""
         If (Profile.h - (2 * Profile.tf)) / Profile.tw > 72 / eta_shear * Profile.epsilon Then
-            M0Ed = T.T("The shear buckling resistance must be checked according to EN 1993-1-5. The program doesn´t make this verification.")
+            shearBucklingNote = T.T("The shear buckling resistance must be checked according to EN 1993-1-5. The program doesn´t make this verification.")
         End If
 
         ' Aw² / (4·tw) with Aw = (h - 2tf)·tw is the term that rho scales off Wply. For example, h
@@ -81,10 +82,10 @@ Partial Public Class clsCrossSectionTemp
                 Mc_V_Rd_y = Shear.Mrd_V_3(True, Vedy, Mv_y_rd, True, False)
             ElseIf (Medy <> 0.0 And Vedy <> 0.0 And Profile.classeVMy < 3) Then
                 Mc_V_Rd_y = (Profile.Wply - (rho_y * c)) * Profile.fy20 / (gamaM0)
-            Else
+            ElseIf Medy <> 0.0 Then
                 M0Ed = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
-                ' This is also reached when the moment on this axis is zero, because both earlier
-                ' branches require a nonzero moment. Err.Raise ends the function with code 1022.
+                ' A zero moment on this axis needs no reduced resistance and is not reached here.
+                ' Err.Raise ends the function with code 1022.
                 Err.Raise(1022, , M0Ed)
             End If
 
@@ -106,7 +107,7 @@ Partial Public Class clsCrossSectionTemp
                 Mc_V_Rd_z = Shear.Mrd_V_3(False, Vedz, Mv_z_rd, True, False)
             ElseIf (Medz <> 0.0 And Vedz <> 0.0 And Profile.classeVMz < 3) Then
                 Mc_V_Rd_z = (Profile.Wplz - (rho_z * c_z)) * Profile.fy20 / (gamaM0)
-            Else
+            ElseIf Medz <> 0.0 Then
                 M0Ed = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , M0Ed)
             End If
@@ -149,7 +150,7 @@ Partial Public Class clsCrossSectionTemp
                 ' Class 1 and 2 plastic reduced moment, with fy scaled by kfy at the temperature
                 ' and gamaMfi in place of gamaM0.
                 Mc_V_Rd_yt = (Profile.Wply - (cci_y * c)) * Profile.fy20 * (kfy(temperature, False)) / (gamaMfi)
-            Else
+            ElseIf Medy <> 0.0 Then
                 M0Ed = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , M0Ed)
             End If
@@ -169,7 +170,7 @@ Partial Public Class clsCrossSectionTemp
                 Mc_V_Rd_zt = Shear.Mrd_V_3(False, 1, 1, temperature, Vedz, Mv_z_rd_t, False, False)
             ElseIf (Medz <> 0.0 And Vedz <> 0.0 And Profile.classeVMz < 3) Then
                 Mc_V_Rd_zt = (Profile.Wplz - (cci_z * c_z)) * Profile.fy20 * (kfy(temperature, False)) / (gamaMfi)
-            Else
+            ElseIf Medz <> 0.0 Then
                 M0Ed = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , M0Ed)
             End If
@@ -535,6 +536,7 @@ Partial Public Class clsCrossSectionTemp
         Else
             M0Ed = T.T("It was not necessary to take into account the effect of shear.")
         End If
+        If shearBucklingNote <> "" Then result.message = result.message & vbCr & vbCr & shearBucklingNote
         ' u0 is a class member, not a local, so result.u0 takes whatever value the case above left
         ' in it.
         result.u0 = u0
