@@ -36,8 +36,9 @@ Partial Public Class clsCrossSectionTemp
 
         Message = ""
         ' This only prepares a note, and a slender web does not stop the calculation.
+        Dim shearBucklingNote As String = ""
         If (Profile.h - 2 * Profile.tf) / Profile.tw > 72 / eta_shear * Profile.epsilon Then
-            Message = T.T("The shear buckling resistance must be checked according to EN 1993-1-5. The program doesn´t make this verification.")
+            shearBucklingNote = T.T("The shear buckling resistance must be checked according to EN 1993-1-5. The program doesn´t make this verification.")
         End If
 
         ' Shear resistance at normal temperature
@@ -92,7 +93,7 @@ Partial Public Class clsCrossSectionTemp
                 ' Reduced plastic moment (Wply − ρ·Aw_r)·fy/γM0 at ambient temperature. With ρ =
                 ' 0.25 and the 400 000 mm³ web term, 100 000 mm³ is removed from Wply.
                 Mrd0y = (Profile.Wply - VRdy_c_0 * Aw_r) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Profile.classeVMy() > 3 Then
                 Message = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 ' The Else arm raises 1022 and ends the method, so the fire checks are not
                 ' reached.
@@ -113,7 +114,7 @@ Partial Public Class clsCrossSectionTemp
                 Mrd0z = Shear.Mrd_V_3(False, Vedz, Npl_z_0_Rd, True, False)
             ElseIf (Medz <> 0) And (Vedz <> 0) And (Profile.classeVMz() < 3) Then
                 Mrd0z = (Profile.Wplz - VRdz_c_0 * Afz_r) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Profile.classeVMz() > 3 Then
                 Message = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Message)
             End If
@@ -447,7 +448,7 @@ Partial Public Class clsCrossSectionTemp
 
             If Vedy <= 0.5 * NfRd_t_theta And Vedz <= 0.5 * VfRd_t_theta Then
                 ' NO combination
-                ReductionFactor_NM(AxialForceType, Ned, Medy, Medz, temperature, True)
+                ReductionFactor_NMV = ReductionFactor_NM(AxialForceType, Ned, Medy, Medz, temperature, True)
                 Message = T.T("bending moment. It was not necessary to take into account the effect of shear.")
 
             Else
@@ -527,12 +528,12 @@ Partial Public Class clsCrossSectionTemp
                             ShearAffect_z_Flag = True
                         End If
 
-                        ' Circular sections replace both values with the y-based M·(1 − n^1.7) and
+                        ' Circular sections replace both values with each axis's M·(1 − n^1.7) and
                         ' use exponent 2 on both axes. Example: n = 0.3 gives 0.3^1.7 ≈ 0.129, so
                         ' 0.871·M.
                         If Profile.Type = clsSection.ProfileType.CHS Then
                             MeVRdy_oblDef = MeVRdy_V * (1 - nd_y_t_theta ^ 1.7)
-                            MeVRdz_oblDef = MeVRdy_oblDef
+                            MeVRdz_oblDef = MeVRdz_V * (1 - nd_y_t_theta ^ 1.7)
 
                             ShearAffect_y_Flag = True
                             ShearAffect_z_Flag = True
@@ -697,7 +698,7 @@ Partial Public Class clsCrossSectionTemp
 
                         If Profile.Type = clsSection.ProfileType.CHS Then
                             MeVRdy_oblDef = MedyRd_M_N0fi * (1 - nd_y_t_theta ^ 1.7)
-                            MeVRdz_oblDef = MeVRdy_oblDef
+                            MeVRdz_oblDef = MeVRdz_V * (1 - nd_y_t_theta ^ 1.7)
 
                             ShearAffect_y_Flag = True
                             ShearAffect_z_Flag = True
@@ -843,7 +844,7 @@ Partial Public Class clsCrossSectionTemp
 
                         If Profile.Type = clsSection.ProfileType.CHS Then
                             MeVRdy_oblDef = MeVRdy_V * (1 - nd_y_t_theta ^ 1.7)
-                            MeVRdz_oblDef = MeVRdy_oblDef
+                            MeVRdz_oblDef = MedzRd_M_N0fi * (1 - nd_y_t_theta ^ 1.7)
 
                             ShearAffect_y_Flag = True
                             ShearAffect_z_Flag = True
@@ -951,6 +952,7 @@ Partial Public Class clsCrossSectionTemp
 
         ' u0 is the member field, not a local, so the branches write the shared value before it is
         ' copied into the result.
+        If shearBucklingNote <> "" Then ReductionFactor_NMV.message = ReductionFactor_NMV.message & vbCr & vbCr & shearBucklingNote
         ReductionFactor_NMV.u0 = u0
         Return ReductionFactor_NMV
     End Function
