@@ -19,8 +19,8 @@ Partial Public Class clsCrossSectionTemp
         Dim condVzRd As Boolean = False
 
         ' isClass4 must be set before the resistances below, because every kfy call takes it. An
-        ' axis only counts when it carries both a nonzero moment and a nonzero shear.
-        If (Medy <> 0 And Vedy <> 0 And Profile.classeVMy = 4) Or (Medz <> 0 And Vedz <> 0 And Profile.classeVMz = 4) Then
+        ' axis counts when it carries a nonzero moment.
+        If (Medy <> 0 And Profile.classeVMy = 4) Or (Medz <> 0 And Profile.classeVMz = 4) Then
             isClass4 = True
             Profile.Class4_Properties(Profile.SectionClass)
         Else
@@ -33,15 +33,15 @@ Partial Public Class clsCrossSectionTemp
         ' A class 3 or 4 axis uses the elastic moduli Wy and Wz. A class 1 or 2 axis uses the
         ' plastic moduli below. If both axes are loaded but their classes differ, this first test
         ' wins and both moduli are elastic.
-        If (Medy <> 0 And Vedy <> 0 And Profile.classeVMy >= 3) Or (Medz <> 0 And Vedz <> 0 And Profile.classeVMz >= 3) Then
+        If (Medy <> 0 And Profile.classeVMy >= 3) Or (Medz <> 0 And Profile.classeVMz >= 3) Then
             myRd = Profile.Wy * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
             mzRd = Profile.Wz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
-        ElseIf (Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3) Or (Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3) Then
+        ElseIf (Medy <> 0 And Profile.classeVMy < 3) Or (Medz <> 0 And Profile.classeVMz < 3) Then
             myRd = Profile.Wply * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
             mzRd = Profile.Wplz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
         Else
-            ' This is reached whenever neither axis has both a nonzero moment and a nonzero shear,
-            ' for example pure bending or all-zero forces. Those inputs raise 1022.
+            ' This is reached whenever neither axis has a nonzero moment,
+            ' for example pure shear or all-zero forces. Those inputs raise 1022.
             strError = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
             Err.Raise(1022, , strError)
         End If
@@ -55,12 +55,12 @@ Partial Public Class clsCrossSectionTemp
 
         'Verification
 
-        If Medy > myRd Then condMyRd = True
-        ' The four comparisons use signed values, so a negative design force never sets a flag. A
+        If Abs(Medy) > myRd Then condMyRd = True
+        ' The four comparisons use magnitudes, so a negative design force is checked like a positive one. A
         ' force exactly equal to its resistance also passes.
-        If Medz > mzRd Then condMzRd = True
-        If Vedy > vyRd Then condVyRd = True
-        If Vedz > vzRd Then condVzRd = True
+        If Abs(Medz) > mzRd Then condMzRd = True
+        If Abs(Vedy) > vyRd Then condVyRd = True
+        If Abs(Vedz) > vzRd Then condVzRd = True
 
         ' An exact temperature of 20 selects the "time t=0" wording. Any other value, including
         ' 20.0001, prints the temperature. Both branches raise the same error numbers.
