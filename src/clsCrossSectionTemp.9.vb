@@ -78,20 +78,20 @@ Partial Public Class clsCrossSectionTemp
             ' 88750000 N.mm, shown later as 88.750 kNm.
             MzRd = Profile.Wz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
 
-        ElseIf (AxialForceType = AxialForceEnum.Compression And Medy <> 0 And Profile.classeNMy(Ned) < 3) Or (AxialForceType = AxialForceEnum.Compression And Medz <> 0 And Profile.classeNMz(Ned) < 3) Or (AxialForceType = AxialForceEnum.Tension And Medy <> 0 And Profile.classeFTy(Ned, Medy) < 3) Or (AxialForceType = AxialForceEnum.Tension And Medz <> 0 And Profile.classeFTz(Ned, Medz) < 3) Then
+        ElseIf Not isClass4 And ((AxialForceType = AxialForceEnum.Compression And Medy <> 0 And Profile.classeNMy(Ned) < 3) Or (AxialForceType = AxialForceEnum.Compression And Medz <> 0 And Profile.classeNMz(Ned) < 3) Or (AxialForceType = AxialForceEnum.Tension And Medy <> 0 And Profile.classeFTy(Ned, Medy) < 3) Or (AxialForceType = AxialForceEnum.Tension And Medz <> 0 And Profile.classeFTz(Ned, Medz) < 3)) Then
 
             'Recorre ao módulo de flexão plástico
             MyRd = Profile.Wply * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
             ' Plastic moduli are used only when no axis carrying moment is class 3 and at least
             ' one is class 1 or 2. So a class 3 axis puts both My and Mz on elastic moduli, even
-            ' if the other axis is class 1 or 2. A class 4 axis next to a class 1 or 2 axis still
-            ' lands here, because the class 4 test further up does not exclude this branch.
+            ' if the other axis is class 1 or 2. A class 4 axis next to a class 1 or 2 axis does
+            ' not land here, because isClass4 excludes this branch.
             MzRd = Profile.Wplz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
 
-        Else
+        ElseIf Medy <> 0 Or Medz <> 0 Then
 
-            ' Reached only when no axis with a nonzero moment is class 1, 2 or 3. Because of the
-            ' guard on each test, this also covers the case where Medy and Medz are both zero.
+            ' Reached only when an axis with a nonzero moment is class 4 and none is class 3.
+            ' With Medy and Medz both zero no moment resistance is needed, so nothing is raised.
             msg = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
 
             ' Err.Raise throws, so nothing below runs and no resistance is computed for this
@@ -121,14 +121,14 @@ Partial Public Class clsCrossSectionTemp
         VRd_z = Profile.Av(False, eta_shear) * Profile.fy20 * kfy(temperature, isClass4) / (Sqrt(3) * gamaMfi)
 
         'Verificações para ver se os esforços são maiores que as resistências de projecto
-        If Ned > NRd Then NedGreaterNRd = True
+        If Abs(Ned) > NRd Then NedGreaterNRd = True
         ' Demands and resistances are compared in the same units: newtons for forces and N.mm for
-        ' moments. The test is strict, so a demand equal to its resistance passes. The comparison
-        ' is signed, so a negative demand never counts as exceeding, however large its magnitude.
-        If Medy > MyRd Then MyEdGreaterMyRd = True
-        If Medz > MzRd Then MzEdGreaterMzRd = True
-        If Vedy > VRd_y Then VyEdGreaterVyRd = True
-        If Vedz > VRd_z Then VzEdGreaterVzRd = True
+        ' moments. The test is strict, so a demand equal to its resistance passes. Magnitudes
+        ' are compared, so a negative demand counts by its absolute value.
+        If Abs(Medy) > MyRd Then MyEdGreaterMyRd = True
+        If Abs(Medz) > MzRd Then MzEdGreaterMzRd = True
+        If Abs(Vedy) > VRd_y Then VyEdGreaterVyRd = True
+        If Abs(Vedz) > VRd_z Then VzEdGreaterVzRd = True
 
         'Se a temperatura for de 20ºC
         If temperature = 20 Then
@@ -137,7 +137,7 @@ Partial Public Class clsCrossSectionTemp
             ' however close, takes the second block, whose text quotes the temperature. Within
             ' each block only the first matching branch raises, so the order of the tests decides
             ' which error number and message appear.
-            If (VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
+            If (Not NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
 
                 ' Forces are multiplied by 0.001 to show kN and moments by 0.000001 to show kNm,
                 ' each rounded to three decimals by FormatarNum. Example: VRd_y = 614878 N prints
@@ -162,7 +162,7 @@ Partial Public Class clsCrossSectionTemp
                 ' covers shear and axial overload, 1039 My alone and 1040 Mz alone.
                 Err.Raise(1034, , msg)
 
-            ElseIf (VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
 
                 'Alerta o utilizador de que Esforço transverso e Momento fletor são maiores que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ") & vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -179,7 +179,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1034, , msg)
 
-            ElseIf (VyEdGreaterVyRd And MyEdGreaterMyRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd And MyEdGreaterMyRd) Then
 
                 'Alerta o utilizador de que Esforço transverso e Momento fletor são maiores que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -192,7 +192,7 @@ Partial Public Class clsCrossSectionTemp
                 ' the branches that add axial overload to a y-axis failure.
                 Err.Raise(1035, , msg)
 
-            ElseIf (VzEdGreaterVzRd And MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And VzEdGreaterVzRd And MzEdGreaterMzRd) Then
 
                 'Alerta o utilizador de que Esforço transverso e Momento fletor são maiores que a resistência de cálculo
                 msg = T.T("The design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -205,7 +205,7 @@ Partial Public Class clsCrossSectionTemp
                 ' the branches that add axial overload to a z-axis failure.
                 Err.Raise(1036, , msg)
 
-            ElseIf (MyEdGreaterMyRd And MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
 
                 msg = T.T("The design moment about the y-y axis is higher than the design")
                 msg &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum(MyRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2"
@@ -220,7 +220,7 @@ Partial Public Class clsCrossSectionTemp
                 ' blocks.
                 Err.Raise(1037, , msg)
 
-            ElseIf (VyEdGreaterVyRd And VzEdGreaterVzRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ") & vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -231,7 +231,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1038, , msg)
 
-            ElseIf (VyEdGreaterVyRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -244,7 +244,7 @@ Partial Public Class clsCrossSectionTemp
                 ' and for axial overload alone. Only the message text tells these cases apart.
                 Err.Raise(1038, , msg)
 
-            ElseIf (VzEdGreaterVzRd) Then
+            ElseIf (Not NedGreaterNRd And VzEdGreaterVzRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -255,7 +255,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1038, , msg)
 
-            ElseIf (MyEdGreaterMyRd) Then
+            ElseIf (Not NedGreaterNRd And MyEdGreaterMyRd) Then
 
                 msg = T.T("The design moment about the y-y axis is higher than the design")
                 msg &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum(MyRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2"
@@ -264,7 +264,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1039, , msg)
 
-            ElseIf (MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And MzEdGreaterMzRd) Then
 
                 msg = T.T("The design moment about the z-z axis is higher than the design")
                 msg &= vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum(MzRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
@@ -277,7 +277,7 @@ Partial Public Class clsCrossSectionTemp
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("for time t=0 (=") & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
-                msg = T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ") & vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ") & vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr
 
@@ -295,7 +295,7 @@ Partial Public Class clsCrossSectionTemp
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("for time t=0 (=") & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
-                msg = T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN according to EN1993-1-2 ")
                 msg &= vbCr
                 msg &= vbCr & T.T("and the design moment about the y-y axis is higher than the design") & vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum(MyRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2"
 
@@ -307,7 +307,7 @@ Partial Public Class clsCrossSectionTemp
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("for time t=0 (=") & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
-                msg = T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
                 msg &= vbCr
                 msg &= vbCr & T.T("and the design moment about the z-z axis is higher than the design") & vbCr & T.T("resistance moment for time t=0 (=") & FormatarNum(MzRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
 
@@ -332,7 +332,8 @@ Partial Public Class clsCrossSectionTemp
             ElseIf (NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
-                msg = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("for time t=0 (=") & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
@@ -345,7 +346,8 @@ Partial Public Class clsCrossSectionTemp
             ElseIf (NedGreaterNRd And VyEdGreaterVyRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
-                msg = T.T("The design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("for time t=0 (=") & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr
 
@@ -356,7 +358,8 @@ Partial Public Class clsCrossSectionTemp
             ElseIf (NedGreaterNRd And VzEdGreaterVzRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
-                msg = T.T("The design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("for time t=0 (=") & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
+                msg &= T.T("and the design shear about the z-z axis is higher than the design resistance shear for time t=0 (=") & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr
 
@@ -398,7 +401,7 @@ Partial Public Class clsCrossSectionTemp
 
         Else
 
-            If (VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
+            If (Not NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
 
                 ' temperature is a Double joined with its default string form, so a whole value
                 ' such as 550 prints without decimals and a fractional one prints in full.
@@ -418,7 +421,7 @@ Partial Public Class clsCrossSectionTemp
                 ' changes, from "time t=0" to the given temperature.
                 Err.Raise(1034, , msg)
 
-            ElseIf (VyEdGreaterVyRd And MyEdGreaterMyRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd And MyEdGreaterMyRd) Then
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -429,7 +432,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1035, , msg)
 
-            ElseIf (VzEdGreaterVzRd And MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And VzEdGreaterVzRd And MzEdGreaterMzRd) Then
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -440,7 +443,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1036, , msg)
 
-            ElseIf (MyEdGreaterMyRd And MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
 
                 msg = T.T("The design moment about the y-y axis is higher than the design")
                 msg &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum(MyRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2"
@@ -452,7 +455,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1037, , msg)
 
-            ElseIf (VyEdGreaterVyRd And VzEdGreaterVzRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd) Then
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -465,7 +468,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1038, , msg)
 
-            ElseIf (VyEdGreaterVyRd) Then
+            ElseIf (Not NedGreaterNRd And VyEdGreaterVyRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -476,7 +479,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1038, , msg)
 
-            ElseIf (VzEdGreaterVzRd) Then
+            ElseIf (Not NedGreaterNRd And VzEdGreaterVzRd) Then
 
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
@@ -487,7 +490,7 @@ Partial Public Class clsCrossSectionTemp
 
                 Err.Raise(1038, , msg)
 
-            ElseIf (MyEdGreaterMyRd) Then
+            ElseIf (Not NedGreaterNRd And MyEdGreaterMyRd) Then
 
                 msg = T.T("The design moment about the y-y axis is higher than the design")
                 msg &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum(MyRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2"
@@ -497,7 +500,7 @@ Partial Public Class clsCrossSectionTemp
                 ' A y-axis moment failure alone raises 1039, the same as at ambient temperature.
                 Err.Raise(1039, , msg)
 
-            ElseIf (MzEdGreaterMzRd) Then
+            ElseIf (Not NedGreaterNRd And MzEdGreaterMzRd) Then
 
                 msg = T.T("The design moment about the z-z axis is higher than the design")
                 msg &= vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum(MzRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
@@ -509,7 +512,8 @@ Partial Public Class clsCrossSectionTemp
 
             ElseIf (NedGreaterNRd And VyEdGreaterVyRd And VzEdGreaterVzRd And MyEdGreaterMyRd And MzEdGreaterMzRd) Then
 
-                msg = T.T("The design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
                 msg &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr
@@ -526,7 +530,7 @@ Partial Public Class clsCrossSectionTemp
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
-                msg = T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
                 msg &= vbCr
                 msg &= vbCr & T.T("and the design moment about the y-y axis is higher than the design") & vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum(MyRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2"
 
@@ -538,7 +542,7 @@ Partial Public Class clsCrossSectionTemp
 
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2") & vbCr
-                msg = T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
                 msg &= vbCr
                 msg &= vbCr & T.T("and the design moment about the z-z axis is higher than the design") & vbCr & T.T("resistance moment at ") & temperature & " ºC (=" & FormatarNum(MzRd * 0.000001, 3) & T.T(" kNm) according to ") & vbCrLf & "EN 1993-1-2!"
 
@@ -564,7 +568,7 @@ Partial Public Class clsCrossSectionTemp
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 msg &= vbCr
-                msg = T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr & T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
@@ -579,7 +583,7 @@ Partial Public Class clsCrossSectionTemp
                 'Alerta o utilizador de que o Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 msg &= vbCr
-                msg = T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the y-y axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_y * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr
 
@@ -592,7 +596,7 @@ Partial Public Class clsCrossSectionTemp
                 'Alerta o utilizador de que Esforço transverso é maior que a resistência de cálculo
                 msg = T.T("The axial load is higher than the resistance axial load") & vbCr & T.T("at ") & temperature & " ºC (=" & FormatarNum(NRd * 0.001, 3) & T.T(" kN), from clause 4.2.3 of EN 1993-1-2")
                 msg &= vbCr
-                msg = T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
+                msg &= T.T("and the design shear about the z-z axis is higher than the design resistance shear at ") & temperature & " ºC (=" & FormatarNum(VRd_z * 0.001, 3) & T.T(" kN) according to EN1993-1-2 ")
 
                 msg &= vbCr
 
