@@ -63,7 +63,7 @@ Partial Public Class clsCrossSectionTemp
             ElseIf Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3 Then
                 ' This is the 20 °C check, so it divides by gamaM0 and not gamaMfi.
                 Mndy20 = (Profile.Wply - Beta * Alfa1) * Profile.fy20 / (gamaM0)
-            Else
+            ElseIf Medy <> 0 Then
                 ' Any axis that is not class 1, 2 or 3 with nonzero moment and shear lands here,
                 ' and Err.Raise aborts the whole calculation.
                 Dim Msg As String = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
@@ -87,7 +87,7 @@ Partial Public Class clsCrossSectionTemp
                 Mndz20 = Shear.Mrd_V_3(False, Vedz, Vplrd_z, True, False)
             ElseIf Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3 Then
                 Mndz20 = (Profile.Wplz - Beta_z * Alfa2) * Profile.fy20 / (gamaM0)
-            Else
+            ElseIf Medz <> 0 Then
                 Dim Msg As String = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Msg)
             End If
@@ -124,8 +124,8 @@ Partial Public Class clsCrossSectionTemp
         ' shear buckling.
         ShearBucklingIsNecessary = (Profile.h - 2 * Profile.tf) / Profile.tw > 72 / eta_shear * Profile.epsilon
 
+        Dim TextAux As String = ""
         If ShearBucklingIsNecessary Then
-            Dim TextAux As String = ""
             TextAux = T.T("The shear buckling resistance must be checked according to EN 1993-1-5. The program doesn´t make this verification.")
         End If
 
@@ -144,7 +144,7 @@ Partial Public Class clsCrossSectionTemp
             '--------> MVV <-------
             'Calculo da temperatura critica
 
-            If Medy <> 0 And Vedy <> 0 And Profile.classeVMy = 3 Or Medz <> 0 And Vedz <> 0 And Profile.classeVMz = 3 Then
+            If Medy <> 0 And Profile.classeVMy = 3 Or Medz <> 0 And Profile.classeVMz = 3 Then
                 ' A 0.1 step on a Double accumulates rounding, so tc is only close to exact
                 ' tenths. If nothing fails, tc keeps the last loop value.
                 For tc As Double = 20 To 1199 Step 0.1
@@ -180,7 +180,7 @@ Partial Public Class clsCrossSectionTemp
                         End If
                     End If
                 Next
-            ElseIf Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3 Or Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3 Then
+            ElseIf Medy <> 0 And Profile.classeVMy < 3 Or Medz <> 0 And Profile.classeVMz < 3 Then
                 For tc As Double = 20 To 1199 Step 0.1
                     MV.tc = tc
 
@@ -245,7 +245,7 @@ Partial Public Class clsCrossSectionTemp
             ShearAffect_z = True
             'Calculo da temperatura critica
 
-            If Medy <> 0 And Vedy <> 0 And Profile.classeVMy = 3 Or Medz <> 0 And Vedz <> 0 And Profile.classeVMz = 3 Then
+            If Medy <> 0 And Profile.classeVMy = 3 Or Medz <> 0 And Profile.classeVMz = 3 Then
 
                 For tc As Double = 20 To 1199 Step 0.1
                     MV.tc = tc
@@ -274,7 +274,7 @@ Partial Public Class clsCrossSectionTemp
                     End If
                 Next
 
-            ElseIf Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3 Or Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3 Then
+            ElseIf Medy <> 0 And Profile.classeVMy < 3 Or Medz <> 0 And Profile.classeVMz < 3 Then
                 For tc As Double = 20 To 1199 Step 0.1
                     MV.tc = tc
                     Vrd_y = Profile.Av(True, eta_shear) * Profile.fy20 * kfy(MV.tc, isClass4) / (Sqrt(3) * gamaMfi)
@@ -329,7 +329,7 @@ Partial Public Class clsCrossSectionTemp
             ShearAffect_z = False
             'Calculo da temperatura critica
 
-            If Medy <> 0 And Vedy <> 0 And Profile.classeVMy = 3 Or Medz <> 0 And Vedz <> 0 And Profile.classeVMz = 3 Then
+            If Medy <> 0 And Profile.classeVMy = 3 Or Medz <> 0 And Profile.classeVMz = 3 Then
 
                 For tc As Double = 20 To 1199 Step 0.1
                     MV.tc = tc
@@ -355,7 +355,7 @@ Partial Public Class clsCrossSectionTemp
                         End If
                     End If
                 Next
-            ElseIf Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3 Or Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3 Then
+            ElseIf Medy <> 0 And Profile.classeVMy < 3 Or Medz <> 0 And Profile.classeVMz < 3 Then
                 For tc As Double = 20 To 1199 Step 0.1
                     MV.tc = tc
                     Vrd_y = Profile.Av(True, eta_shear) * Profile.fy20 * kfy(MV.tc, isClass4) / (Sqrt(3) * gamaMfi)
@@ -408,6 +408,7 @@ Partial Public Class clsCrossSectionTemp
         End If
 
         ' tc remains 0 only if none of the four shear branches matched.
+        If TextAux <> "" Then MV.TextRes &= vbCr & TextAux
         Return MV
     End Function
 End Class
