@@ -343,7 +343,7 @@ Public Class clsGeneric
                             Case Is > 300 : resultado = 0.64 - 0.04 * (temperatura - 300) / 100
                             Case Is > 200 : resultado = 0.68 - 0.04 * (temperatura - 200) / 100
                             Case Is > 100 : resultado = 0.82 - 0.14 * (temperatura - 100) / 100
-                            Case Is > 20 : resultado = 1 - 0.18 * (temperatura - 100) / 100
+                            Case Is > 20 : resultado = 1 - 0.18 * (temperatura - 20) / 80
                             Case Is <= 20 : resultado = 1
                         End Select
                         Return resultado
@@ -354,7 +354,7 @@ Public Class clsGeneric
                             Case Is > 1100 : resultado = 0.05 - 0.05 * (temperatura - 1100) / 100
                             Case Is > 1000 : resultado = 0.1 - 0.05 * (temperatura - 1000) / 100
                             Case Is > 900 : resultado = 0.19 - 0.09 * (temperatura - 900) / 100
-                            Case Is > 800 : resultado = 0.4 - 0.01 * (temperatura - 800) / 100
+                            Case Is > 800 : resultado = 0.4 - 0.21 * (temperatura - 800) / 100
                             Case Is > 700 : resultado = 0.51 - 0.11 * (temperatura - 700) / 100
                             Case Is > 600 : resultado = 0.61 - 0.1 * (temperatura - 600) / 100
                             Case Is > 500 : resultado = 0.63 - 0.02 * (temperatura - 500) / 100
@@ -362,7 +362,7 @@ Public Class clsGeneric
                             Case Is > 300 : resultado = 0.71 - 0.05 * (temperatura - 300) / 100
                             Case Is > 200 : resultado = 0.76 - 0.05 * (temperatura - 200) / 100
                             Case Is > 100 : resultado = 0.88 - 0.12 * (temperatura - 100) / 100
-                            Case Is > 20 : resultado = 1 - 0.12 * (temperatura - 100) / 100
+                            Case Is > 20 : resultado = 1 - 0.12 * (temperatura - 20) / 80
                             Case Is <= 20 : resultado = 1
                         End Select
                         Return resultado
@@ -381,7 +381,7 @@ Public Class clsGeneric
                             Case Is > 300 : resultado = 0.77 - 0.05 * (temperatura - 300) / 100
                             Case Is > 200 : resultado = 0.83 - 0.06 * (temperatura - 200) / 100
                             Case Is > 100 : resultado = 0.89 - 0.06 * (temperatura - 100) / 100
-                            Case Is > 20 : resultado = 1 - 0.11 * (temperatura - 100) / 100
+                            Case Is > 20 : resultado = 1 - 0.11 * (temperatura - 20) / 80
                             Case Is <= 20 : resultado = 1
                         End Select
                         Return resultado
@@ -423,7 +423,7 @@ Public Class clsGeneric
                             Case Is > 300 : resultado = 0.75 - 0.03 * (temperatura - 300) / 100
                             Case Is > 200 : resultado = 0.8 - 0.05 * (temperatura - 200) / 100
                             Case Is > 100 : resultado = 0.91 - 0.11 * (temperatura - 100) / 100
-                            Case Is > 20 : resultado = 1 - 0.09 * (temperatura - 100) / 100
+                            Case Is > 20 : resultado = 1 - 0.09 * (temperatura - 20) / 80
                             Case Is <= 20 : resultado = 1
                         End Select
                         Return resultado
