@@ -59,9 +59,9 @@ Public Class clsMcr
                 ' A non-negative psi_f scales the half-distance by 0.8; a negative one uses it in
                 ' full.
                 If mcr.psi_f >= 0 Then
-                    mcr.zj = 0.8 * psi_f * (hflanges / 2)
+                    mcr.zj = 0.8 * mcr.psi_f * (hflanges / 2)
                 Else
-                    mcr.zj = psi_f * (hflanges / 2)
+                    mcr.zj = mcr.psi_f * (hflanges / 2)
                 End If
                 If position_zg = PointOfLoadEnum.UpperFlange Then
                     ' The upper and lower flange values differ by exactly h, and the shear centre
@@ -80,7 +80,7 @@ Public Class clsMcr
                 ConstMcr(L, kz, psi, BendingMomentDiagram, load, moment, same)
                 ' The shear modulus is taken as E/2.6, which is E/(2(1+0.3)) for a Poisson's ratio
                 ' of 0.3. The coefficient fields must already hold this call's values.
-                mcr.Mcr = C1 * Math.PI ^ 2 * .E * .Inz / (kz * L) ^ 2 * (((kz / kw) ^ 2 * .Iw / .Inz + (kz * L) ^ 2 * .E / 2.6 * .It / (Math.PI ^ 2 * .E * .Inz) + (C2 * zg - C3 * zj) ^ 2) ^ 0.5 - (C2 * zg - C3 * zj))
+                mcr.Mcr = C1 * Math.PI ^ 2 * .E * .Inz / (kz * L) ^ 2 * (((kz / kw) ^ 2 * .Iw / .Inz + (kz * L) ^ 2 * .E / 2.6 * .It / (Math.PI ^ 2 * .E * .Inz) + (C2 * mcr.zg - C3 * mcr.zj) ^ 2) ^ 0.5 - (C2 * mcr.zg - C3 * mcr.zj))
                 mcr.C1 = C1
                 mcr.C2 = C2
                 mcr.C3 = C3
@@ -96,7 +96,7 @@ Public Class clsMcr
                 End If
                 ConstMcr(L, kz, psi, BendingMomentDiagram, load, moment, same)
                 ' Here neither C3 nor zj takes part, and mcr.C3 is not set.
-                mcr.Mcr = C1 * Math.PI ^ 2 * .E * .Inz / (kz * L) ^ 2 * (((kz / kw) ^ 2 * .Iw / .Inz + (kz * L) ^ 2 * .E / 2.6 * .It / (Math.PI ^ 2 * .E * .Inz) + (C2 * zg) ^ 2) ^ 0.5 - C2 * zg)
+                mcr.Mcr = C1 * Math.PI ^ 2 * .E * .Inz / (kz * L) ^ 2 * (((kz / kw) ^ 2 * .Iw / .Inz + (kz * L) ^ 2 * .E / 2.6 * .It / (Math.PI ^ 2 * .E * .Inz) + (C2 * mcr.zg) ^ 2) ^ 0.5 - C2 * mcr.zg)
                 mcr.C1 = C1
                 mcr.C2 = C2
             End If
