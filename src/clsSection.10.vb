@@ -344,11 +344,9 @@ Partial Public Class clsSection
                             End If
                         End If
 
-                        ' This class 3/4 check is gated on classeMy(), which is called twice, not
-                        ' on res. When classeMy() returns 1 or 2, res keeps the value set just
-                        ' above, which is 0 if neither the class 1 test nor the class 2 test
-                        ' passed.
-                        If classeMy() <> 1 And classeMy() <> 2 Then
+                        ' This class 3/4 check is gated on res, so res always ends between 1 and
+                        ' 4 here.
+                        If res <> 1 And res <> 2 Then
 
                             psi = (-1) * (zgg / (h - zgg))
 
@@ -420,7 +418,7 @@ Partial Public Class clsSection
                             End If
                         End If
 
-                        ' Unlike the cold branch, this check is gated on res, so res always ends
+                        ' As in the cold branch, this check is gated on res, so res always ends
                         ' between 1 and 4 here.
                         If res <> 1 And res <> 2 Then
 
