@@ -87,11 +87,11 @@ Partial Public Class clsSection
                         hw = h - tff * 3
                         bf = b - tff * 3
                     End If
-                    If hw / tff <= 72 * epsilon() And bf / tff <= 33 * epsilon() Then
+                    If bf / tff <= 72 * epsilon() And hw / tff <= 33 * epsilon() Then
                         classeM = 1
-                    ElseIf hw / tff <= 83 * epsilon() And bf / tff <= 38 * epsilon() Then
+                    ElseIf bf / tff <= 83 * epsilon() And hw / tff <= 38 * epsilon() Then
                         classeM = 2
-                    ElseIf hw / tff <= 124 * epsilon() And bf / tff <= 42 * epsilon() Then
+                    ElseIf bf / tff <= 124 * epsilon() And hw / tff <= 42 * epsilon() Then
                         classeM = 3
                     Else
                         classeM = 4
@@ -99,16 +99,16 @@ Partial Public Class clsSection
 
 
                     SectionClass.VMz_Web = 0
-                    If hw / tff <= 72 * epsilon() Then SectionClass.VMz_Web = 1
-                    If hw / tff <= 83 * epsilon() And SectionClass.VMz_Web = 0 Then SectionClass.VMz_Web = 2
-                    If hw / tff <= 124 * epsilon() And SectionClass.VMz_Web = 0 Then SectionClass.VMz_Web = 3
-                    If hw / tff > 124 * epsilon() And SectionClass.VMz_Web = 0 Then SectionClass.VMz_Web = 4
+                    If bf / tff <= 72 * epsilon() Then SectionClass.VMz_Web = 1
+                    If bf / tff <= 83 * epsilon() And SectionClass.VMz_Web = 0 Then SectionClass.VMz_Web = 2
+                    If bf / tff <= 124 * epsilon() And SectionClass.VMz_Web = 0 Then SectionClass.VMz_Web = 3
+                    If bf / tff > 124 * epsilon() And SectionClass.VMz_Web = 0 Then SectionClass.VMz_Web = 4
 
                     SectionClass.VMz_Flange = 0
-                    If bf / tff <= 33 * epsilon() Then SectionClass.VMz_Flange = 1
-                    If bf / tff <= 38 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 2
-                    If bf / tff <= 42 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 3
-                    If bf / tff > 42 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 4
+                    If hw / tff <= 33 * epsilon() Then SectionClass.VMz_Flange = 1
+                    If hw / tff <= 38 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 2
+                    If hw / tff <= 42 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 3
+                    If hw / tff > 42 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 4
 
             End Select
         Else
@@ -135,8 +135,8 @@ Partial Public Class clsSection
                         SectionClass.VMz_Flange = 0
                         If cf / tf <= 10 * epsilon() Then SectionClass.VMz_Flange = 1
                         If cf / tf <= 10.4 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 2
-                        If cf / tf <= 18.1 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 3
-                        If cf / tf > 18.1 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 4
+                        If cf / tf <= 18.1 * epsilon() * Math.Sqrt(ksigma) And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 3
+                        If cf / tf > 18.1 * epsilon() * Math.Sqrt(ksigma) And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 4
 
                         If cf / tf <= 10 * epsilon() Then
                             classeM = 1
@@ -152,8 +152,8 @@ Partial Public Class clsSection
                         SectionClass.VMz_Flange = 0
                         If cf / tf <= 9 * epsilon() Then SectionClass.VMz_Flange = 1
                         If cf / tf <= 9.4 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 2
-                        If cf / tf <= 16.7 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 3
-                        If cf / tf > 16.7 * epsilon() And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 4
+                        If cf / tf <= 16.7 * epsilon() * Math.Sqrt(ksigma) And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 3
+                        If cf / tf > 16.7 * epsilon() * Math.Sqrt(ksigma) And SectionClass.VMz_Flange = 0 Then SectionClass.VMz_Flange = 4
 
 
                         If cf / tf <= 9 * epsilon() Then
