@@ -731,8 +731,9 @@ Partial Public Class clsSection '-----------------------------------------------
                 End If
                 '---------------------------------------------------------------------------------
             Case "S275 NH/NLH (EN 10219-1)"
-                ' This case and the two after it do not assign profile.E, so it keeps whatever
-                ' value it already holds.
+                ' This case and the two after it assign profile.E in the same way as the other
+                ' carbon grades.
+                profile.E = 210 * GPa_units
                 fy = 275
                 yieldnamber = "EN 10219-1"
                 Dim t33 As Double = thickness
@@ -748,6 +749,7 @@ Partial Public Class clsSection '-----------------------------------------------
                 End If
                 '-----------------------------------------------------------------------------------------------------
             Case "S355 NH/NLH (EN 10219-1)"
+                profile.E = 210 * GPa_units
                 fy = 355
                 yieldnamber = "EN 10219-1"
                 Dim t34 As Double = thickness
@@ -763,6 +765,7 @@ Partial Public Class clsSection '-----------------------------------------------
                 End If
                 '-----------------------------------------------------------------------------------------------------
             Case "S460 NH/NLH (EN 10219-1)"
+                profile.E = 210 * GPa_units
                 fy = 460
                 yieldnamber = "EN 10219-1"
                 Dim t35 As Double = thickness
