@@ -37,7 +37,7 @@ Partial Public Class clsSection
         If profile.ActualTipoAco = enumTiposAco.InoxidavelCold Then tmaxfyi = 6
         If profile.ActualTipoAco = enumTiposAco.InoxidavelHot1 Then tmaxfyi = 12
         If profile.ActualTipoAco = enumTiposAco.InoxidavelHot2 Then tmaxfyi = 75
-        If profile.ActualTipoAco = enumTiposAco.BarsRodsSections Then tmaxfyi = 275
+        If profile.ActualTipoAco = enumTiposAco.BarsRodsSections Then tmaxfyi = 250
 
         grade_aux_text = T.T("Other")
         grade_text = selected_steel
@@ -564,14 +564,17 @@ Partial Public Class clsSection
 
         kSig = 4
         slend = b_aux1 / tw / (28.4 * epsilon * Math.Sqrt(kSig))
-        ' Unlike the flange, the web reduction does not branch on the steel type.
-        If My.Settings.HowToCalculateCS = 0 Then
-            If slend <= 0.5 + Math.Sqrt(0.085 - 0.055 * phi) Then
-                ro = 1
-            Else : ro = Math.Min((slend - 0.055 * (3 + phi)) / (slend ^ 2), 1)
+        ' Like the flange, the web reduction branches on the steel type.
+        If ActualTipoAco = enumTiposAco.Carbono Then
+            If My.Settings.HowToCalculateCS = 0 Then
+                If slend <= 0.5 + Math.Sqrt(0.085 - 0.055 * phi) Then
+                    ro = 1
+                Else : ro = Math.Min((slend - 0.055 * (3 + phi)) / (slend ^ 2), 1)
+                End If
+            ElseIf My.Settings.HowToCalculateCS = 1 Then
+                ro = Math.Min(((slend + 0.9 - (0.26 / epsilon)) ^ 1.5 - 0.055 * (3 + phi)) / ((slend + 0.9 - 0.26 / epsilon) ^ 3), 1)
             End If
-        ElseIf My.Settings.HowToCalculateCS = 1 Then
-            ro = Math.Min(((slend + 0.9 - (0.26 / epsilon)) ^ 1.5 - 0.055 * (3 + phi)) / ((slend + 0.9 - 0.26 / epsilon) ^ 3), 1)
+        Else : ro = Math.Min((0.772 / slend) - (0.125 / slend ^ 2), 1)
         End If
         Aeffwr = (1 - ro) * b_aux1 * tw
 
