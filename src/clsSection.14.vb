@@ -168,9 +168,9 @@ Partial Public Class clsSection
             'check for convergence
             difference = Math.Abs(((zgg * A - BMed_Zg1 * Iy_Flange - BMed_Zg2 * M) / N) - z_G)
             ' Numeric mode has no pass limit; a NaN difference compares false and ends the loop.
-            ' Count mode uses <= here, so it runs IterationsNumber + 1 passes; the other three
-            ' functions use <.
-            largeDifference = ((ConvergenceCriteria.Numeric) And (difference >= ConvergenceCriteria.NumericalValue)) Or (Not ConvergenceCriteria.Numeric And (iter <= ConvergenceCriteria.IterationsNumber))
+            ' Count mode runs exactly IterationsNumber passes, as in the other three
+            ' functions.
+            largeDifference = ((ConvergenceCriteria.Numeric) And (difference >= ConvergenceCriteria.NumericalValue)) Or (Not ConvergenceCriteria.Numeric And (iter < ConvergenceCriteria.IterationsNumber))
         Loop While largeDifference
         'Computing the properties of the effective profile
         N = A - Iy_Flange - M
