@@ -639,10 +639,9 @@ Partial Public Class clsSection
 
                             End If
                             If Not (SectionClass.NMy_Web = 1 Or SectionClass.NMy_Web = 2) Then
-                                ' This web psi equals the N = 0 value of the formula used for
-                                ' classeNMy above. When both blocks run, this later write is the
-                                ' psi_NMy that remains.
-                                psi = -(zgg) / (h - zgg)
+                                ' This web psi uses the same formula as classeNMy above. When both
+                                ' blocks run, this later write is the psi_NMy that remains.
+                                psi = N / (Me.Aorig * fy20) * (1 + zgg / (h - zgg)) - (zgg) / (h - zgg)
                                 Me.ParametersClass.psi_NMy = psi
 
                                 If psi > 0 Then
@@ -724,9 +723,9 @@ Partial Public Class clsSection
                             End If
 
                             If Not (SectionClass.NMy_Web = 1 Or SectionClass.NMy_Web = 2) Then
-                                ' Same as the InoxidavelCold branch: psi here comes from zgg and h
-                                ' alone. When both blocks run, this value overwrites psi_NMy.
-                                psi = -(zgg) / (h - zgg)
+                                ' Same as the InoxidavelCold branch: psi here uses the formula of
+                                ' classeNMy above, including N. When both blocks run, this value overwrites psi_NMy.
+                                psi = N / (Me.Aorig * fy20) * (1 + zgg / (h - zgg)) - (zgg) / (h - zgg)
                                 Me.ParametersClass.psi_NMy = psi
 
                                 If psi > 0 Then
