@@ -437,12 +437,14 @@ Partial Public Class clsSection
                 Case Else 'H
                     Dim bts2, hts2 As Double
                     bts2 = Me.tw
+                    ' For minor-axis bending the walls along b act as the webs, so hts2 takes
+                    ' the b side and bf the h side here.
                     If Me.r = 0 And Me.UserDefined = True Then
-                        hts2 = Me.h - bts2 * 2
-                        bf = Me.b - bts2 * 2
+                        hts2 = Me.b - bts2 * 2
+                        bf = Me.h - bts2 * 2
                     Else
-                        hts2 = Me.h - bts2 * 3
-                        bf = Me.b - bts2 * 3
+                        hts2 = Me.b - bts2 * 3
+                        bf = Me.h - bts2 * 3
                     End If
 
                     alfa = 1 / 2 + N / (4 * hts2 * Me.tw * Me.fy20)
