@@ -106,22 +106,22 @@ Partial Public Class clsSection
                     End If
 
                     ' A1 is 0.5 for N = 0, grows with positive N and is capped at 1.
-                    A1 = 0.5 + N / (4 * X6 * tw * fy20)
-                    If FireDesign Then A1 = 0.5 + N / (4 * X6 * tw * kfy(Temperature, False, False) * fy20)
+                    A1 = 0.5 + N / (4 * X5 * tw * fy20)
+                    If FireDesign Then A1 = 0.5 + N / (4 * X5 * tw * kfy(Temperature, False, False) * fy20)
                     If A1 > 1 Then A1 = 1
 
                     ' Both formulas meet at A1 = 0.5: 396 / 5.5 = 72 = 36 / 0.5, and 456 / 5.5 ≈
                     ' 82.9 against 41.5 / 0.5 = 83.
                     If A1 > 0.5 Then
-                        If X6 / tw <= 396 * epsilon() / (13 * A1 - 1) And X5 / X7 <= 33 * epsilon() Then
+                        If X5 / tw <= 396 * epsilon() / (13 * A1 - 1) And X6 / X7 <= 33 * epsilon() Then
                             classeNMzTemp = 1
-                        ElseIf X6 / tw <= 456 * epsilon() / (13 * A1 - 1) And X5 / X7 <= 38 * epsilon() Then
+                        ElseIf X5 / tw <= 456 * epsilon() / (13 * A1 - 1) And X6 / X7 <= 38 * epsilon() Then
                             classeNMzTemp = 2
                         End If
                     Else
-                        If X6 / tw <= 36 * epsilon() / A1 And X5 / X7 <= 33 * epsilon() Then
+                        If X5 / tw <= 36 * epsilon() / A1 And X6 / X7 <= 33 * epsilon() Then
                             classeNMzTemp = 1
-                        ElseIf X6 / tw <= 41.5 * epsilon() / A1 And X5 / X7 <= 38 * epsilon() Then
+                        ElseIf X5 / tw <= 41.5 * epsilon() / A1 And X6 / X7 <= 38 * epsilon() Then
                             classeNMzTemp = 2
                         End If
                     End If
@@ -135,13 +135,13 @@ Partial Public Class clsSection
                         ' A2 = -1, which N = 0 gives, takes the second formula: 62 * 2 * 1 = 124,
                         ' close to 42 / 0.34 ≈ 123.5 from the first.
                         If A2 > -1 Then
-                            If X6 / tw <= 42 * epsilon() / (0.67 + 0.33 * A2) And X5 / X7 <= 42 * epsilon() Then
+                            If X5 / tw <= 42 * epsilon() / (0.67 + 0.33 * A2) And X6 / X7 <= 42 * epsilon() Then
                                 classeNMzTemp = 3
                             Else
                                 classeNMzTemp = 4
                             End If
                         Else
-                            If X6 / tw <= 62 * epsilon() * (1 - A2) * Sqrt(-A2) And X5 / X7 <= 42 * epsilon() Then
+                            If X5 / tw <= 62 * epsilon() * (1 - A2) * Sqrt(-A2) And X6 / X7 <= 42 * epsilon() Then
                                 classeNMzTemp = 3
                             Else
                                 classeNMzTemp = 4
