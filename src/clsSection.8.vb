@@ -95,10 +95,10 @@ Partial Public Class clsSection
                             'già classificata
                         Else
                             ' Worked example: at aux = -1 (pure bending) the limit is 62 * 2 * 1 =
-                            ' 124 * epsilon(). At aux = -0.5 it is about 65.8 * epsilon().
-                            If a1 / tw <= (62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
+                            ' 124 * epsilon(). At aux = -0.5 it is about 83.2 * epsilon().
+                            If a1 / tw <= If(aux > -1, (42 * epsilon()) / (0.67 + 0.33 * aux), 62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
                                 SectionClass.FTMy_Web = 3
-                            ElseIf a1 / tw > (62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
+                            ElseIf a1 / tw > If(aux > -1, (42 * epsilon()) / (0.67 + 0.33 * aux), 62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
                                 SectionClass.FTMy_Web = 4
                             End If
                         End If
@@ -114,7 +114,7 @@ Partial Public Class clsSection
                         Else
                             ' Class 3 also needs the flange within 14 * epsilon(). If either part
                             ' fails, the section is class 4.
-                            If a1 / tw <= (62 * epsilon() * (1 - aux) * Sqrt(-aux)) And a0 / tf <= 14 * epsilon() Then
+                            If a1 / tw <= If(aux > -1, (42 * epsilon()) / (0.67 + 0.33 * aux), 62 * epsilon() * (1 - aux) * Sqrt(-aux)) And a0 / tf <= 14 * epsilon() Then
                                 Result_fmy = 3
                             Else
                                 Result_fmy = 4
@@ -300,9 +300,9 @@ Partial Public Class clsSection
                         If SectionClass.FTMy_Web = 1 Or SectionClass.FTMy_Web = 2 Then
                             'già classificata
                         Else
-                            If c / tw <= (62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
+                            If c / tw <= If(aux > -1, (42 * epsilon()) / (0.67 + 0.33 * aux), 62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
                                 SectionClass.FTMy_Web = 3
-                            ElseIf c / tw > (62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
+                            ElseIf c / tw > If(aux > -1, (42 * epsilon()) / (0.67 + 0.33 * aux), 62 * epsilon() * (1 - aux) * Sqrt(-aux)) And SectionClass.FTMy_Web = 0 Then
                                 SectionClass.FTMy_Web = 4
                             End If
                         End If
@@ -314,7 +314,7 @@ Partial Public Class clsSection
                         If aux >= 0 Then
                             Result_fmy = 0
                         Else
-                            If c / tw <= (62 * epsilon() * (1 - aux) * Sqrt(-aux)) And b2e / tf <= 42 * epsilon() Then
+                            If c / tw <= If(aux > -1, (42 * epsilon()) / (0.67 + 0.33 * aux), 62 * epsilon() * (1 - aux) * Sqrt(-aux)) And b2e / tf <= 42 * epsilon() Then
                                 Result_fmy = 3
                             Else
                                 Result_fmy = 4
