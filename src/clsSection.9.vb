@@ -60,7 +60,7 @@ Partial Public Class clsSection
                         c1 = b / 2 - tw / 2 - r * Math.Sqrt(2)
                         c = h - tf * 2 - r * 2 * Math.Sqrt(2)
                     End If
-                    b_u = b / 2 - (N + (2 * b * tf - A * fy20)) / (4 * tf * fy20)
+                    b_u = b / 2 - (N + (2 * b * tf - A) * fy20) / (4 * tf * fy20)
                     'b_u limited to б_u <= b/2
                     If b_u > c1 Then b_u = b / 2
                     alpha = b_u / c1
@@ -139,11 +139,11 @@ Partial Public Class clsSection
                     ' The 2t deduction applies only to user-defined sections with zero root
                     ' radius. Every other section deducts 3t.
                     If (r = 0 And UserDefined = True) Then
-                        cbar = h - t * 2
-                        c1 = b - t * 2
+                        cbar = b - t * 2
+                        c1 = h - t * 2
                     Else
-                        cbar = h - t * 3
-                        c1 = b - t * 3
+                        cbar = b - t * 3
+                        c1 = h - t * 3
                     End If
                     ' Example: cbar = 180, tw = 6, fy20 = 235 and N = 100000 here give alpha = 0.5
                     ' + 100000/1015200 = 0.598. Alpha is clamped only from above.
@@ -177,9 +177,9 @@ Partial Public Class clsSection
                         End If
                         ' An overall class 1 or 2 needs both the web limit and the c1 limit to
                         ' pass. The web field above only needs its own limit.
-                        If cbar / tw <= 396 * epsilon() / (13 * alpha - 1) And (c1) / t <= 33 * epsilon() Then
+                        If cbar / tw <= 396 * epsilon() / (13 * alpha - 1) And (c1) / tf <= 33 * epsilon() Then
                             classeFTz = 1
-                        ElseIf cbar / tw <= 456 * epsilon() / (13 * alpha - 1) And (c1) / t <= 38 * epsilon() Then
+                        ElseIf cbar / tw <= 456 * epsilon() / (13 * alpha - 1) And (c1) / tf <= 38 * epsilon() Then
                             classeFTz = 2
                         End If
                     Else
@@ -189,9 +189,9 @@ Partial Public Class clsSection
                         If cbar / tw <= 41.5 * epsilon() / alpha And SectionClass.FTMz_Web = 0 Then
                             SectionClass.FTMz_Web = 2
                         End If
-                        If cbar / tw <= 36 * epsilon() / alpha And (c1) / t <= 33 * epsilon() Then
+                        If cbar / tw <= 36 * epsilon() / alpha And (c1) / tf <= 33 * epsilon() Then
                             classeFTz = 1
-                        ElseIf cbar / tw <= 41.5 * epsilon() / alpha And (c1) / t <= 38 * epsilon() Then
+                        ElseIf cbar / tw <= 41.5 * epsilon() / alpha And (c1) / tf <= 38 * epsilon() Then
                             classeFTz = 2
                         End If
                     End If
@@ -207,10 +207,10 @@ Partial Public Class clsSection
                             SectionClass.FTMz_Web = 0
                         Else
                             ' Example: psi_f = -1 gives a limit of 62*2*1 = 124 times epsilon().
-                            If cbar / tw <= 62 * epsilon() * (1 - psi_f) * Sqrt(-psi_f) And SectionClass.FTMz_Web = 0 Then
+                            If cbar / tw <= If(psi_f > -1, 42 * epsilon() / (0.67 + 0.33 * psi_f), 62 * epsilon() * (1 - psi_f) * Sqrt(-psi_f)) And SectionClass.FTMz_Web = 0 Then
                                 SectionClass.FTMz_Web = 3
                             End If
-                            If cbar / tw > 62 * epsilon() * (1 - psi_f) * Sqrt(-psi_f) And SectionClass.FTMz_Web = 0 Then
+                            If cbar / tw > If(psi_f > -1, 42 * epsilon() / (0.67 + 0.33 * psi_f), 62 * epsilon() * (1 - psi_f) * Sqrt(-psi_f)) And SectionClass.FTMz_Web = 0 Then
                                 SectionClass.FTMz_Web = 4
                             End If
                         End If
@@ -222,7 +222,7 @@ Partial Public Class clsSection
                         Else
                             ' Class 3 requires both the web limit and the flange limit of 42 times
                             ' epsilon().
-                            If cbar / tw <= 62 * epsilon() * (1 - psi_f) * Sqrt(-psi_f) And (c1) / tf <= 42 * epsilon() Then
+                            If cbar / tw <= If(psi_f > -1, 42 * epsilon() / (0.67 + 0.33 * psi_f), 62 * epsilon() * (1 - psi_f) * Sqrt(-psi_f)) And (c1) / tf <= 42 * epsilon() Then
                                 classeFTz = 3
                             Else
                                 classeFTz = 4
@@ -239,7 +239,7 @@ Partial Public Class clsSection
                         c1 = b / 2 - tw / 2 - r * Math.Sqrt(2)
                         c = h - tf * 2 - r * 2 * Math.Sqrt(2)
                     End If
-                    b_u = b / 2 - (N + (2 * b * tf - A * fy20)) / (4 * tf * fy20)
+                    b_u = b / 2 - (N + (2 * b * tf - A) * fy20) / (4 * tf * fy20)
                     'b_u limited to б_u <= b/2
                     If b_u > c1 Then b_u = b / 2
                     alpha = b_u / c1
