@@ -327,7 +327,7 @@ Partial Public Class clsSection
             Me.Wply = Me.tw * (vv - Me.t2) ^ 2 / 2 + Me.tw * (Me.h - Me.t1 - vv) ^ 2 / 2 + Me.b1 * Me.t1 * (Me.h - Me.t1 / 2 - vv) + Me.b2 * Me.t2 * (vv - Me.t2 / 2) + 2 * (0.8584073464102069 * (Me.r1 ^ 2) / 4) * (Me.h - Me.t1 - zv - vv) + 2 * (0.8584073464102069 * (Me.r2 ^ 2) / 4) * (vv - Me.t2 - irw)
 
         End If
-        Me.Wplz = Me.b1 * Me.t1 * Me.b1 / 4 + Me.b2 * Me.t2 * Me.b2 / 4 + (Me.h - Me.t1 - Me.t2) * Me.tw * Me.tw / 4 + 2 * (0.8584073464102069 * (Me.r1 ^ 2) / 4) * (Me.tw / 2 - zv) + 2 * (0.8584073464102069 * (Me.r2 ^ 2) / 4) * ((Me.tw / 2 - irw))
+        Me.Wplz = Me.b1 * Me.t1 * Me.b1 / 4 + Me.b2 * Me.t2 * Me.b2 / 4 + (Me.h - Me.t1 - Me.t2) * Me.tw * Me.tw / 4 + 2 * (0.8584073464102069 * (Me.r1 ^ 2) / 4) * (Me.tw / 2 + zv) + 2 * (0.8584073464102069 * (Me.r2 ^ 2) / 4) * ((Me.tw / 2 + irw))
 
         Dim alfa1, alfa2, alfa3, alfa4, alfa5, alfa6, alfa7 As Double
         Dim _alfa_r1, _alfa_r2 As Double
