@@ -13,7 +13,7 @@ Public Class clsTranslation
     End Function
     Public Sub ConvertAndCopy(ByVal txt As String)
         ' Line breaks are written back as literal "\n" before copying.
-        txt = Replace(txt, vbCr, vbCrLf)
+        txt = Replace(Replace(txt, vbCrLf, vbCr), vbCr, vbCrLf)
         Clipboard.SetText(Replace(txt, vbCrLf, "\n"))
     End Sub
 End Class
