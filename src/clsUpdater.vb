@@ -40,7 +40,7 @@ Public Class clsUpdater
             Dim request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(Url)
             request.Method = "GET"
 
-            Dim response As System.Net.HttpWebResponse = request.GetResponse()
+            Using response As System.Net.HttpWebResponse = request.GetResponse()
 
 
             Dim responseStream As System.IO.Stream = response.GetResponseStream()
@@ -60,6 +60,7 @@ Public Class clsUpdater
             responseStream.Close()
             response.Close()
             Return responseString
+            End Using
 
         Catch ex As Exception
             Return "err: " + ex.Message
@@ -82,7 +83,7 @@ Public Class clsUpdater
             requestStream.Write(postBuffer, 0, postBuffer.Length)
             requestStream.Close()
 
-            Dim response As System.Net.HttpWebResponse = request.GetResponse()
+            Using response As System.Net.HttpWebResponse = request.GetResponse()
 
 
             Dim responseStream As System.IO.Stream = response.GetResponseStream()
@@ -102,6 +103,7 @@ Public Class clsUpdater
             responseStream.Close()
             response.Close()
             Return responseString
+            End Using
 
         Catch ex As Exception
             Return "err: " + ex.Message
