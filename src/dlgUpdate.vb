@@ -24,8 +24,8 @@ Public Class dlgUpdate
         Try
             Dim th As System.Threading.Thread
             th = System.Threading.Thread.CurrentThread
-            th.Abort()
             Me._Cancel = True
+            updateCanceled = True
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
         Catch ex As Exception
@@ -49,18 +49,20 @@ Public Class dlgUpdate
         Dim Cancel As Boolean = False
         Dim _Aborted As Boolean
 
+        Dim _Response As WebResponse = Nothing
+        Dim _FileStream As System.IO.FileStream = Nothing
+        Dim _ResponseStream As IO.Stream = Nothing
+
         Try
             Dim _Req As WebRequest
-            Dim _Response As WebResponse
             _Error = False
             ProgressBar1.Value = 0
 
             _Req = WebRequest.Create(FIDESC4URL)
             _Req.Credentials = CredentialCache.DefaultCredentials
             _Response = _Req.GetResponse
-            Dim _FileStream As New System.IO.FileStream(SaveFile, IO.FileMode.Create)
-            Dim _ResponseStream As IO.Stream
-            _ResponseStream = _Req.GetResponse.GetResponseStream
+            _FileStream = New System.IO.FileStream(SaveFile, IO.FileMode.Create)
+            _ResponseStream = _Response.GetResponseStream
             Me.ProgressBar1.Minimum = 0
             If _Response.ContentLength > 0 Then
                 Me.ProgressBar1.Maximum = _Response.ContentLength
@@ -82,6 +84,7 @@ Public Class dlgUpdate
 
 
                 Application.DoEvents()
+                Cancel = Me._Cancel
 
             Loop While Not (dwnLoad = 0 Or Cancel)
 
@@ -93,9 +96,14 @@ Public Class dlgUpdate
             Application.DoEvents()
             _Error = True
             _Aborted = True
+            MsgBox("The update could not be downloaded: " & ex.Message)
 
+        Finally
+            If _FileStream IsNot Nothing Then _FileStream.Close()
+            If _ResponseStream IsNot Nothing Then _ResponseStream.Close()
+            If _Response IsNot Nothing Then _Response.Close()
         End Try
-        If Not _Error Then
+        If Not _Error AndAlso Not Cancel Then
             Me.Hide()
             If MsgBox("Do you wish to install the application now? (Program will close)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Shell("explorer.exe """ & SaveFile & """")
