@@ -3,6 +3,8 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Class fl_AtingeTecto
     Public Gravou_User As Boolean
     Public Gravou_RHR As Boolean
+    ' Separated fire whose r is currently in TextBox1; 0 when the form was hidden.
+    Private fogoMostrado As Integer = 0
 
 #Region "Validação TextBoxes"
     Private Function CheckValues() As Boolean
@@ -101,7 +103,8 @@ Public Class fl_AtingeTecto
             Loop
             message = message & T.T(" - Separated fire ") & fl_CurSeparated
             Me.Text = message
-            TextBox1.Text = ""
+            If fl_CurSeparated <> fogoMostrado Then TextBox1.Text = ""
+            fogoMostrado = fl_CurSeparated
         End If
 
         If 1 = fl_NumSeparated Then
@@ -147,6 +150,8 @@ Public Class fl_AtingeTecto
     Private Sub fl_AtingeTecto_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True Then
             PictureBox1.Image = My.Resources.fl4
+        Else
+            fogoMostrado = 0
         End If
 
     End Sub
@@ -254,8 +259,10 @@ Public Class fl_AtingeTecto
 
 
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so the form is never destroyed. A user close goes through
-        ' ExitAll, and any other close reason just leaves the form shown.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit, so the
+        ' form is never destroyed otherwise. A user close goes through ExitAll, and any other close
+        ' reason just leaves the form shown.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
@@ -281,7 +288,7 @@ Public Class fl_AtingeTecto
 
         resposta = Dialog4.ShowDialog()
 
-        If resposta = Global.System.Windows.Forms.DialogResult.No Then
+        If resposta <> Global.System.Windows.Forms.DialogResult.Yes Then
             Exit Sub
         Else
             reiniciarTUDO()
