@@ -196,7 +196,7 @@ Public Class fl_xlQ
 
         Dim decision As DialogResult = Dialog4.ShowDialog
 
-        If decision = Windows.Forms.DialogResult.No Then
+        If decision <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
         End If
 
@@ -263,8 +263,8 @@ Public Class fl_xlQ
             ReDim row(1)
             ' The second dimension indexes points, so UBound(q, 2) is the index of the last point.
             For Q2 As Integer = 0 To UBound(q, 2)
-                row(0) = CStr(q(0, Q2))
-                row(1) = CStr(q(1, Q2))
+                row(0) = Convert.ToString(q(0, Q2), System.Globalization.CultureInfo.InvariantCulture)
+                row(1) = Convert.ToString(q(1, Q2), System.Globalization.CultureInfo.InvariantCulture)
 
                 DataGridView1.Rows.Add(row)
             Next Q2
