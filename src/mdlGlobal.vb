@@ -520,7 +520,7 @@ Module mdlGlobal
                         ElseIf T > 100 Then
                             temp = 0.82 - 0.14 * (temperatura - 100) / 100
                         ElseIf T > 20 Then
-                            temp = 1 - 0.18 * (temperatura - 100) / 100
+                            temp = 1 - 0.18 * (temperatura - 20) / 80
                         ElseIf T <= 20 Then
                             temp = 1.0
                         End If
@@ -555,7 +555,7 @@ Module mdlGlobal
                         ElseIf T > 100 Then
                             temp = 0.88 - 0.12 * (temperatura - 100) / 100
                         ElseIf T > 20 Then
-                            temp = 1 - 0.12 * (temperatura - 100) / 100
+                            temp = 1 - 0.12 * (temperatura - 20) / 80
                         ElseIf T <= 20 Then
                             temp = 1.0
                         End If
@@ -590,7 +590,7 @@ Module mdlGlobal
                         ElseIf T > 100 Then
                             temp = 0.89 - 0.06 * (temperatura - 100) / 100
                         ElseIf T > 20 Then
-                            temp = 1 - 0.11 * (temperatura - 100) / 100
+                            temp = 1 - 0.11 * (temperatura - 20) / 80
                         ElseIf T <= 20 Then
                             temp = 1.0
                         End If
@@ -660,7 +660,7 @@ Module mdlGlobal
                         ElseIf T > 100 Then
                             temp = 0.91 - 0.11 * (temperatura - 100) / 100
                         ElseIf T > 20 Then
-                            temp = 1 - 0.09 * (temperatura - 100) / 100
+                            temp = 1 - 0.09 * (temperatura - 20) / 80
                         ElseIf T <= 20 Then
                             temp = 1.0
                         End If
