@@ -71,11 +71,11 @@ Partial Module mdlReport
                 value = value & "\par\par Stainless Steel"
             End If
         Else
-            ' Unlike the stainless branch, the grade and Young modulus lines below are still
-            ' written after this line in thermal-only runs.
+            ' As in the stainless branch, thermal-only runs print just the steel family, with no
+            ' grade or Young modulus lines.
             If Navigation.HasThermalOnly Then
                 value = value & "\par\par Carbon Steel"
-            End If
+            Else
             ' The trailing ", " is part of the prefix, so lines read "Carbon steel, S235".
             grade = T.T("Carbon steel, ")
             ' And binds tighter than Or, so this reads (perfil = steelKind And RadioButton3) Or
@@ -162,6 +162,7 @@ Partial Module mdlReport
                 End Select
             End If
             value = value & "\par\par Young modulus: " & profile.E * 0.001 & " GPa"
+            End If
 
         End If
 
