@@ -447,10 +447,13 @@ Partial Module mdlReport
             End If
         End If
 
-        If objform.RadioButton1.Checked Then
-            value = value & "\par " & objform.RadioButton1.Text
-        Else
-            value = value & "\par " & objform.RadioButton2.Text
+        If Not ((perfil = "Outro" Or perfil = "Other") AndAlso
+            Not Fidesc4.OtherProfile.RadioButton3.Checked) Then
+            If objform.RadioButton1.Checked Then
+                value = value & "\par " & objform.RadioButton1.Text
+            Else
+                value = value & "\par " & objform.RadioButton2.Text
+            End If
         End If
 
         Select Case True
