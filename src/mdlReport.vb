@@ -88,8 +88,9 @@ Partial Module mdlReport
         r_grafico()
 
         ' The new window is shown modally, so relatorio returns only after it is closed.
-        Dim form As Resultados_FO = New Resultados_FO()
-        form.ShowDialog()
+        Using form As Resultados_FO = New Resultados_FO()
+            form.ShowDialog()
+        End Using
 
     End Sub
     ''' <summary>
