@@ -32,6 +32,7 @@ Public Class optTemperature1
             ' so all the rest can be initialised...
             My.Settings.HowToCalculateCS = 0
             My.Settings.HowToCalculateLTB = 0
+            My.Settings.HowToCalculateUy = 0
         ElseIf rd_CSectionFIDESC4.Checked Then
             My.Settings.HowToCalculateCS = 1
             If rd_LTBEC3.Checked Then
