@@ -105,6 +105,7 @@ Public Class pAberturas
         If TextBox2.Text = "0" Then TextBox2.Text = ""
         If TextBox4.Text = "0" Then TextBox4.Text = ""
         If TextBox6.Text = "0" Then TextBox6.Text = ""
+        message = ""
         ' The message gate makes each pair check run only while no earlier check has failed, so at
         ' most one prompt is shown.
         If message = "" Then
@@ -389,11 +390,12 @@ Public Class pAberturas
     End Sub
 
     ''' <summary>
-    ''' The close is always cancelled, so the form instance is never disposed and is reused through
-    ''' Show and Hide. A close by the user goes to ExitAll, and any other close reason just keeps
-    ''' the form visible.
+    ''' The close is cancelled except on shutdown, a task-manager close or application exit, so the
+    ''' form instance is otherwise never disposed and is reused through Show and Hide. A close by
+    ''' the user goes to ExitAll, and any other close reason just keeps the form visible.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
@@ -419,8 +421,8 @@ Public Class pAberturas
         Dialog4.Text = title
         Dim result As DialogResult = Dialog4.ShowDialog
 
-        ' Only an explicit No cancels. Any other dialog result goes on to reset all data.
-        If result = Windows.Forms.DialogResult.No Then
+        ' Only an explicit Yes goes on to reset all data. No or closing the dialog cancels.
+        If result <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
         End If
 
