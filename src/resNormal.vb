@@ -206,12 +206,6 @@ Partial Public Class resNormal
 
                 End If
 
-                ' This suffix is appended before the opção8_1 branch below, which replaces
-                ' Label3.Text completely, so the tv part is not kept in that case.
-                If calcTempoAtraso Then
-                    Me.Label3.Text += " (tv = " & FormatarNum(tv, 0) & " min)"
-                End If
-
                 If opção8_1 = True Then
                     ' 21600 = 360 × 60, matching the 360-minute message if x_tempo holds one entry
                     ' per second.
@@ -234,6 +228,10 @@ Partial Public Class resNormal
 
                     GroupBox3.Visible = True
                     GroupBox1.Visible = True
+                End If
+
+                If calcTempoAtraso Then
+                    Me.Label3.Text += " (tv = " & FormatarNum(tv, 0) & " min)"
                 End If
 
             Else 'CRITICAL TEMPERATURE OF NOT A COMPRESSION MEMBER
@@ -679,9 +677,9 @@ Partial Public Class resNormal
                     Label20.Location = New Point(209, 29)
                     Label7.Location = New Point(189, 25)
 
-                    ' The defMassividade layout matches the protected one and is also labelled "
-                    ' (protected)".
-                    Label4.Text = Label4.Text & T.T(" (protected)")
+                    ' The defMassividade layout matches the protected one but is labelled "
+                    ' (unprotected)".
+                    Label4.Text = Label4.Text & T.T(" (unprotected)")
 
                     Label18.Location = New Point(88, 29)
                     Label16.Location = New Point(8, 29)
@@ -725,11 +723,13 @@ Partial Public Class resNormal
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled, so this form is never disposed through the close box and
-    ''' DefInstance keeps returning the same instance. A user close goes to ExitAll. Any other close
-    ''' reason is refused and the form is shown again.
+    ''' Closing is cancelled except on Windows shutdown, a task-manager close or an application exit
+    ''' call, so this form is never disposed through the close box and DefInstance keeps returning
+    ''' the same instance. A user close goes to ExitAll. Any other close reason is refused and the
+    ''' form is shown again.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
@@ -758,8 +758,8 @@ Partial Public Class resNormal
         Dialog4.Text = title
         Dim result As DialogResult = Dialog4.ShowDialog
 
-        ' Only No aborts. Any other dialog result, including closing the dialog, resets all data.
-        If result = Windows.Forms.DialogResult.No Then
+        ' No, Cancel or closing the dialog aborts. Any other dialog result resets all data.
+        If result = Windows.Forms.DialogResult.No Or result = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         Else
             ' Everything is reset before the initial menu is shown and this form is hidden.
