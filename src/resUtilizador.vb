@@ -711,10 +711,12 @@ Public Class resUtilizador
     End Sub
 
     ''' <summary>
-    ''' The close is always cancelled, so this form is never closed by the window. A user close goes
-    ''' through ExitAll, and any other close reason just shows the form again.
+    ''' Except on Windows shutdown, a task-manager close or an application exit call, the close is
+    ''' cancelled, so this form is not closed by the window. A user close goes through ExitAll, and
+    ''' any other close reason just shows the form again.
     ''' </summary>
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = System.Windows.Forms.CloseReason.WindowsShutDown OrElse e.CloseReason = System.Windows.Forms.CloseReason.TaskManagerClosing OrElse GoingExit Then Return
         e.Cancel = True
         If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
             Me.Show()
@@ -775,8 +777,8 @@ Public Class resUtilizador
         Dialog4.Text = title
         Dim Dialog As DialogResult = Dialog4.ShowDialog
 
-        ' Only No cancels. Any other dialog result restarts everything.
-        If Dialog = Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts everything. No or closing the dialog cancels.
+        If Dialog <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
         Else
             reiniciarTUDO()
