@@ -161,6 +161,14 @@ Public Class ShellTests
         Assert.Contains("Your version of FIDESC4 is up to date", seen)
     End Sub
 
+    ''' <summary>A version file listing an older version than the installed one offers no update.</summary>
+    <Fact>
+    Public Sub UpdateCheckIgnoresAnOlderVersion()
+        Dim seen = CheckForUpdates("1.0.0.0")
+        Assert.DoesNotContain("There is a new version of FIDESC4 available. Do you wish to update?", seen)
+        Assert.Contains("Your version of FIDESC4 is up to date", seen)
+    End Sub
+
     ''' <summary>
     ''' Yes to the newer version: dlgUpdate downloads the setup into the data folder's setup\ (which Splash makes at
     ''' start) and asks whether to install it; No keeps the file.
