@@ -361,6 +361,43 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' RHS 200x100x6.3 in S355 H under a tension of 1000 kN with Mz,fi,Ed = 1 kN.m alone (option 5, critical
+    ''' temperature), then Results' Section details, whose window is activated (raised here as the window system does).
+    ''' N/A = 279 N/mm² is far above Mz/Wel,z = 8 N/mm², so the whole section is in tension and the web is not classified.
+    ''' </summary>
+    Private Shared Function DetailsOfAHollowSectionInTensionWithMinorAxisBending() As CrossSectionDetails
+        StartAnalysis()
+        opção1 = False : opção3 = False : opção6 = False
+        Dim f = App.Forms.CS_BendingAxial
+        f.LoadForm()
+        ChooseSection(f, "RHS", "RHS 200x100x6.3", "S355 H (EN 10210-1)")
+        f.RadioButton5.Checked = True
+        f.RadioButton1.Checked = True
+        f.TextBox1.Text = "1000"
+        f.TextBox2.Text = "0"
+        f.TextBox3.Text = "1"
+        f.Calculate()
+
+        App.Forms.Results.cmdDetails.PerformClick()
+        System.Windows.Forms.Application.DoEvents()
+        GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Forms.CrossSectionDetails, {EventArgs.Empty})
+        opção10 = False
+        Return App.Forms.CrossSectionDetails
+    End Function
+
+    ''' <summary>
+    ''' The classification lines of that section read the wall whose class they show: it is not classified, so
+    ''' "in tension", not "Class n.a.".
+    ''' </summary>
+    <Fact>
+    Public Sub DetailsOfAHollowSectionInTensionSayInTension()
+        Dim f = DetailsOfAHollowSectionInTensionWithMinorAxisBending()
+
+        Assert.Equal("in tension", f.panelClassification20C.Controls("NMy_Flange").Text)
+        f.Close()
+    End Sub
+
+    ''' <summary>
     ''' Compression (option 14), HE 200 B in S275, class 1 (A = 78.08 cm²): Nfi,Ed = 0.5·7808·275 = 1073.6 kN gives
     ''' μ0 = 0.5 and θcr = 590.3 ºC.
     ''' </summary>
