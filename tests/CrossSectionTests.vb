@@ -398,6 +398,18 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' The classification list of that section starts at the top of its panel each time it is built, as the form's
+    ''' Load and then its first activation both build it: its heading at y = 20 and the flange's row one step of 20 below.
+    ''' </summary>
+    <Fact>
+    Public Sub DetailsOfAHollowSectionInTensionStartAtTheTop()
+        Dim f = DetailsOfAHollowSectionInTensionWithMinorAxisBending()
+
+        Assert.InRange(f.panelClassification20C.Controls("N_Flange").Top, 40, 45)
+        f.Close()
+    End Sub
+
+    ''' <summary>
     ''' Compression (option 14), HE 200 B in S275, class 1 (A = 78.08 cm²): Nfi,Ed = 0.5·7808·275 = 1073.6 kN gives
     ''' μ0 = 0.5 and θcr = 590.3 ºC.
     ''' </summary>
