@@ -180,4 +180,32 @@ Public Class MemberTests
         Assert.Equal("", App.Forms.Results.cclb_CTElementoValor.Text)
     End Sub
 
+    ''' <summary>
+    ''' HE 200 B, Ly = Lz = 3000 mm, y only, Nfi,Ed = 300 kN, end moments 50 and 0 kN.m on y, no lateral-torsional
+    ''' buckling: the critical temperature comes from the flexural formula alone, so Results names eq. 4.21a, not 4.21b.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndCompressionMemberCriticalTemperatureWithoutLTBNames421a()
+        StartAnalysis()
+        opção6 = True
+        Dim f = App.Forms.RM_BendingCompression
+        f.LoadForm()
+        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
+        f.TextBox4.Text = "3000"
+        f.TextBox5.Text = "3000"
+        f.Option1.Checked = True
+        f.txtBuckY.Text = "1"
+        f.TextBox3.Text = "300"
+        App.Forms.Loads.Label1.Text = "y,fi,Ed"
+        App.Forms.EndMoments.Show()
+        App.Forms.EndMoments.TextBox1.Text = "50"
+        App.Forms.EndMoments.TextBox2.Text = "0"
+        App.Forms.EndMoments.Button2.PerformClick()
+
+        f.RadioButton5.Checked = True
+        f.Calcular(False)
+
+        Assert.Contains("(4.21a)", App.Forms.Results.lb_kyElementoValor.Text)
+    End Sub
+
 End Class
