@@ -208,4 +208,47 @@ Public Class MemberTests
         Assert.Contains("(4.21a)", App.Forms.Results.lb_kyElementoValor.Text)
     End Sub
 
+    ''' <summary>
+    ''' HD 260x54.1 (A = 68.97 cm², Iz = 2788 cm⁴, Wel,y = 654.1 cm³) in S235, class 3 under Nfi,Ed = 300 kN,
+    ''' Ly = Lz = 4000 mm, both ratios 1, end moments 40 and 0 kN.m on y (βM,LT = 1.8), lateral-torsional buckling
+    ''' with Mcr = 700 kN.m and no factor f, θ = 500 ºC (ky,θ = 0.78, kE,θ = 0.60): λz,θ = 0.764, χz,fi = 0.573,
+    ''' λLT,θ = √(654140·235/700e6)·√1.3 = 0.534, φLT = 0.816, χLT,fi = 0.698, μLT = 0.056, kLT = 0.977;
+    ''' eq. 4.21d: 300e3/(0.573·6897·0.78·235) + 0.977·40e6/(0.698·654140·0.78·235) = 0.881.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndCompressionMemberClass3WithLTBResistanceRatioAt500()
+        StartAnalysis()
+        opção6 = True
+        Global.Fidesc4.My.MySettings.Default.HowToCalculateLTB = 1
+        Dim f = App.Forms.RM_BendingCompression
+        f.LoadForm()
+        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HD", "HD 260x54.1")
+        f.Combo3.SelectedItem = "S235"
+        f.TextBox4.Text = "4000"
+        f.TextBox5.Text = "4000"
+        f.Option3.Checked = True
+        f.txtBuckY.Text = "1"
+        f.txtBuckZ.Text = "1"
+        f.TextBox3.Text = "300"
+        App.Forms.Loads.Label1.Text = "y,fi,Ed"
+        App.Forms.EndMoments.Show()
+        App.Forms.EndMoments.TextBox1.Text = "40"
+        App.Forms.EndMoments.TextBox2.Text = "0"
+        App.Forms.EndMoments.Button2.PerformClick()
+
+        ' Lateral-torsional buckling over the whole length under the same end moments, Mcr typed in.
+        f.RadioButton1.Checked = True
+        f.rbtn_factorfNo.Checked = True
+        BendingDiagrams_LT = BendingDiagramsEnum.EndMoments
+        psi_LT = 0 : M1_LT = 40 : load_LT = 0 : same_LT = True
+        f.txtMcr.Text = "700"
+        f.RadioButton7.Checked = True
+        f.Text2.Text = "500"
+        f.Calcular(False)
+        f.optNO_LTB.Checked = True
+
+        Dim text As String = App.Forms.Results.lb_kyElementoValor.Text
+        Assert.InRange(Val(text.Split(":"c)(1)), 0.875, 0.888)
+    End Sub
+
 End Class
