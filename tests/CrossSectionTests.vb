@@ -490,4 +490,26 @@ Public Class CrossSectionTests
         App.Forms.CSResistance.Close()
     End Sub
 
+    ''' <summary>
+    ''' HE 200 B in S355 (class 1), compression 500 kN, Mz,fi,Ed = 20 kN.m with no My and Vy,fi,Ed = 300 kN, critical
+    ''' temperature: Vy is above half Vpl,Rd = 2483·355/√3 = 508.9 kN, which reduces no moment as My is zero. The web
+    ''' shear governs at ky,θ = 300/508.9 = 0.590, θcr = 500 + 100·(0.78 − 0.590)/0.31 = 561.4 ºC. A message box,
+    ''' had one opened, is closed.
+    ''' </summary>
+    <Fact>
+    Public Sub ShearWithoutTheMomentOfItsAxisCriticalTemperature()
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
+                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        closer.Start()
+        App.Forms.Results.lb_GeralCriticalTemperature.Text = ": 0"
+
+        BendingShearAxial("HE", "HE 200 B", "S355", False, "500", "0", "20", "300", "0", "")
+        closer.Stop()
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 560.5, 562.5)
+    End Sub
 End Class
