@@ -512,4 +512,27 @@ Public Class CrossSectionTests
 
         Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 560.5, 562.5)
     End Sub
+
+    ''' <summary>
+    ''' A welded monosymmetric I (h = 300, flanges 200x15 and 150x12, web 10 mm) in S275, class 1, bent about y alone
+    ''' with My,fi,Ed = 0.5·Wpl,y·fy: μ0 = 0.5 and θcr = 590.3 ºC (EN 1993-1-2, 4.2.4), as for a doubly symmetric I.
+    ''' </summary>
+    <Fact>
+    Public Sub MonosymmetricSectionInBendingCriticalTemperature()
+        StartAnalysis()
+        Dim p As New clsSection
+        p.UserDefined = True
+        p.Type = clsSection.ProfileType.Iass
+        p.Fabrication = clsSection.ProfileFabrication.Welded
+        p.h = 300 : p.b1 = 200 : p.t1 = 15 : p.b2 = 150 : p.t2 = 12 : p.tw = 10 : p.r = 0
+        p.ActualTipoAco = clsSection.enumTiposAco.Carbono
+        p.fy20 = 275
+        p.E = 210000
+        p.Calculate()
+        Dim cs As New clsCrossSection(p)
+
+        Dim tc As Double = cs.CriticalTemperature(clsCrossSection.AxialForceEnum.Compression, 0, 0.5 * p.Wply * 275, 0, 0, 0).tc
+
+        Assert.InRange(tc, 589.5, 591.0)
+    End Sub
 End Class
