@@ -535,4 +535,14 @@ Public Class CrossSectionTests
 
         Assert.InRange(tc, 589.5, 591.0)
     End Sub
+
+    ''' <summary>
+    ''' Bi-axial bending of RHS 200x100x6.3 in S355 H with Mz,fi,Ed = −10 kN.m: the elastic check adds the stresses of
+    ''' both moments whatever their signs, so θcr = 528.4 ºC as with +10 kN.m.
+    ''' </summary>
+    <Fact>
+    Public Sub BiAxialBendingWithANegativeMomentCriticalTemperature()
+        Assert.InRange(BiAxialCriticalTemperature("RHS", "RHS 200x100x6.3", "S355 H (EN 10210-1)", "30", "-10"), 527.5, 529.5)
+    End Sub
+
 End Class
