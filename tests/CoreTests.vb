@@ -79,4 +79,18 @@ Public Class CoreTests
         Assert.Equal(0.22, mdlGlobal.kE(650), 6)
     End Sub
 
+    <Fact>
+    Public Sub StainlessClass4ReductionFactors_FollowTheGradeTables()
+        Dim g As New clsGeneric()
+        g.Profile.ActualTipoAco = clsSection.enumTiposAco.InoxidavelHot1
+
+        ' EN 1993-1-2 Table C.1 (kp0.2,θ for class 4), grade 1.4301: 1.00 at 20 ºC, 0.82 at 100 ºC;
+        ' at 60 ºC 1 - 0.18 · 40/80 = 0.91.
+        g.Profile.selected_steel = "Grade 1.4301"
+        Assert.Equal(0.91, g.kfy(60, True), 6)
+        ' Grade 1.4401/1.4404: 0.40 at 800 ºC, 0.19 at 900 ºC; at 850 ºC 0.40 - 0.21 · 0.5 = 0.295.
+        g.Profile.selected_steel = "Grade 1.4401/1.4404"
+        Assert.Equal(0.295, g.kfy(850, True), 6)
+    End Sub
+
 End Class
