@@ -93,4 +93,18 @@ Public Class CoreTests
         Assert.Equal(0.295, g.kfy(850, True), 6)
     End Sub
 
+    <Fact>
+    Public Sub UserDefinedAsymmetricI_PlasticModulusAboutZ()
+        ' IPE 300 entered as a rolled asymmetric I with equal flanges: h = 300, b1 = b2 = 150,
+        ' tw = 7.1, t1 = t2 = 10.7, r = 15. Each fillet (0.2146 r²) sits tw/2 + 0.2234 r from the web axis:
+        ' Wpl,z = b²tf/2 + (h - 2tf)tw²/4 + 4·0.2146 r²·(tw/2 + 0.2234 r) = 125.22 cm³, the catalogue value.
+        Dim sect As New clsSection
+        sect.UserDefined = True
+        sect.Type = clsSection.ProfileType.Iass
+        sect.Fabrication = clsSection.ProfileFabrication.Rolled
+        sect.h = 300 : sect.b1 = 150 : sect.b2 = 150 : sect.tw = 7.1 : sect.t1 = 10.7 : sect.t2 = 10.7 : sect.r = 15
+        sect.Calculate()
+        Assert.InRange(sect.Wplz, 125100, 125350)
+    End Sub
+
 End Class
