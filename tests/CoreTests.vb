@@ -107,4 +107,14 @@ Public Class CoreTests
         Assert.InRange(sect.Wplz, 125100, 125350)
     End Sub
 
+    <Fact>
+    Public Sub RHS_AxialForceAndMinorAxisBending_DepthWallsAreCompressed()
+        ' RHS 200x100x6.3, S355, fire: epsilon = 0.85 * sqrt(235/355) = 0.692. About z the 200 mm walls
+        ' are the compressed parts: c/t = (200 - 3 * 6.3)/6.3 = 28.7, above 38 epsilon = 26.3 and within
+        ' 42 epsilon = 29.0; the 100 mm walls in bending, 12.9, are class 1. N = 100 kN: class 3.
+        Dim rhs = OpenSection("RHS 200x100x6.3", 355)
+        rhs.Type = clsSection.ProfileType.RHS_or_SHS
+        Assert.Equal(3S, rhs.classeNMz(100000))
+    End Sub
+
 End Class
