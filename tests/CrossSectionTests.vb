@@ -160,6 +160,36 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' Heating-time check on the screen read back after heating: Back on the exposure screen it
+    ''' opens (I section, CHS, SHS) returns to that screen.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndAxialHeatingTimeBackFromExposure()
+        Dim screens As Object() = {App.Forms.cExposiçãoIH, App.Forms.cExposiçãoC, App.Forms.cExposiçãoSR}
+        Dim sections As String(,) = {{"IPE", "IPE 300", "S275"}, {"CHS", "CHS 168.3x6.3", "S275 H (EN 10210-1)"}, {"SHS", "SHS 150x150x8", "S275 H (EN 10210-1)"}}
+        Dim f = App.Forms.CS_BendingAxialTemp
+        ' As after choosing this check on the main menu.
+        opção1 = False : opção6 = False : opção7 = False : opção8 = False : opção9_3 = False : opção12 = False
+        For i As Integer = 0 To 2
+            StartAnalysis()
+            f.LoadForm()
+            ChooseSection(f, sections(i, 0), sections(i, 1), sections(i, 2))
+            f.RadioButton6.Checked = True
+            f.RadioButton4.Checked = True
+            f.TextBox1.Text = "50" : f.TextBox2.Text = "10" : f.TextBox3.Text = "0" : f.TextBox5.Text = "30"
+            f.Calculate()
+            Assert.True(screens(i).Visible)
+            Assert.False(f.Visible)
+
+            screens(i).GetType().GetMethod("Command2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screens(i), {Nothing, EventArgs.Empty})
+
+            Assert.True(f.Visible, sections(i, 0))
+        Next
+        f.Hide()
+        opção10 = False : opção10temp = False : calctemp = False
+    End Sub
+
+    ''' <summary>
     ''' Major axis, k1 = k2 = 1.0, Vfi,Ed = 50 kN (below 0.5·Vpl,fi = 95.8 kN at 600 ºC, so no
     ''' reduction for shear), θ = 600 ºC: Mfi,Rd = ky,θ·Wpl,y·fy = 0.47·628360·275 = 81.2 kN.m.
     ''' </summary>
