@@ -160,6 +160,24 @@ Public Class LocalisedFireTests
     End Sub
 
     ''' <summary>
+    ''' A table fire after a parameter fire that left tdecay = 300 s: 0 to 4 MW over 10 min, so the
+    ''' area grows to Afi = π m² (D = 2 m) at the peak and L_f is C.1's 4.4327 m.
+    ''' </summary>
+    <Fact>
+    Public Sub TabelaRHR_DepoisDeParametros_ComprimentoDaChama()
+        Limpar()
+        tdecay = 300
+        QfuncT = True
+        tabelaQ = New Double(,) {{0, 10, 60}, {0, 4, 4}}
+        fl_Afi(1) = Math.PI
+        fl_D(1) = 2
+        fl_H = 3
+        calc_maxQ()
+        calc_Lf()
+        Assert.Equal(4.4327, fl_Lf(1), 3)
+    End Sub
+
+    ''' <summary>
     ''' Fire by its parameters (fl_Incêndio), office, not reaching the ceiling, then z on
     ''' fl_nAtingeTecto and the critical time; the .thermal file gives the inputs back.
     ''' </summary>
