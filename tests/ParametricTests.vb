@@ -168,6 +168,34 @@ Public Class ParametricTests
         res.Hide()
     End Sub
 
+    ''' <summary>
+    ''' Openings of wall 1 confirmed with a box holding 0 (no second opening): the window is kept
+    ''' and the screen goes back to the compartment.
+    ''' </summary>
+    <Fact>
+    Public Sub Aberturas_CaixaComZero_Guarda()
+        p_Aberturas(1) = New p_AberturaTipo
+        With F.pCompartimento
+            .TextBox1.Text = "8"
+            .TextBox2.Text = "10"
+            .TextBox3.Text = "3"
+            .Label23.Text = ""
+            .ComboBox1.SelectedIndex = 2
+        End With
+        Invocar(F.pCompartimento, "Command5_Click")
+        Dim ab As pAberturas = F.pAberturas
+        Assert.True(ab.Visible)
+        ab.TextBox1.Text = "1.5"
+        ab.TextBox2.Text = "2"
+        ab.TextBox3.Text = "0"
+        Invocar(ab, "Command3_Click")
+        Assert.False(ab.Visible)
+        Assert.Equal(1.5, p_Aberturas(1).h1, 9)
+        Assert.Equal(2.0, p_Aberturas(1).b1, 9)
+        Assert.Equal("1", F.pCompartimento.Label23.Text)
+        F.pCompartimento.Hide()
+    End Sub
+
     <Fact>
     Public Sub Compartimento_Calcular_MostraResParametrica()
         Preparar()
