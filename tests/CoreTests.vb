@@ -117,4 +117,22 @@ Public Class CoreTests
         Assert.Equal(3S, rhs.classeNMz(100000))
     End Sub
 
+    ''' <summary>
+    ''' Class 4 stainless steel between 20 and 100 ºC: EN 1993-1-2 Table C.1 gives k0.2p,θ of grade 1.4301 as 1.00 at
+    ''' 20 ºC and 0.82 at 100 ºC, so at 60 ºC the factor is 0.91, not above 1.
+    ''' </summary>
+    <Fact>
+    Public Sub StainlessClass4YieldFactor_Between20And100()
+        Dim keptKind = mdlGlobal.profile.ActualTipoAco
+        Dim keptSteel As String = mdlGlobal.profile.selected_steel
+        Try
+            mdlGlobal.profile.ActualTipoAco = clsSection.enumTiposAco.InoxidavelCold
+            mdlGlobal.profile.selected_steel = "Grade 1.4301"
+            Assert.Equal(0.91, mdlGlobal.kfy(60, True), 6)
+        Finally
+            mdlGlobal.profile.ActualTipoAco = keptKind
+            mdlGlobal.profile.selected_steel = keptSteel
+        End Try
+    End Sub
+
 End Class
