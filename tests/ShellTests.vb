@@ -182,4 +182,31 @@ Public Class ShellTests
         Assert.Contains("Do you wish to install the application now? (Program will close)", seen)
         Assert.True(IO.File.Exists(setup))
     End Sub
+
+    ''' <summary>
+    ''' Cancel on the update dialog cancels the update: the dialog closes and the program runs on, its thread not aborted.
+    ''' </summary>
+    <Fact>
+    Public Sub CancelOnTheUpdateDialogCancelsTheUpdate()
+        dlgUpdate.updateCanceled = False
+        Dim dlg As New dlgUpdate With {.isDownloading = True}
+        Dim aborted As Boolean = False
+        Using watcher As New MessageWatcher()
+            Try
+                dlg.Show()
+                Application.DoEvents()
+                dlg.Cancel_Button.PerformClick()
+                ' Mono keeps a thread's abort pending past the handler's catch, to throw it later.
+                aborted = (Threading.Thread.CurrentThread.ThreadState And Threading.ThreadState.AbortRequested) <> 0
+                If aborted Then Threading.Thread.ResetAbort()
+            Catch ex As Threading.ThreadAbortException
+                aborted = True
+                Threading.Thread.ResetAbort()
+            Finally
+                dlg.Dispose()
+            End Try
+        End Using
+        Assert.False(aborted)
+        Assert.True(dlgUpdate.updateCanceled)
+    End Sub
 End Class
