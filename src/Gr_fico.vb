@@ -25,8 +25,8 @@ Public Class Gráfico
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim boxresult As DialogResult = Dialog4.ShowDialog
-        ' Any result other than No, including closing the dialog, restarts.
-        If boxresult = Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts; closing the dialog keeps the data.
+        If boxresult <> Windows.Forms.DialogResult.Yes Then
         Else
             reiniciarTUDO()
             InitialMenu.Show()
@@ -925,8 +925,8 @@ Public Class Gráfico
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim boxresult As DialogResult = Dialog4.ShowDialog
-        ' Any result other than No, including closing the dialog, restarts.
-        If boxresult = Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts; closing the dialog keeps the data.
+        If boxresult <> Windows.Forms.DialogResult.Yes Then
         Else
             reiniciarTUDO()
             InitialMenu.Show()
