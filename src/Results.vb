@@ -32,7 +32,7 @@ Public Class Results
     Private Sub cmdMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMenu.Click
         Dialog4.Label1.Text = T.T("Some data will be lost. Are you sure you want to restart calculation?")
         Dialog4.Text = T.T("Warning")
-        If Dialog4.ShowDialog = Windows.Forms.DialogResult.No Then Exit Sub
+        If Dialog4.ShowDialog <> Windows.Forms.DialogResult.Yes Then Exit Sub
         reiniciarTUDO()
         InitialMenu.Show()
         InitialMenu.BringToFront()
