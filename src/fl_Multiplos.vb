@@ -360,7 +360,7 @@ Public Class fl_Multiplos
         title = T.T("Warning")
         Dialog4.Label1.Text = message
         Dialog4.Text = title
-        If Dialog4.ShowDialog() = Windows.Forms.DialogResult.No Then Exit Sub
+        If Dialog4.ShowDialog() <> Windows.Forms.DialogResult.Yes Then Exit Sub
         reiniciarTUDO()
         Curvas.Hide()
         InitialMenu.Show()
