@@ -318,8 +318,8 @@ Public Class fl_Utilizador2
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim response As DialogResult = Dialog4.ShowDialog()
-        ' Any answer other than No restarts the calculation.
-        If response = Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts the calculation.
+        If response <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
         Else
             reiniciarTUDO()
