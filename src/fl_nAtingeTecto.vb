@@ -184,7 +184,7 @@ Public Class fl_nAtingeTecto
         Dialog4.Label1.Text = message
         Dialog4.Text = title
 
-        If Dialog4.ShowDialog() = Global.System.Windows.Forms.DialogResult.No Then Exit Sub
+        If Dialog4.ShowDialog() <> Global.System.Windows.Forms.DialogResult.Yes Then Exit Sub
 
         reiniciarTUDO()
         Curvas.Hide()
