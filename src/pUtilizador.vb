@@ -198,7 +198,7 @@ Public Class pUtilizador
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim result As DialogResult = Dialog4.ShowDialog
-        If result = Windows.Forms.DialogResult.No Then Exit Sub
+        If result <> Windows.Forms.DialogResult.Yes Then Exit Sub
         reiniciarTUDO()
         InitialMenu.Show()
         InitialMenu.BringToFront()
