@@ -1041,8 +1041,8 @@ Public Class resFogoLocalizado
 
         response = Dialog4.ShowDialog()
 
-        ' Only No cancels the restart. Any other dialog result goes on to clear everything.
-        If response = Windows.Forms.DialogResult.No Then
+        ' Only Yes goes on to clear everything; No or closing the dialog cancels the restart.
+        If response <> Windows.Forms.DialogResult.Yes Then
 
 
             Exit Sub
