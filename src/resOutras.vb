@@ -150,7 +150,7 @@ Public Class resOutras
         title = T.T("Warning")
         Dialog4.Label1.Text = message
         Dialog4.Text = title
-        If Dialog4.ShowDialog() = Windows.Forms.DialogResult.No Then Exit Sub
+        If Dialog4.ShowDialog() <> Windows.Forms.DialogResult.Yes Then Exit Sub
         Call reiniciarTUDO()
         InitialMenu.Show()
         InitialMenu.BringToFront()
