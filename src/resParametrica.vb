@@ -976,7 +976,7 @@ Public Class resParametrica
         Dialog4.Text = title
         Dim res As DialogResult = Dialog4.ShowDialog()
 
-        If res = DialogResult.No Then Exit Sub
+        If res <> DialogResult.Yes Then Exit Sub
 
         reiniciarTUDO()
 
