@@ -464,8 +464,8 @@ Public Class revTemperatura
         Dialog4.Label1.Text = message
         Dialog4.Text = title
         Dim dlg As DialogResult = Dialog4.ShowDialog()
-        ' Any result other than No restarts everything.
-        If dlg = Windows.Forms.DialogResult.No Then
+        ' Only Yes restarts everything.
+        If dlg <> Windows.Forms.DialogResult.Yes Then
         Else
             reiniciarTUDO()
             InitialMenu.Show()
