@@ -283,7 +283,7 @@ Public Class xlTT
         Dialog4.Text = title
         Dim vai As DialogResult = Dialog4.ShowDialog()
 
-        If vai = Windows.Forms.DialogResult.No Then Exit Sub
+        If vai <> Windows.Forms.DialogResult.Yes Then Exit Sub
 
         reiniciarTUDO()
         Curvas.Hide()
