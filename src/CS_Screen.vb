@@ -371,6 +371,7 @@ Public Class CS_Screen
                     Else
                         Combo2.SelectedIndex = 2
                     End If
+                    Exit Sub
                 End If
 
                 profile = UserProfiles.GetProfileProps(Combo2.Text)
