@@ -65,12 +65,12 @@ Partial Public Class clsCrossSection
             ' = 1, removing the whole web term.
             p1 = (2 * Vedy / Vplymed - 1) ^ 2
             ' A class 3 section takes the elastic shear-reduced moment from Shear.Mrd_V_3, and
-            ' class 1 or 2 takes the plastic formula. Any other case raises 1022.
+            ' class 1 or 2 takes the plastic formula. Any other case with a moment raises 1022.
             If Medy <> 0 And Vedy <> 0 And Profile.classeVMy() = 3 Then
                 MyNV = Shear.Mrd_V_3(True, Vedy, Vplymed, True, False)
             ElseIf Medy <> 0 And Vedy <> 0 And Profile.classeVMy() < 3 Then
                 MyNV = (Profile.Wply - (p1 * AzEf)) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medy <> 0 Then
                 message = T.T("This is a class 4 profile! The program only verifies the resistance for bending, shear and axial force for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , message)
             End If
@@ -89,7 +89,7 @@ Partial Public Class clsCrossSection
                 MzNV = Shear.Mrd_V_3(False, Vedz, Vplzmed, True, False)
             ElseIf Medz <> 0 And Vedz <> 0 And Profile.classeVMz() < 3 Then
                 MzNV = (Profile.Wplz - (p2 * AyEf)) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medz <> 0 Then
                 message = T.T("This is a class 4 profile! The program only verifies the resistance for bending, shear and axial force for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , message)
             End If
@@ -459,12 +459,12 @@ Partial Public Class clsCrossSection
                         End If
 
 
-                        ' Round tubes have one resistance for both axes: M·(1 − n^1.7). Example: n
+                        ' Round tubes reduce each axis's resistance to M·(1 − n^1.7). Example: n
                         ' = 0.3 gives 0.3^1.7 ≈ 0.129, so the factor is about 0.871. The exponents
                         ' are fixed at 2.
                         If Profile.Type = clsSection.ProfileType.CHS Then
                             MyNrdT = MyVrdT * (1 - (n) ^ (1.7))
-                            MzNrdT = MyNrdT
+                            MzNrdT = MzVrdT * (1 - (n) ^ (1.7))
                             n_no_limit_My = True
                             n_no_limit_Mz = True
 
@@ -625,7 +625,7 @@ Partial Public Class clsCrossSection
 
                         If Profile.Type = clsSection.ProfileType.CHS Then
                             MyNrdT = MyNt * (1 - (n) ^ (1.7))
-                            MzNrdT = MyNrdT
+                            MzNrdT = MzVrdT * (1 - (n) ^ (1.7))
                             n_no_limit_My = True
                             n_no_limit_Mz = True
 
@@ -770,7 +770,7 @@ Partial Public Class clsCrossSection
 
                         If Profile.Type = clsSection.ProfileType.CHS Then
                             MyNrdT = MyVrdT * (1 - (n) ^ (1.7))
-                            MzNrdT = MyNrdT
+                            MzNrdT = MzNt * (1 - (n) ^ (1.7))
                             n_no_limit_My = True
                             n_no_limit_Mz = True
 
