@@ -704,7 +704,7 @@ Partial Public Class clsCrossSection
                                     ' exponents 2 and 2. For example, n = 0.338 gives about 0.842
                                     ' × M.
                                     NEd_MyRd = MyRdShN * (1 - NpyRd ^ 1.7)
-                                    NEd_MzRd = NEd_MyRd
+                                    NEd_MzRd = MzRdShN * (1 - NpyRd ^ 1.7)
 
                                     wbNM = 2 ' For CHS sections
                                     whNM = 2
@@ -908,7 +908,7 @@ Partial Public Class clsCrossSection
                                 If Profile.Type = clsSection.ProfileType.CHS Then
 
                                     NEd_MyRd = MyRd * (1 - NpyRd ^ 1.7)
-                                    NEd_MzRd = NEd_MyRd
+                                    NEd_MzRd = MzRdShN * (1 - NpyRd ^ 1.7)
 
                                     wbNM = 2 ' For CHS sections
                                     whNM = 2
@@ -1096,7 +1096,7 @@ Partial Public Class clsCrossSection
                                 If Profile.Type = clsSection.ProfileType.CHS Then
 
                                     NEd_MyRd = MyRdShN * (1 - NpzRd ^ 1.7)
-                                    NEd_MzRd = NEd_MyRd
+                                    NEd_MzRd = MzRd * (1 - NpzRd ^ 1.7)
 
                                     wbNM = 2 ' For CHS sections
                                     whNM = 2
