@@ -33,7 +33,7 @@ Partial Public Class clsCrossSection
 
         Store = ""
         ' This is the web slenderness test, (h - 2 tf) / tw against 72 epsilon / eta_shear. It
-        ' only writes a note into Store and never stops the check. For example, h = 400, tf = 15
+        ' only writes a note for the result and never stops the check. For example, h = 400, tf = 15
         ' and tw = 8.6 give 43, below the limit of 60 for eta_shear = 1.2 and epsilon = 1.
         If (Me.Profile.h - 2 * Me.Profile.tf) / Me.Profile.tw > 72 / eta_shear * Me.Profile.epsilon Then
             'relação entre a zona comprimida e as almas
@@ -42,6 +42,7 @@ Partial Public Class clsCrossSection
         Else
             Store = ""
         End If
+        Dim shearBucklingNote As String = Store
 
 
         ' f01 is the web term taken off Wply before scaling by the reduction factor. With a web
@@ -68,7 +69,7 @@ Partial Public Class clsCrossSection
                 Mrdy_0 = Shear.Mrd_V_3(True, Vedy, V0Rd_y, True, False)
             ElseIf (Medy <> 0 And Vedy <> 0) And (Me.Profile.classeVMy < 3) Then
                 Mrdy_0 = (Me.Profile.Wply - E2 * f01) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medy <> 0 Then
                 Store = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 ' Err.Raise leaves the function at once and no result is returned. The caller must
                 ' handle codes 1022 (section class not handled), 1010 (moment above the reduced 20
@@ -94,7 +95,7 @@ Partial Public Class clsCrossSection
                 Mrdz_0 = Shear.Mrd_V_3(False, Vedz, V0Rd_z, True, False)
             ElseIf (Medz <> 0 And Vedz <> 0) And (Me.Profile.classeVMz < 3) Then
                 Mrdz_0 = (Me.Profile.Wplz - E2 * f02) * Profile.fy20 / gamaM0
-            Else
+            ElseIf Medz <> 0 Then
                 Store = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Store)
             End If
@@ -131,7 +132,7 @@ Partial Public Class clsCrossSection
                 Mrdy_LT = Shear.Mrd_V_3(True, 1, 1, temperature, Vedy, V1Rd_y, False, False)
             ElseIf (Medy <> 0 And Vedy <> 0) And (Me.Profile.classeVMy < 3) Then
                 Mrdy_LT = (Me.Profile.Wply - f3 * f01) * Profile.fy20 * kfy(temperature, False) / gamaMfi
-            Else
+            ElseIf Medy <> 0 Then
                 Store = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Store)
             End If
@@ -151,7 +152,7 @@ Partial Public Class clsCrossSection
                 Mrdz_LT = Shear.Mrd_V_3(False, 1, 1, temperature, Vedz, V1Rd_z, False, False)
             ElseIf (Medz <> 0 And Vedz <> 0) And (Me.Profile.classeVMz < 3) Then
                 Mrdz_LT = (Me.Profile.Wplz - f3 * f02) * Profile.fy20 * kfy(temperature, False) / gamaMfi
-            Else
+            ElseIf Medz <> 0 Then
                 Store = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
                 Err.Raise(1022, , Store)
             End If
@@ -519,6 +520,7 @@ Partial Public Class clsCrossSection
         Else
             Store = T.T("It was not necessary to take into account the effect of shear.")
         End If
+        If shearBucklingNote <> "" Then resultado.message = resultado.message & vbCr & vbCr & shearBucklingNote
 
         ' u0 is the member set by whichever branch ran. It is copied here because resultado.u0 has
         ' stayed at 0 until now.
