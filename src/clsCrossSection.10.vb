@@ -29,9 +29,9 @@ Partial Public Class clsCrossSection
         Dim Err0 As String
 
         'DETERMINES IF THE PROFILE IS CLASS 4
-        If (Medy <> 0 And Vedy <> 0 And Profile.classeVMy = 4) Or (Medz <> 0 And Vedz <> 0 And Profile.classeVMz() = 4) Then
-            ' Class 4 is decided only from an axis that carries both a nonzero moment and a
-            ' nonzero shear. isClass4 goes into every kfy call below, so it must be set before the
+        If (Medy <> 0 And Profile.classeVMy = 4) Or (Medz <> 0 And Profile.classeVMz() = 4) Then
+            ' Class 4 is decided only from an axis that carries a nonzero moment, with or without a
+            ' shear. isClass4 goes into every kfy call below, so it must be set before the
             ' resistances are computed.
             isClass4 = True
             ' Called before any resistance is computed, so whatever it sets on Profile is in place
@@ -44,14 +44,14 @@ Partial Public Class clsCrossSection
         End If
 
         'Resistance moment and Shear force at time t = 0
-        If (Medy <> 0 And Vedy <> 0 And Profile.classeVMy >= 3) Or (Medz <> 0 And Vedz <> 0 And Profile.classeVMz >= 3) Then
+        If (Medy <> 0 And Profile.classeVMy >= 3) Or (Medz <> 0 And Profile.classeVMz >= 3) Then
             ' Whichever axis matches first picks the modulus for both axes. If y is class 3 and z
             ' is class 2, both MbyRd0 and MbzRd0 use the elastic Wy and Wz. Class 4 sections also
             ' land here, since 4 >= 3.
             MbyRd0 = Profile.Wy * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
             MbzRd0 = Profile.Wz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
 
-        ElseIf (Medy <> 0 And Vedy <> 0 And Profile.classeVMy < 3) Or (Medz <> 0 And Vedz <> 0 And Profile.classeVMz < 3) Then
+        ElseIf (Medy <> 0 And Profile.classeVMy < 3) Or (Medz <> 0 And Profile.classeVMz < 3) Then
             ' Plastic moduli for class 1 and 2. Example with Wply = 1,000,000 mm³, fy20 = 355
             ' N/mm², kfy = 0.5 and gamaMfi = 1.0: 1,000,000 × 355 × 0.5 / 1.0 = 177,500,000 N·mm,
             ' shown as 177.5 kNm.
@@ -59,7 +59,7 @@ Partial Public Class clsCrossSection
             MbzRd0 = Profile.Wplz * Profile.fy20 * kfy(temperature, isClass4) / gamaMfi
 
         Else
-            ' Reached only when neither axis has both a nonzero moment and a nonzero shear. The
+            ' Reached only when neither axis has a nonzero moment. The
             ' raise stops the method before any resistance is used.
             Err0 = T.T("This is a class 4 profile! The program only verifies the resistance for bending and shear for class 1, 2 or 3 sections.")
 
