@@ -266,9 +266,9 @@ Partial Public Class clsCrossSection
             ShearAffect_y = False
             ShearAffect_z = True
 
-            If Medy <> 0 And Vedy <> 0 _
+            If Medy <> 0 _
                     And Profile.classeVMy() = 3 Or _
-                    Medz <> 0 And Vedz <> 0 _
+                    Medz <> 0 _
                     And Profile.classeVMz() = 3 Then
 
                 For tcrit As Double = 20 To 1199 Step 0.1
@@ -302,9 +302,9 @@ Partial Public Class clsCrossSection
 
                 Next
 
-            ElseIf Medy <> 0 And Vedy <> 0 _
+            ElseIf Medy <> 0 _
                     And Profile.classeVMy() < 3 Or _
-                    Medz <> 0 And Vedz <> 0 _
+                    Medz <> 0 _
                     And Profile.classeVMz() < 3 Then
 
                 For tcrit As Double = 20 To 1199 Step 0.1
@@ -364,9 +364,9 @@ Partial Public Class clsCrossSection
             ShearAffect_y = True
             ShearAffect_z = False
 
-            If Medy <> 0 And Vedy <> 0 _
+            If Medy <> 0 _
                     And Profile.classeVMy() = 3 Or _
-                Medz <> 0 And Vedz <> 0 _
+                Medz <> 0 _
                     And Profile.classeVMz() = 3 Then
 
                 For tcrit As Double = 20 To 1199 Step 0.1
@@ -399,9 +399,9 @@ Partial Public Class clsCrossSection
 
                 Next
 
-            ElseIf Medy <> 0 And Vedy <> 0 _
+            ElseIf Medy <> 0 _
                 And Profile.classeVMy() < 3 Or _
-                Medz <> 0 And Vedz <> 0 _
+                Medz <> 0 _
                     And Profile.classeVMz() < 3 Then
 
                 For tcrit As Double = 20 To 1199 Step 0.1
