@@ -523,7 +523,10 @@ Public Class CrossSectionTests
     ''' <summary>
     ''' HE 200 B in S355 (class 1), compression 500 kN, Mz,fi,Ed = 20 kN.m with no My and Vy,fi,Ed = 300 kN, critical
     ''' temperature: Vy is above half Vpl,Rd = 2483·355/√3 = 508.9 kN, which reduces no moment as My is zero. The web
-    ''' shear governs at ky,θ = 300/508.9 = 0.590, θcr = 500 + 100·(0.78 − 0.590)/0.31 = 561.4 ºC. A message box,
+    ''' shear governs at ky,θ = 300/508.9 = 0.590, θcr = 500 + 100·(0.78 − 0.590)/0.31 = 561.4 ºC. The same in
+    ''' resistance mode, My,fi,Ed = 30 kN.m with no Mz and Vz,fi,Ed = 700 kN at 500 ºC: Vz is above half Vpl,Rd =
+    ''' 2·200·15·355/√3 = 1229.8 kN, which reduces no moment as Mz is zero; n = 500/(7808·355·0.78) = 0.231, a = 0.232,
+    ''' MN,y,Rd = 642550·355·0.78·(1 − n)/(1 − 0.5a) = 154.7 kN.m, utilisation 30/154.7 = 0.194. A message box,
     ''' had one opened, is closed.
     ''' </summary>
     <Fact>
@@ -538,9 +541,13 @@ Public Class CrossSectionTests
         App.Forms.Results.lb_GeralCriticalTemperature.Text = ": 0"
 
         BendingShearAxial("HE", "HE 200 B", "S355", False, "500", "0", "20", "300", "0", "")
+        Dim criticalTemperature As Double = Number(App.Forms.Results.lb_GeralCriticalTemperature.Text)
+        App.Forms.Results.lb_kyApoioEsqValor.Text = ""
+        BendingShearAxial("HE", "HE 200 B", "S355", False, "500", "30", "0", "0", "700", "500")
         closer.Stop()
 
-        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 560.5, 562.5)
+        Assert.InRange(criticalTemperature, 560.5, 562.5)
+        Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.192, 0.196)
     End Sub
 
     ''' <summary>
