@@ -551,6 +551,20 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' CHS 219.1x8 in S355 H (class 1), compression 300 kN, Mz,fi,Ed = 60 kN.m with no My and Vz,fi,Ed = 300 kN,
+    ''' critical temperature: Mz takes the reduction of its own shear, then M·(1 − n^1.7) (EN 1993-1-1, 6.2.8 and
+    ''' 6.2.9.1). At 560.1 ºC, ky,θ = 0.594: Vpl,fi = (2·5306/π)·355·0.594/√3 = 411.0 kN, ρ = (600/411.0 − 1)² = 0.211,
+    ''' Mz,V = (356680 − 0.211·3378²/(8·8))·355·0.594 = 67.2 kN.m, n = 300/(5306·355·0.594) = 0.268, MN,z = 67.2·(1 −
+    ''' 0.268^1.7) = 60.05 kN.m, so θcr = 560.1 ºC (576.9 ºC with the z shear reduction left out).
+    ''' </summary>
+    <Fact>
+    Public Sub CircularHollowSectionWithShearAlongZCriticalTemperature()
+        BendingShearAxial("CHS", "CHS 219.1x8", "S355 H (EN 10210-1)", False, "300", "0", "60", "0", "300", "")
+
+        Assert.InRange(Number(App.Forms.Results.lb_GeralCriticalTemperature.Text), 559.5, 560.7)
+    End Sub
+
+    ''' <summary>
     ''' A welded monosymmetric I (h = 300, flanges 200x15 and 150x12, web 10 mm) in S275, class 1, bent about y alone
     ''' with My,fi,Ed = 0.5·Wpl,y·fy: μ0 = 0.5 and θcr = 590.3 ºC (EN 1993-1-2, 4.2.4), as for a doubly symmetric I.
     ''' </summary>
