@@ -91,8 +91,9 @@ Public Class AdaptationFactors
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so this default instance is only hidden, never disposed,
-        ' and can be shown again. A close by the user runs ExitAll instead.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit, so this
+        ' default instance is otherwise kept to be shown again. A close by the user runs ExitAll.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
