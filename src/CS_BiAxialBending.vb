@@ -603,8 +603,9 @@ Public Class CS_BiAxialBending
     End Sub
 
     Private Sub CS_BiaxialBending_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close request is cancelled. A user close goes through ExitAll, and any other
-        ' reason leaves the form shown.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit. A user
+        ' close goes through ExitAll, and any other reason leaves the form shown.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True                                                     'We dont want to close this window
 
         If e.CloseReason = CloseReason.UserClosing Then
