@@ -585,10 +585,11 @@ Public Class CS_Compression
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled; a user close goes through ExitAll and, if control returns, the
-    ''' form stays shown.
+    ''' Closing is cancelled except on shutdown, a task-manager close or application exit; a user
+    ''' close goes through ExitAll and, if control returns, the form stays shown.
     ''' </summary>
     Private Sub Compression_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             ExitAll()
