@@ -723,9 +723,11 @@ Public Class CS_Screen
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled; a user close goes through ExitAll.
+    ''' Closing is cancelled except on shutdown, a task-manager close or application exit; a user
+    ''' close goes through ExitAll.
     ''' </summary>
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then ExitAll()
         Frm.Show()
