@@ -225,12 +225,13 @@ Public Class EndMoments
     End Sub
 
     ''' <summary>
-    ''' Unless a button set closewindow, the close is cancelled. A close by the user ends the whole
-    ''' program through ExitAll.
+    ''' Unless a button set closewindow or it is a shutdown, a task-manager close or application
+    ''' exit, the close is cancelled. A close by the user ends the whole program through ExitAll.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If closewindow = True Then
         Else
+            If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
             e.Cancel = True
             If e.CloseReason = CloseReason.UserClosing Then
                 Me.Show()
