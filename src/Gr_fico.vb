@@ -154,8 +154,9 @@ Public Class Gráfico
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Cancel stays True on every path, so this window is never closed here. A user close goes
-        ' through ExitAll, and any other reason just shows it again.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit. A user
+        ' close goes through ExitAll, and any other reason just shows it again.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
