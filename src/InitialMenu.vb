@@ -35,6 +35,8 @@ Public Class InitialMenu
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Not byPassExitProgram Then
+            ' Undo Form1_Closing's cancel for a shutdown, a task-manager close or the program's own exit (GoingExit).
+            If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then e.Cancel = False : Exit Sub
             e.Cancel = True
             If e.CloseReason = CloseReason.UserClosing Then
                 ExitAll()
