@@ -184,12 +184,14 @@ Partial Public Class Loads
     End Sub
 
     ''' <summary>
-    ''' Unless a button has set closewindow, every close is cancelled. A user close from the title
-    ''' bar instead calls ExitAll, and any other close reason just shows this form again.
+    ''' Unless a button has set closewindow, every close but a shutdown, a task-manager close or
+    ''' application exit is cancelled. A user close from the title bar instead calls ExitAll, and
+    ''' any other close reason just shows this form again.
     ''' </summary>
     Private Sub Form12_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If closewindow = True Then
         Else
+            If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
             e.Cancel = True
             If e.CloseReason = CloseReason.UserClosing Then
                 Me.Show()
