@@ -258,12 +258,13 @@ Public Class MomentsLateralLoads
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Programmatic closes set closewindow first. Any other close is cancelled, and a user
-        ' close goes to ExitAll.
+        ' Programmatic closes set closewindow first. Any other close but a shutdown, a task-manager
+        ' close or application exit is cancelled, and a user close goes to ExitAll.
         If closewindow Then
             Exit Sub
         End If
 
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
 
         If e.CloseReason = CloseReason.UserClosing Then
