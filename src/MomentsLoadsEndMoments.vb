@@ -348,13 +348,14 @@ Public Class MomentsLoadsEndMoments
 
 
     ''' <summary>
-    ''' Closing is refused until a button sets closewindow. A user close, such as the title-bar X,
-    ''' goes to ExitAll instead.
+    ''' Closing is refused until a button sets closewindow, except on shutdown, a task-manager close
+    ''' or application exit. A user close, such as the title-bar X, goes to ExitAll instead.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If closewindow = True Then
 
         Else
+            If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
             e.Cancel = True
             If e.CloseReason = CloseReason.UserClosing Then
                 Me.Show()
