@@ -99,8 +99,9 @@ Public Class dlgEspessura
     'mostra a fechar o programa
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' Closing is always cancelled and the dialog stays open. Only a user close goes on to
-        ' ExitAll.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit, and the
+        ' dialog stays open. Only a user close goes on to ExitAll.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
 
         If e.CloseReason = CloseReason.UserClosing Then
