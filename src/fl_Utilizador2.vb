@@ -276,8 +276,9 @@ Public Class fl_Utilizador2
         message = ""
     End Sub
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled. A close by the user goes to ExitAll, and any other close
-        ' reason leaves the form open.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit. A close
+        ' by the user goes to ExitAll, and any other close reason leaves the form open.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
