@@ -166,8 +166,9 @@ Public Class fl_nAtingeTecto
     End Sub
 
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so the form is never destroyed; a user close goes through
-        ' ExitAll.
+        ' Closing is cancelled except on shutdown, a task-manager close or application exit, so the
+        ' form is otherwise never destroyed; a user close goes through ExitAll.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         Me.Show()
         Me.Focus()
