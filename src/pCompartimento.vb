@@ -275,10 +275,11 @@ Public Class pCompartimento
     End Sub
 
     ''' <summary>
-    ''' The close is always cancelled, so the instance is reused; a close by the user goes to
-    ''' ExitAll.
+    ''' The close is cancelled except on shutdown, a task-manager close or application exit, so the
+    ''' instance is reused; a close by the user goes to ExitAll.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
