@@ -984,10 +984,12 @@ Public Class resFogoLocalizado
 
 
     ''' <summary>
-    ''' Closing is always cancelled, so the shared DefInstance is never disposed this way. A user
-    ''' close is sent to ExitAll, and any other close reason just keeps the window shown.
+    ''' Closing is cancelled except on shutdown, a task-manager close or application exit, so the
+    ''' shared DefInstance is otherwise never disposed this way. A user close is sent to ExitAll,
+    ''' and any other close reason just keeps the window shown.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
 
         If e.CloseReason = CloseReason.UserClosing Then
