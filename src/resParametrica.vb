@@ -927,11 +927,12 @@ Public Class resParametrica
     End Sub
 
     ''' <summary>
-    ''' Every close request is cancelled, whatever its CloseReason, so this event never closes or
-    ''' disposes the form, and DefInstance keeps returning the same object. Only a user close goes
-    ''' on to ExitAll. Any other reason just shows the form again.
+    ''' Every close request but a shutdown, a task-manager close or application exit is cancelled,
+    ''' so the form is otherwise kept, and DefInstance keeps returning the same object. Only a user
+    ''' close goes on to ExitAll. Any other reason just shows the form again.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
 
         If e.CloseReason = CloseReason.UserClosing Then
