@@ -235,8 +235,9 @@ Public Class revTemperatura
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close request is cancelled, so closing never disposes this form. Only a user close
-        ' goes on to ExitAll.
+        ' Every close request but a shutdown, a task-manager close or application exit is cancelled,
+        ' so closing otherwise never disposes this form. Only a user close goes on to ExitAll.
+        If e.CloseReason = CloseReason.WindowsShutDown OrElse e.CloseReason = CloseReason.TaskManagerClosing OrElse GoingExit Then Exit Sub
         e.Cancel = True
         If e.CloseReason = CloseReason.UserClosing Then
             Me.Show()
