@@ -393,9 +393,12 @@ Public Class CrossSectionTests
     ''' <summary>
     ''' RHS 200x100x6.3 in S355 H under a tension of 1000 kN with Mz,fi,Ed = 1 kN.m alone (option 5, critical
     ''' temperature), then Results' Section details, whose window is activated (raised here as the window system does).
-    ''' N/A = 279 N/mm² is far above Mz/Wel,z = 8 N/mm², so the whole section is in tension and the web is not classified.
+    ''' N/A = 279 N/mm² is far above Mz/Wel,z = 8 N/mm², so the whole section is in tension and the web is not classified:
+    ''' its lines read "in tension", not "Class n.a.", and the list starts at the top of its panel each time it is built
+    ''' (Load, then the first activation): its heading at y = 20 and the flange's row one step of 20 below.
     ''' </summary>
-    Private Shared Function DetailsOfAHollowSectionInTensionWithMinorAxisBending() As CrossSectionDetails
+    <Fact>
+    Public Sub DetailsOfAHollowSectionInTensionSayInTensionFromTheTop()
         StartAnalysis()
         opção1 = False : opção3 = False : opção6 = False
         Dim f = App.Forms.CS_BendingAxial
@@ -412,31 +415,11 @@ Public Class CrossSectionTests
         System.Windows.Forms.Application.DoEvents()
         GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Forms.CrossSectionDetails, {EventArgs.Empty})
         opção10 = False
-        Return App.Forms.CrossSectionDetails
-    End Function
+        Dim details = App.Forms.CrossSectionDetails
 
-    ''' <summary>
-    ''' The classification lines of that section read the wall whose class they show: it is not classified, so
-    ''' "in tension", not "Class n.a.".
-    ''' </summary>
-    <Fact>
-    Public Sub DetailsOfAHollowSectionInTensionSayInTension()
-        Dim f = DetailsOfAHollowSectionInTensionWithMinorAxisBending()
-
-        Assert.Equal("in tension", f.panelClassification20C.Controls("NMy_Flange").Text)
-        f.Close()
-    End Sub
-
-    ''' <summary>
-    ''' The classification list of that section starts at the top of its panel each time it is built, as the form's
-    ''' Load and then its first activation both build it: its heading at y = 20 and the flange's row one step of 20 below.
-    ''' </summary>
-    <Fact>
-    Public Sub DetailsOfAHollowSectionInTensionStartAtTheTop()
-        Dim f = DetailsOfAHollowSectionInTensionWithMinorAxisBending()
-
-        Assert.InRange(f.panelClassification20C.Controls("N_Flange").Top, 40, 45)
-        f.Close()
+        Assert.Equal("in tension", details.panelClassification20C.Controls("NMy_Flange").Text)
+        Assert.InRange(details.panelClassification20C.Controls("N_Flange").Top, 40, 45)
+        details.Close()
     End Sub
 
     ''' <summary>
