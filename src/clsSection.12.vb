@@ -60,31 +60,30 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 235
                 yieldnamber = "EN 10025-2"
                 profile.E = 210 * GPa_units
-                Dim t1 As Double = thickness
                 ' Band upper bounds are inclusive. For S235, 16 mm gives 235, 16.1 mm gives 225
                 ' and 150 mm gives 195.
-                If t1 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     ' Only the first band sets showupperform, which marks that no
                     ' nominal-versus-reduced choice is needed.
                     showupperform = True
-                ElseIf t1 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     ' In the reduction bands, limitthickness is the lower edge of the band and is
                     ' quoted as "higher than" in the message.
                     limitthickness = 16
-                    profile.fy20 = CDbl(225)
-                ElseIf t1 <= CDbl(63) Then
+                    profile.fy20 = 225
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(215)
-                ElseIf t1 <= CDbl(80) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(215)
-                ElseIf t1 <= CDbl(100) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(215)
-                ElseIf t1 <= CDbl(150) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(195)
+                    profile.fy20 = 195
                 Else
                     ' Past the last band no strength is set, so profile.fy20 keeps its previous
                     ' value. A NaN thickness fails every comparison, so it also ends up here.
@@ -96,25 +95,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 275
                 yieldnamber = "EN 10025-2"
                 profile.E = 210 * GPa_units
-                Dim t2 As Double = thickness
-                If t2 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t2 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
-                ElseIf t2 <= CDbl(63) Then
+                    profile.fy20 = 265
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(255)
-                ElseIf t2 <= CDbl(80) Then
+                    profile.fy20 = 255
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(245)
-                ElseIf t2 <= CDbl(100) Then
+                    profile.fy20 = 245
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(235)
-                ElseIf t2 <= CDbl(150) Then
+                    profile.fy20 = 235
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(225)
+                    profile.fy20 = 225
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -124,25 +122,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 355
                 yieldnamber = "EN 10025-2"
                 profile.E = 210 * GPa_units
-                Dim t3 As Double = thickness
-                If t3 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t3 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
-                ElseIf t3 <= CDbl(63) Then
+                    profile.fy20 = 345
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(335)
-                ElseIf t3 <= CDbl(80) Then
+                    profile.fy20 = 335
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(325)
-                ElseIf t3 <= CDbl(100) Then
+                    profile.fy20 = 325
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(315)
-                ElseIf t3 <= CDbl(150) Then
+                    profile.fy20 = 315
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(295)
+                    profile.fy20 = 295
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -152,25 +149,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 450
                 yieldnamber = "EN 10025-2"
                 profile.E = 210 * GPa_units
-                Dim t5 As Double = thickness
-                If t5 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t5 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(430)
-                ElseIf t5 <= CDbl(63) Then
+                    profile.fy20 = 430
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(410)
-                ElseIf t5 <= CDbl(80) Then
+                    profile.fy20 = 410
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(390)
-                ElseIf t5 <= CDbl(100) Then
+                    profile.fy20 = 390
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(380)
-                ElseIf t5 <= CDbl(150) Then
+                    profile.fy20 = 380
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(380)
+                    profile.fy20 = 380
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -180,25 +176,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 275
                 yieldnamber = "EN 10025-3"
                 profile.E = 210 * GPa_units
-                Dim t6 As Double = thickness
-                If t6 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t6 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
-                ElseIf t6 <= CDbl(63) Then
+                    profile.fy20 = 265
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(255)
-                ElseIf t6 <= CDbl(80) Then
+                    profile.fy20 = 255
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(245)
-                ElseIf t6 <= CDbl(100) Then
+                    profile.fy20 = 245
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(235)
-                ElseIf t6 <= CDbl(150) Then
+                    profile.fy20 = 235
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(225)
+                    profile.fy20 = 225
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -208,25 +203,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 355
                 yieldnamber = "EN 10025-3"
                 profile.E = 210 * GPa_units
-                Dim t7 As Double = thickness
-                If t7 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t7 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
-                ElseIf t7 <= CDbl(63) Then
+                    profile.fy20 = 345
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(335)
-                ElseIf t7 <= CDbl(80) Then
+                    profile.fy20 = 335
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(325)
-                ElseIf t7 <= CDbl(100) Then
+                    profile.fy20 = 325
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(315)
-                ElseIf t7 <= CDbl(150) Then
+                    profile.fy20 = 315
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(295)
+                    profile.fy20 = 295
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -236,25 +230,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 420
                 yieldnamber = "EN 10025-3"
                 profile.E = 210 * GPa_units
-                Dim t8 As Double = thickness
-                If t8 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t8 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(400)
-                ElseIf t8 <= CDbl(63) Then
+                    profile.fy20 = 400
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(390)
-                ElseIf t8 <= CDbl(80) Then
+                    profile.fy20 = 390
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(370)
-                ElseIf t8 <= CDbl(100) Then
+                    profile.fy20 = 370
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(360)
-                ElseIf t8 <= CDbl(150) Then
+                    profile.fy20 = 360
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(340)
+                    profile.fy20 = 340
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -264,25 +257,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 460
                 yieldnamber = "EN 10025-3"
                 profile.E = 210 * GPa_units
-                Dim t10 As Double = thickness
-                If t10 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t10 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(440)
-                ElseIf t10 <= CDbl(63) Then
+                    profile.fy20 = 440
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(430)
-                ElseIf t10 <= CDbl(80) Then
+                    profile.fy20 = 430
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(410)
-                ElseIf t10 <= CDbl(100) Then
+                    profile.fy20 = 410
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(400)
-                ElseIf t10 <= CDbl(150) Then
+                    profile.fy20 = 400
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(380)
+                    profile.fy20 = 380
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -292,28 +284,27 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 275
                 yieldnamber = "EN 10025-4"
                 profile.E = 210 * GPa_units
-                Dim t11 As Double = thickness
-                If t11 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t11 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
-                ElseIf t11 <= CDbl(63) Then
+                    profile.fy20 = 265
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(255)
-                ElseIf t11 <= CDbl(80) Then
+                    profile.fy20 = 255
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(245)
-                ElseIf t11 <= CDbl(100) Then
+                    profile.fy20 = 245
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(245)
-                ElseIf t11 <= CDbl(150) Then
+                    profile.fy20 = 245
+                ElseIf thickness <= 150 Then
                     ' This grade has values only up to 120 mm, so the 100–150 band is split.
                     limitthickness = 100
-                    If thickness <= CDbl(120) Then
+                    If thickness <= 120 Then
                         limitthickness = 100
-                        profile.fy20 = CDbl(240)
+                        profile.fy20 = 240
                     Else
                         ' Between 120 and 150 mm the thickness is rejected, and 120 is reported as
                         ' the limit rather than 150.
@@ -329,27 +320,26 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 355
                 yieldnamber = "EN 10025-4"
                 profile.E = 210 * GPa_units
-                Dim t12 As Double = thickness
-                If t12 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t12 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
-                ElseIf t12 <= CDbl(63) Then
+                    profile.fy20 = 345
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(335)
-                ElseIf t12 <= CDbl(80) Then
+                    profile.fy20 = 335
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(325)
-                ElseIf t12 <= CDbl(100) Then
+                    profile.fy20 = 325
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(325)
-                ElseIf t12 <= CDbl(150) Then
+                    profile.fy20 = 325
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    If thickness <= CDbl(120) Then
+                    If thickness <= 120 Then
                         limitthickness = 100
-                        profile.fy20 = CDbl(320)
+                        profile.fy20 = 320
                     Else
                         limitthickness = 120
                         exceededthickness = True
@@ -363,27 +353,26 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 420
                 yieldnamber = "EN 10025-4"
                 profile.E = 210 * GPa_units
-                Dim t13 As Double = thickness
-                If t13 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t13 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(400)
-                ElseIf t13 <= CDbl(63) Then
+                    profile.fy20 = 400
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(390)
-                ElseIf t13 <= CDbl(80) Then
+                    profile.fy20 = 390
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(380)
-                ElseIf t13 <= CDbl(100) Then
+                    profile.fy20 = 380
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(370)
-                ElseIf t13 <= CDbl(150) Then
+                    profile.fy20 = 370
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    If thickness <= CDbl(120) Then
+                    If thickness <= 120 Then
                         limitthickness = 100
-                        profile.fy20 = CDbl(365)
+                        profile.fy20 = 365
                     Else
                         limitthickness = 120
                         exceededthickness = True
@@ -397,27 +386,26 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 460
                 yieldnamber = "EN 10025-4"
                 profile.E = 210 * GPa_units
-                Dim t14 As Double = thickness
-                If t14 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t14 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(440)
-                ElseIf t14 <= CDbl(63) Then
+                    profile.fy20 = 440
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(430)
-                ElseIf t14 <= CDbl(80) Then
+                    profile.fy20 = 430
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(410)
-                ElseIf t14 <= CDbl(100) Then
+                    profile.fy20 = 410
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(400)
-                ElseIf t14 <= CDbl(150) Then
+                    profile.fy20 = 400
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    If thickness <= CDbl(120) Then
+                    If thickness <= 120 Then
                         limitthickness = 100
-                        profile.fy20 = CDbl(385)
+                        profile.fy20 = 385
                     Else
                         limitthickness = 120
                         exceededthickness = True
@@ -431,25 +419,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 235
                 yieldnamber = "EN 10025-5"
                 profile.E = 210 * GPa_units
-                Dim t15 As Double = thickness
-                If t15 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t15 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(225)
-                ElseIf t15 <= CDbl(63) Then
+                    profile.fy20 = 225
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(215)
-                ElseIf t15 <= CDbl(80) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(215)
-                ElseIf t15 <= CDbl(100) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(215)
-                ElseIf t15 <= CDbl(150) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(195)
+                    profile.fy20 = 195
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -459,25 +446,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 355
                 yieldnamber = "EN 10025-5"
                 profile.E = 210 * GPa_units
-                Dim t16 As Double = thickness
-                If t16 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t16 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
-                ElseIf t16 <= CDbl(63) Then
+                    profile.fy20 = 345
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(335)
-                ElseIf t16 <= CDbl(80) Then
+                    profile.fy20 = 335
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(325)
-                ElseIf t16 <= CDbl(100) Then
+                    profile.fy20 = 325
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(315)
-                ElseIf t16 <= CDbl(150) Then
+                    profile.fy20 = 315
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(295)
+                    profile.fy20 = 295
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -488,15 +474,14 @@ Partial Public Class clsSection '-----------------------------------------------
                 fy = 460
                 yieldnamber = "EN 10025-6"
                 profile.E = 210 * GPa_units
-                Dim t20 As Double = thickness
                 ' This grade alone has a lower bound. Below 3 mm it returns at once with its own
                 ' warning, and the common exceeded-thickness check is skipped. Exactly 3 mm is
                 ' accepted.
-                If t20 < 3 Then
+                If thickness < 3 Then
                     message = T.T("Warning: The thickness is lower than 3 mm.")
                     If Not Silent Then MsgBox(message, MsgBoxStyle.Exclamation, title)
                     Return False
-                ElseIf t20 <= CDbl(50) Then
+                ElseIf thickness <= 50 Then
 
 
                     ' For this grade the nominal value holds up to 50 mm, not 16, so no choice is
@@ -504,14 +489,14 @@ Partial Public Class clsSection '-----------------------------------------------
                     profile.fy20 = fy
                     showupperform = True
 
-                ElseIf t20 <= CDbl(100) Then
+                ElseIf thickness <= 100 Then
                     ' Bands here are 50–100 mm and 100–150 mm. For example, 80 mm gives 440 and
                     ' 120 mm gives 400.
                     limitthickness = 50
-                    profile.fy20 = CDbl(440)
-                ElseIf t20 <= CDbl(150) Then
+                    profile.fy20 = 440
+                ElseIf thickness <= 150 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(400)
+                    profile.fy20 = 400
                 Else
                     limitthickness = 150
                     exceededthickness = True
@@ -521,26 +506,25 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 235
                 yieldnamber = "EN 10210-1"
-                Dim t23 As Double = thickness
-                If t23 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t23 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(225)
-                ElseIf t23 <= CDbl(63) Then
+                    profile.fy20 = 225
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(215)
-                ElseIf t23 <= CDbl(80) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(215)
-                ElseIf t23 <= CDbl(100) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(215)
-                ElseIf t23 <= CDbl(120) Then
+                    profile.fy20 = 215
+                ElseIf thickness <= 120 Then
                     ' Hollow sections to EN 10210-1 in these grades stop at 120 mm instead of 150.
                     limitthickness = 100
-                    profile.fy20 = CDbl(195)
+                    profile.fy20 = 195
                 Else
                     limitthickness = 120
                     exceededthickness = True
@@ -550,25 +534,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 275
                 yieldnamber = "EN 10210-1"
-                Dim t24 As Double = thickness
-                If t24 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t24 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
-                ElseIf t24 <= CDbl(63) Then
+                    profile.fy20 = 265
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(255)
-                ElseIf t24 <= CDbl(80) Then
+                    profile.fy20 = 255
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(245)
-                ElseIf t24 <= CDbl(100) Then
+                    profile.fy20 = 245
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(235)
-                ElseIf t24 <= CDbl(120) Then
+                    profile.fy20 = 235
+                ElseIf thickness <= 120 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(225)
+                    profile.fy20 = 225
                 Else
                     limitthickness = 120
                     exceededthickness = True
@@ -578,25 +561,24 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 355
                 yieldnamber = "EN 10210-1"
-                Dim t25 As Double = thickness
-                If t25 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t25 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
-                ElseIf t25 <= CDbl(63) Then
+                    profile.fy20 = 345
+                ElseIf thickness <= 63 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(335)
-                ElseIf t25 <= CDbl(80) Then
+                    profile.fy20 = 335
+                ElseIf thickness <= 80 Then
                     limitthickness = 63
-                    profile.fy20 = CDbl(325)
-                ElseIf t25 <= CDbl(100) Then
+                    profile.fy20 = 325
+                ElseIf thickness <= 100 Then
                     limitthickness = 80
-                    profile.fy20 = CDbl(315)
-                ElseIf t25 <= CDbl(120) Then
+                    profile.fy20 = 315
+                ElseIf thickness <= 120 Then
                     limitthickness = 100
-                    profile.fy20 = CDbl(295)
+                    profile.fy20 = 295
                 Else
                     limitthickness = 120
                     exceededthickness = True
@@ -606,18 +588,17 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 275
                 yieldnamber = "EN 10210-1"
-                Dim t26 As Double = thickness
-                If t26 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t26 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
-                ElseIf t26 <= CDbl(65) Then
+                    profile.fy20 = 265
+                ElseIf thickness <= 65 Then
                     ' These grades have a middle band up to 65 mm, and anything thicker is
                     ' rejected with 65 as the limit.
                     limitthickness = 40
-                    profile.fy20 = CDbl(255)
+                    profile.fy20 = 255
                 Else
                     limitthickness = 65
                     exceededthickness = True
@@ -627,16 +608,15 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 355
                 yieldnamber = "EN 10210-1"
-                Dim t27 As Double = thickness
-                If t27 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t27 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
-                ElseIf t27 <= CDbl(65) Then
+                    profile.fy20 = 345
+                ElseIf thickness <= 65 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(335)
+                    profile.fy20 = 335
                 Else
                     limitthickness = 65
                     exceededthickness = True
@@ -646,16 +626,15 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 420
                 yieldnamber = "EN 10210-1"
-                Dim t28 As Double = thickness
-                If t28 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t28 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(400)
-                ElseIf t28 <= CDbl(65) Then
+                    profile.fy20 = 400
+                ElseIf thickness <= 65 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(390)
+                    profile.fy20 = 390
                 Else
                     limitthickness = 65
                     exceededthickness = True
@@ -665,16 +644,15 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 460
                 yieldnamber = "EN 10210-1"
-                Dim t29 As Double = thickness
-                If t29 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t29 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(440)
-                ElseIf t29 <= CDbl(65) Then
+                    profile.fy20 = 440
+                ElseIf thickness <= 65 Then
                     limitthickness = 40
-                    profile.fy20 = CDbl(430)
+                    profile.fy20 = 430
                 Else
                     limitthickness = 65
                     exceededthickness = True
@@ -684,15 +662,14 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 235
                 yieldnamber = "EN 10219-1"
-                Dim t30 As Double = thickness
-                If t30 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t30 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     ' Grades to EN 10219-1 cover only up to 40 mm, with a single reduced band
                     ' above 16 mm.
                     limitthickness = 16
-                    profile.fy20 = CDbl(225)
+                    profile.fy20 = 225
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -702,13 +679,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 275
                 yieldnamber = "EN 10219-1"
-                Dim t31 As Double = thickness
-                If t31 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t31 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
+                    profile.fy20 = 265
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -718,13 +694,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 355
                 yieldnamber = "EN 10219-1"
-                Dim t32 As Double = thickness
-                If t32 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t32 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
+                    profile.fy20 = 345
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -736,13 +711,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 275
                 yieldnamber = "EN 10219-1"
-                Dim t33 As Double = thickness
-                If t33 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t33 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
+                    profile.fy20 = 265
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -752,13 +726,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 355
                 yieldnamber = "EN 10219-1"
-                Dim t34 As Double = thickness
-                If t34 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t34 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
+                    profile.fy20 = 345
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -768,13 +741,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 460
                 yieldnamber = "EN 10219-1"
-                Dim t35 As Double = thickness
-                If t35 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t35 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(440)
+                    profile.fy20 = 440
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -784,13 +756,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 275
                 yieldnamber = "EN 10219-1"
-                Dim t36 As Double = thickness
-                If t36 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t36 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(265)
+                    profile.fy20 = 265
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -800,13 +771,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 355
                 yieldnamber = "EN 10219-1"
-                Dim t37 As Double = thickness
-                If t37 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t37 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(345)
+                    profile.fy20 = 345
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -816,13 +786,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 420
                 yieldnamber = "EN 10219-1"
-                Dim t38 As Double = thickness
-                If t38 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t38 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(400)
+                    profile.fy20 = 400
                 Else
                     limitthickness = 40
                     exceededthickness = True
@@ -832,13 +801,12 @@ Partial Public Class clsSection '-----------------------------------------------
                 profile.E = 210 * GPa_units
                 fy = 460
                 yieldnamber = "EN 10219-1"
-                Dim t39 As Double = thickness
-                If t39 <= CDbl(16) Then
+                If thickness <= 16 Then
                     profile.fy20 = fy
                     showupperform = True
-                ElseIf t39 <= CDbl(40) Then
+                ElseIf thickness <= 40 Then
                     limitthickness = 16
-                    profile.fy20 = CDbl(440)
+                    profile.fy20 = 440
                 Else
                     limitthickness = 40
                     exceededthickness = True
