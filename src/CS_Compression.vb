@@ -360,29 +360,29 @@ Public Class CS_Compression
 
             Select Case Letter
                 Case "HD"
-                    FileOpen(1, dir_Renamed & "\hd.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hd.dat", OpenMode.Input)
                 Case "HE"
-                    FileOpen(1, dir_Renamed & "\he.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\he.dat", OpenMode.Input)
                 Case "HL"
-                    FileOpen(1, dir_Renamed & "\hl.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hl.dat", OpenMode.Input)
                 Case "HP"
-                    FileOpen(1, dir_Renamed & "\hp.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hp.dat", OpenMode.Input)
                 Case "IPN"
-                    FileOpen(1, dir_Renamed & "\ipn.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ipn.dat", OpenMode.Input)
                 Case "IPE"
-                    FileOpen(1, dir_Renamed & "\ipe.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ipe.dat", OpenMode.Input)
                 Case "UB"
-                    FileOpen(1, dir_Renamed & "\ub.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ub.dat", OpenMode.Input)
                 Case "UC"
-                    FileOpen(1, dir_Renamed & "\uc.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\uc.dat", OpenMode.Input)
                 Case "W"
-                    FileOpen(1, dir_Renamed & "\w.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\w.dat", OpenMode.Input)
                 Case "CHS"
-                    FileOpen(1, dir_Renamed & "\chs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\chs.dat", OpenMode.Input)
                 Case "SHS"
-                    FileOpen(1, dir_Renamed & "\shs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\shs.dat", OpenMode.Input)
                 Case "RHS"
-                    FileOpen(1, dir_Renamed & "\rhs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\rhs.dat", OpenMode.Input)
             End Select
 
             ' The first three records of every section data file are skipped before the section
@@ -439,7 +439,7 @@ Public Class CS_Compression
         'dimension menu
         'add here the IS for other profile dimension
         If Combo1.Text <> T.T("Other") Then
-            profile.Open(Combo2.Text, dir_Renamed)
+            profile.Open(Combo2.Text, dataFolder)
         Else
             If Combo2.Text <> T.T("Create new...") Then
                 ' Index 1 is the separator line; it jumps to "Create new..." when no user profiles

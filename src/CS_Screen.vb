@@ -319,7 +319,7 @@ Public Class CS_Screen
         Combo2.Visible = True
 
         If Combo1.Text <> T.T("Other") Then
-            FileOpen(1, dir_Renamed & "\" & LCase(Combo1.Text) & ".dat", OpenMode.Input)
+            FileOpen(1, dataFolder & "\" & LCase(Combo1.Text) & ".dat", OpenMode.Input)
 
             For i As Integer = 1 To 3
                 Input(1, section)
@@ -361,7 +361,7 @@ Public Class CS_Screen
         clsSection.perfil_invertido = False
 
         If Combo1.Text <> T.T("Other") Then
-            profile.Open(Combo2.Text, dir_Renamed)
+            profile.Open(Combo2.Text, dataFolder)
         Else
             If Combo2.Text <> T.T("Create new...") Then
                 ' Index 1 is the separator line.

@@ -326,7 +326,7 @@ Public Class InitialMenu
                     Case "url"
                         dlgUpdate.FIDESC4URL = panels(1)
                     Case "filename"
-                        Dim setupFolder As String = String.Format("{0}\setup", dir_Renamed)
+                        Dim setupFolder As String = String.Format("{0}\setup", dataFolder)
                         Dim savePath As String = String.Format("{0}\{1}", setupFolder, panels(1))
                         If panels(1) = "" OrElse panels(1).IndexOfAny({"\"c, "/"c, ":"c}) >= 0 OrElse panels(1).Trim("."c) = "" Then
                             Throw New IO.InvalidDataException("Invalid file name in version file.")

@@ -112,7 +112,7 @@ Public Class LateralBuckling
         End If
 
         Dim L As Double = lficontr
-        Dim mcrCalc As New clsMcr(profile, dir_Renamed)
+        Dim mcrCalc As New clsMcr(profile, dataFolder)
         Dim r As clsGeneric.DevolverValoresMcr
         ' The Mcr formula reads the shared zg, psi_f and zj, which CriticalMoment returns but does
         ' not set, so it runs again after they are stored.

@@ -102,7 +102,7 @@ Public Class OtherProfile
             Case Else : d = {h, b, b2, tw, tf, fab, t2, r}
         End Select
 
-        If Not My.Computer.FileSystem.DirectoryExists(dir_Renamed) Then My.Computer.FileSystem.CreateDirectory(dir_Renamed)
+        If Not My.Computer.FileSystem.DirectoryExists(dataFolder) Then My.Computer.FileSystem.CreateDirectory(dataFolder)
         If UserProfiles.Exist(name) Then
             UserProfiles.Update(name, TypeCode(), d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7))
         Else

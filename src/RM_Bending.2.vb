@@ -90,29 +90,29 @@ Partial Public Class RM_Bending
                     ' File number 1 stays open until the FileClose below, so no other code may
                     ' hold number 1 while this runs. Combo1.Text must match one of these series,
                     ' because the reads below assume the file is open.
-                    FileOpen(1, dir_Renamed & "\hd.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hd.dat", OpenMode.Input)
                 Case Is = "HE"
-                    FileOpen(1, dir_Renamed & "\he.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\he.dat", OpenMode.Input)
                 Case Is = "HL"
-                    FileOpen(1, dir_Renamed & "\hl.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hl.dat", OpenMode.Input)
                 Case Is = "HP"
-                    FileOpen(1, dir_Renamed & "\hp.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hp.dat", OpenMode.Input)
                 Case Is = "IPN"
-                    FileOpen(1, dir_Renamed & "\ipn.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ipn.dat", OpenMode.Input)
                 Case Is = "IPE"
-                    FileOpen(1, dir_Renamed & "\ipe.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ipe.dat", OpenMode.Input)
                 Case Is = "UB"
-                    FileOpen(1, dir_Renamed & "\ub.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ub.dat", OpenMode.Input)
                 Case Is = "UC"
-                    FileOpen(1, dir_Renamed & "\uc.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\uc.dat", OpenMode.Input)
                 Case Is = "W"
-                    FileOpen(1, dir_Renamed & "\w.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\w.dat", OpenMode.Input)
                 Case Is = "CHS"
-                    FileOpen(1, dir_Renamed & "\chs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\chs.dat", OpenMode.Input)
                 Case Is = "SHS"
-                    FileOpen(1, dir_Renamed & "\shs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\shs.dat", OpenMode.Input)
                 Case Is = "RHS"
-                    FileOpen(1, dir_Renamed & "\rhs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\rhs.dat", OpenMode.Input)
             End Select
 
             ' The first three fields of each data file are a header and are read and discarded.
@@ -245,7 +245,7 @@ Partial Public Class RM_Bending
             Else
                 zg = profile.zs
             End If
-            tempMcr2 = New clsMcr(profile, dir_Renamed)
+            tempMcr2 = New clsMcr(profile, dataFolder)
             ' moment is scaled up by 10^6 on the way in and Mcr scaled down by 10^-6 for display,
             ' so 25 entered becomes 25,000,000 in the calculation.
             tempMcr2.ConstMcr(lficontr, kz, psi, MomentDiagram, loadvalue, moment * 1000000, same)
@@ -270,7 +270,7 @@ Partial Public Class RM_Bending
             Else
                 zg = 0
             End If
-            tempMcr = New clsMcr(profile, dir_Renamed)
+            tempMcr = New clsMcr(profile, dataFolder)
             tempMcr.ConstMcr(lficontr, kz, psi, MomentDiagram, loadvalue, moment * 1000000, same)
             C1 = tempMcr.C1
             C2 = tempMcr.C2
@@ -288,7 +288,7 @@ Partial Public Class RM_Bending
         txtMcr.Text = FormatarNum(Math.Abs(Mcr * 0.000001), 3)
     End Sub
     Private Sub refreshMomento()
-        Dim MyMcr As New clsMcr(profile, dir_Renamed)
+        Dim MyMcr As New clsMcr(profile, dataFolder)
         If MomentDiagram = BendingMomentDiagramEnum.EndMomentsAndUniformLoad Then
             MfiEd = MyMcr.Moment_fi_Ed(lficontr, psi, clsMcr.BendingMomentDiagramEnum.EndMomentsAndUniformLoad, loadvalue, moment * 1000000, same)
         ElseIf MomentDiagram = BendingMomentDiagramEnum.EndMomentsAndPointLoad Then
@@ -317,7 +317,7 @@ Partial Public Class RM_Bending
     End Sub
     Private Sub Combo2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo2.SelectedIndexChanged
         If Combo1.Text <> T.T("Other") Then
-            profile.Open(Combo2.Text, dir_Renamed)
+            profile.Open(Combo2.Text, dataFolder)
             selected_section_name = Combo2.Text
             SelectProfileSerie(Combo2, selected_section_name)
         Else

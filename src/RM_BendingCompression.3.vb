@@ -34,38 +34,38 @@ Partial Public Class RM_BendingCompression
                     ' File number 1 stays open until FileClose below. A second FileOpen on number
                     ' 1 while it is still open fails. If Combo1.Text matches none of these cases,
                     ' no file is opened before Input(1, ...).
-                    FileOpen(1, dir_Renamed & "\hd.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hd.dat", OpenMode.Input)
 
                 Case "HE"
 
-                    FileOpen(1, dir_Renamed & "\he.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\he.dat", OpenMode.Input)
 
                 Case "HL"
 
-                    FileOpen(1, dir_Renamed & "\hl.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hl.dat", OpenMode.Input)
 
                 Case "HP"
 
-                    FileOpen(1, dir_Renamed & "\hp.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\hp.dat", OpenMode.Input)
 
                 Case "IPN"
 
-                    FileOpen(1, dir_Renamed & "\ipn.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ipn.dat", OpenMode.Input)
                 Case "IPE"
 
-                    FileOpen(1, dir_Renamed & "\ipe.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ipe.dat", OpenMode.Input)
                 Case "UB"
-                    FileOpen(1, dir_Renamed & "\ub.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\ub.dat", OpenMode.Input)
                 Case "UC"
-                    FileOpen(1, dir_Renamed & "\uc.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\uc.dat", OpenMode.Input)
                 Case "W"
-                    FileOpen(1, dir_Renamed & "\w.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\w.dat", OpenMode.Input)
                 Case "CHS"
-                    FileOpen(1, dir_Renamed & "\chs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\chs.dat", OpenMode.Input)
                 Case "SHS"
-                    FileOpen(1, dir_Renamed & "\shs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\shs.dat", OpenMode.Input)
                 Case "RHS"
-                    FileOpen(1, dir_Renamed & "\rhs.dat", OpenMode.Input)
+                    FileOpen(1, dataFolder & "\rhs.dat", OpenMode.Input)
             End Select
 
             ' The first three records of every .dat file are skipped, so they never reach the
@@ -223,7 +223,7 @@ Partial Public Class RM_BendingCompression
         End If
 
         'read values of MomentDiagram C1, C2, Kz and Kw from file
-        Dim mcrCalc As New clsMcr(profile, dir_Renamed)
+        Dim mcrCalc As New clsMcr(profile, dataFolder)
         ' ConstMcr must run before C1 and C2 are read, because they are taken from mcrCalc right
         ' after.
         mcrCalc.ConstMcr(lficontr, kz, psi, MomentDiagram, loadvalue, moment * 10 ^ 6, same)
@@ -247,7 +247,7 @@ Partial Public Class RM_BendingCompression
     Private Sub Combo2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combo2.SelectedIndexChanged
 
         If Combo1.Text <> T.T("Other") Then
-            profile.Open(Combo2.Text, dir_Renamed)
+            profile.Open(Combo2.Text, dataFolder)
         Else
             If Combo2.Text <> T.T("Create new...") Then
 

@@ -70,11 +70,11 @@ Class Splash
 
         Try
 
-            If Not (System.IO.Directory.Exists(dir_Renamed & "\setup")) Then
-                System.IO.Directory.CreateDirectory(dir_Renamed & "\setup")
+            If Not (System.IO.Directory.Exists(dataFolder & "\setup")) Then
+                System.IO.Directory.CreateDirectory(dataFolder & "\setup")
             End If
 
-            For Each sFile As String In IO.Directory.EnumerateFiles(dir_Renamed & "\setup")
+            For Each sFile As String In IO.Directory.EnumerateFiles(dataFolder & "\setup")
                 IO.File.Delete(sFile)
             Next
 
@@ -132,7 +132,7 @@ Class Splash
                     Case "url"
                         dlgUpdate.FIDESC4URL = dataVersions(1)
                     Case "filename"
-                        dlgUpdate.SaveFile = dir_Renamed & "\setup\" & IO.Path.GetFileName(dataVersions(1))
+                        dlgUpdate.SaveFile = dataFolder & "\setup\" & IO.Path.GetFileName(dataVersions(1))
                 End Select
             Next
             Dim serverVersion As Version = Nothing

@@ -10,8 +10,8 @@ Public Class clsUserProfiles
 
         delimit = ";"
         ' A missing user.dat holds nothing to remove. A row with fewer than ten fields fails at pol(9).
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Exit Sub
-        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then Exit Sub
+        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
             MyReader2.SetDelimiters(delimit)
             ReDim Preserve pol(9)
             While Not MyReader2.EndOfData
@@ -31,8 +31,8 @@ Public Class clsUserProfiles
         End Using
 
         ' The file is deleted before it is rewritten. Removing the last row leaves an empty file.
-        My.Computer.FileSystem.DeleteFile(dir_Renamed & "\user.dat")
-        My.Computer.FileSystem.WriteAllText(dir_Renamed & "\user.dat", NewFile, False)
+        My.Computer.FileSystem.DeleteFile(dataFolder & "\user.dat")
+        My.Computer.FileSystem.WriteAllText(dataFolder & "\user.dat", NewFile, False)
     End Sub
 
     ''' <summary>
@@ -41,12 +41,12 @@ Public Class clsUserProfiles
     Public Function Exist(ByVal name As String) As Boolean
         Dim pol(), delimit As String
 
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then
             Return False
         End If
 
         delimit = ";"
-        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
             MyReader2.SetDelimiters(delimit)
 
             While Not MyReader2.EndOfData
@@ -64,12 +64,12 @@ Public Class clsUserProfiles
     Public Sub PopulateComboBox(L As System.Windows.Forms.ComboBox)
         Dim pol(), delimit As String
 
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then
             Exit Sub
         End If
 
         delimit = ";"
-        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
             MyReader2.SetDelimiters(delimit)
 
             While Not MyReader2.EndOfData
@@ -113,12 +113,12 @@ Public Class clsUserProfiles
     Public Sub PopulateListBox(L As System.Windows.Forms.ListBox)
         Dim pol(), delimit As String
 
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then
             Exit Sub
         End If
 
         delimit = ";"
-        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
             MyReader2.SetDelimiters(delimit)
 
             While Not MyReader2.EndOfData
@@ -167,7 +167,7 @@ Public Class clsUserProfiles
     ''' lookups stop at the first match. A ";" inside any value shifts all later fields.
     ''' </summary>
     Public Sub AddNew(ProfileName As String, ProfileType As Integer, ProfileData1 As String, ProfileData2 As String, ProfileData3 As String, ProfileData4 As String, ProfileData5 As String, ProfileData6 As String, ProfileData7 As String, ProfileData8 As String)
-        My.Computer.FileSystem.WriteAllText(dir_Renamed & "\user.dat", ProfileName & ";" & ProfileType & ";" & ProfileData1 & ";" & ProfileData2 & ";" & ProfileData3 & ";" & ProfileData4 & ";" & ProfileData5 & ";" & ProfileData6 & ";" & ProfileData7 & ";" & ProfileData8 & ";" & Now.Date & vbCrLf, True)
+        My.Computer.FileSystem.WriteAllText(dataFolder & "\user.dat", ProfileName & ";" & ProfileType & ";" & ProfileData1 & ";" & ProfileData2 & ";" & ProfileData3 & ";" & ProfileData4 & ";" & ProfileData5 & ";" & ProfileData6 & ";" & ProfileData7 & ";" & ProfileData8 & ";" & Now.Date & vbCrLf, True)
     End Sub
 
     ''' <summary>
@@ -179,9 +179,9 @@ Public Class clsUserProfiles
         Dim pol(), delimit, L, Temp As String
         Dim NewFile As String = ""
 
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Exit Sub
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then Exit Sub
         delimit = ";"
-        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
             MyReader2.SetDelimiters(delimit)
 
             While Not MyReader2.EndOfData
@@ -226,8 +226,8 @@ Public Class clsUserProfiles
         End Using
 
         ' The file is deleted and then rewritten, as in Remove.
-        My.Computer.FileSystem.DeleteFile(dir_Renamed & "\user.dat")
-        My.Computer.FileSystem.WriteAllText(dir_Renamed & "\user.dat", NewFile, False)
+        My.Computer.FileSystem.DeleteFile(dataFolder & "\user.dat")
+        My.Computer.FileSystem.WriteAllText(dataFolder & "\user.dat", NewFile, False)
     End Sub
 
     ''' <summary>
@@ -238,10 +238,10 @@ Public Class clsUserProfiles
         Dim pol(), delimit As String
         Dim temp As String = ""
 
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Return Nothing
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then Return Nothing
 
         delimit = ";"
-        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+        Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
             MyReader2.SetDelimiters(delimit)
 
             While Not MyReader2.EndOfData
@@ -262,11 +262,11 @@ Public Class clsUserProfiles
         Dim temp As String
 
         Dim profile As New clsSection
-        If Not My.Computer.FileSystem.FileExists(dir_Renamed & "\user.dat") Then Return Nothing
+        If Not My.Computer.FileSystem.FileExists(dataFolder & "\user.dat") Then Return Nothing
         With profile
             temp = ""
             delimit = ";"
-            Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dir_Renamed & "\user.dat")
+            Using MyReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(dataFolder & "\user.dat")
                 MyReader2.SetDelimiters(delimit)
 
                 While Not MyReader2.EndOfData

@@ -37,8 +37,8 @@ Public Class fl_xlQ
         Blocked = True
 
         With New clsPermissions
-            If Not .CanWrite(dir_Renamed) Then
-                message = T.T("You don't have write permission on the folder ") + dir_Renamed + "." + vbCrLf + vbCrLf + T.T("To run FIDESC4 you need to have write permission on this folder.") + vbCrLf + vbCrLf + T.T("Contact your system administrator.")
+            If Not .CanWrite(dataFolder) Then
+                message = T.T("You don't have write permission on the folder ") + dataFolder + "." + vbCrLf + vbCrLf + T.T("To run FIDESC4 you need to have write permission on this folder.") + vbCrLf + vbCrLf + T.T("Contact your system administrator.")
                 dlgPermissions.Label1.Text = message
                 message = ""
                 dlgPermissions.BringToFront()
@@ -53,7 +53,7 @@ Public Class fl_xlQ
         Dim temp As System.Windows.Forms.DialogResult
 
         ' False overwrites any earlier QfuncT.ini instead of appending to it.
-        Dim fich As StreamWriter = New StreamWriter(dir_Renamed + "\QfuncT.ini", False, System.Text.Encoding.Default)
+        Dim fich As StreamWriter = New StreamWriter(dataFolder + "\QfuncT.ini", False, System.Text.Encoding.Default)
 
         Try
             ' Shrinks the table to a single point so points from an earlier curve are not kept.

@@ -82,7 +82,7 @@ Module mdlGlobal
     ''' Folder whose write access HasWritePermissions checks. CommonApplicationData is shared by all
     ''' users of the machine.
     ''' </summary>
-    Public dir_Renamed As String = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\FIDESC4\data"
+    Public dataFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\FIDESC4\data"
 
     Public ElefirDir As String = My.Application.Info.DirectoryPath
 
@@ -312,8 +312,8 @@ Module mdlGlobal
     Public Function HasWritePermissions() As Boolean
 
         Dim pc As New clsPermissions
-        If Not pc.CanWrite(dir_Renamed) Then
-            message = T.T("You don't have write permissions on the folder ") & dir_Renamed & "." & vbCrLf & vbCrLf & T.T("To continue FIDESC4 needs to have write permission on this folder.")
+        If Not pc.CanWrite(dataFolder) Then
+            message = T.T("You don't have write permissions on the folder ") & dataFolder & "." & vbCrLf & vbCrLf & T.T("To continue FIDESC4 needs to have write permission on this folder.")
             dlgPermissions.Label1.Text = message
             message = ""
             dlgPermissions.BringToFront()

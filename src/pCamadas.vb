@@ -63,7 +63,7 @@ Public Class pCamadas
     ''' properties are typed.
     ''' </summary>
     Private Sub LerMateriais()
-        Dim ficheiro As String = dir_Renamed & "\linings.dat"
+        Dim ficheiro As String = dataFolder & "\linings.dat"
         If Not File.Exists(ficheiro) Then Exit Sub
         Try
             Using sr As New StreamReader(ficheiro, System.Text.Encoding.Default)

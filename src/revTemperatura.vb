@@ -133,7 +133,7 @@ Public Class revTemperatura
         Opcao_Exl = "\revTemperatura_en.ini"
         ' The file is overwritten before the order and 20 ºC checks below, so it is rewritten even
         ' when those checks stop the step.
-        Using sw As New StreamWriter(dir_Renamed & Opcao_Exl, False, System.Text.Encoding.Default) ' true quer dizer que adiciona por baixo
+        Using sw As New StreamWriter(dataFolder & Opcao_Exl, False, System.Text.Encoding.Default) ' true quer dizer que adiciona por baixo
 
             ' RowCount - 2 leaves out the empty new-entry row at the bottom of the grid.
             For Counter As Int16 = 0 To CShort(DataGridView1.RowCount - 2)

@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Data-entry form for the fire curve (time in column 0, temperature in column 1) and the
-''' convection coefficient. On OK it writes the curve to TT.txt in dir_Renamed and fills
+''' convection coefficient. On OK it writes the curve to TT.txt in dataFolder and fills
 ''' mTemperatura for the later calculations.
 ''' </summary>
 Public Class xlTT
@@ -72,10 +72,10 @@ Public Class xlTT
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command3.Click
         Dim permissions As New clsPermissions
 
-        ' TT.txt is written into dir_Renamed further down, so write access is checked before
+        ' TT.txt is written into dataFolder further down, so write access is checked before
         ' anything else.
-        If Not permissions.CanWrite(dir_Renamed) Then
-            message = T.T("You don't have write permission on the folder ") & dir_Renamed & _
+        If Not permissions.CanWrite(dataFolder) Then
+            message = T.T("You don't have write permission on the folder ") & dataFolder & _
                 "." & vbCrLf & vbCrLf & T.T("To run FIDESC4 you need to have write permission on this folder.") & _
                 vbCrLf & vbCrLf & T.T("Contact your system administrator.")
             dlgPermissions.Label1.Text = message
@@ -113,7 +113,7 @@ Public Class xlTT
 
             ' Overwrites TT.txt on every OK (append is False), using the system default ANSI code
             ' page. The row format is the same "time;temperature;" used by SaveAs and Export.
-            Using sw As New StreamWriter(dir_Renamed & "\TT.txt", False, System.Text.Encoding.Default)
+            Using sw As New StreamWriter(dataFolder & "\TT.txt", False, System.Text.Encoding.Default)
                 Dim tempo As String
                 Dim T20 As String
                 For i As Int16 = 0 To DataGridView1.RowCount - 2

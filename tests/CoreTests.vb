@@ -2,16 +2,16 @@ Imports System.IO
 
 Public Class CoreTests
 
-    ' The program reads its catalogues from mdlGlobal.dir_Renamed (joined with "\" like the program
+    ' The program reads its catalogues from mdlGlobal.dataFolder (joined with "\" like the program
     ' does), so the shipped files in src/data are copied there first.
     Private Shared Sub CopyShippedData()
         Dim folder As String = Path.GetDirectoryName(GetType(CoreTests).Assembly.Location)
         While Not Directory.Exists(Path.Combine(folder, "src", "data"))
             folder = Path.GetDirectoryName(folder.TrimEnd(Path.DirectorySeparatorChar))
         End While
-        Directory.CreateDirectory(mdlGlobal.dir_Renamed)
+        Directory.CreateDirectory(mdlGlobal.dataFolder)
         For Each f As String In Directory.GetFiles(Path.Combine(folder, "src", "data"))
-            File.Copy(f, mdlGlobal.dir_Renamed & "\" & Path.GetFileName(f), True)
+            File.Copy(f, mdlGlobal.dataFolder & "\" & Path.GetFileName(f), True)
         Next
     End Sub
 
@@ -20,7 +20,7 @@ Public Class CoreTests
         Dim sect As New clsSection
         sect.ActualTipoAco = clsSection.enumTiposAco.Carbono
         sect.fy20 = fy
-        sect.Open(name, mdlGlobal.dir_Renamed)
+        sect.Open(name, mdlGlobal.dataFolder)
         Return sect
     End Function
 

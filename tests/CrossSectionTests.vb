@@ -370,7 +370,7 @@ Public Class CrossSectionTests
             .UserDefined = False
             .fy20 = 355
             .E = 210000
-            .Open("IPE 600", dir_Renamed)
+            .Open("IPE 600", dataFolder)
             .Calculate()
         End With
         classe = profile.ClasseCompr()

@@ -68,7 +68,7 @@ Public Class SharedScreensTests
 
     <Fact>
     Public Sub OtherProfile_StoresProfileThatReloads()
-        Directory.CreateDirectory(mdlGlobal.dir_Renamed)
+        Directory.CreateDirectory(mdlGlobal.dataFolder)
         Dim name As String = "TestI_" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim f As New OtherProfile
         f.txtName.Text = name

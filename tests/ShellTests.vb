@@ -175,8 +175,8 @@ Public Class ShellTests
     ''' </summary>
     <Fact>
     Public Sub UpdateDownloadsTheSetupAndAsksToInstall()
-        Dim setup As String = dir_Renamed & "\setup\fidesc4_setup.exe"
-        IO.Directory.CreateDirectory(dir_Renamed & "\setup")
+        Dim setup As String = dataFolder & "\setup\fidesc4_setup.exe"
+        IO.Directory.CreateDirectory(dataFolder & "\setup")
         IO.File.Delete(setup)
         Dim seen = CheckForUpdates("99.0.0.0", "There is a new version of FIDESC4 available. Do you wish to update?")
         Assert.Contains("Do you wish to install the application now? (Program will close)", seen)
