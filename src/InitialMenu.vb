@@ -240,8 +240,8 @@ Public Class InitialMenu
         If Not HasWritePermissions() Then Exit Sub
 
         Me.Hide()
-        Dim thread As New xlRevestimento()
-        thread.ShowDialog()
+        Dim dialog As New xlRevestimento()
+        dialog.ShowDialog()
 
         Me.Show()
         Me.BringToFront()
@@ -253,8 +253,8 @@ Public Class InitialMenu
         If Not HasWritePermissions() Then Exit Sub
 
         Me.Hide()
-        Dim thread As New xlCamadas()
-        thread.ShowDialog()
+        Dim dialog As New xlCamadas()
+        dialog.ShowDialog()
         Me.Show()
         Me.Focus()
     End Sub
@@ -282,8 +282,8 @@ Public Class InitialMenu
     End Sub
 
     Private Sub ComoCalcularATemperaturaCríticaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim thread As New optTemperature1
-        thread.ShowDialog()
+        Dim dialog As New optTemperature1
+        dialog.ShowDialog()
     End Sub
 
     Private Sub InitialMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -355,13 +355,13 @@ Public Class InitialMenu
     End Sub
 
     Private Sub SteelPropertiesAtHighTemperaturesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SteelPropertiesAtHighTemperaturesToolStripMenuItem.Click
-        Dim thread As New ReductionFactors()
-        thread.ShowDialog()
+        Dim dialog As New ReductionFactors()
+        dialog.ShowDialog()
     End Sub
 
     Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click
-        Dim thread As New optTemperature1()
-        thread.ShowDialog()
+        Dim dialog As New optTemperature1()
+        dialog.ShowDialog()
     End Sub
 
     Private Sub SafetyFactorsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SafetyFactorsToolStripMenuItem.Click
