@@ -108,17 +108,17 @@ Partial Public Class RM_Bending
                 Dim infoProfile() As String
                 infoProfile = UserProfiles.GetProfile(Combo2.SelectedItem)
                 Dim type As String = infoProfile(1)
-                If type = CStr(0) Then
+                If type = "0" Then
                     profile.Type = ProfileType.I
-                ElseIf type = CStr(1) Then
+                ElseIf type = "1" Then
                     profile.Type = ProfileType.RHS_or_SHS
-                ElseIf type = CStr(2) Then
+                ElseIf type = "2" Then
                     profile.Type = ProfileType.CHS
-                ElseIf type = CStr(3) Then
+                ElseIf type = "3" Then
                     profile.Type = ProfileType.RHS_or_SHS_solid
-                ElseIf type = CStr(4) Then
+                ElseIf type = "4" Then
                     profile.Type = ProfileType.CHS_solid
-                ElseIf type = CStr(5) Then
+                ElseIf type = "5" Then
                     profile.Type = ProfileType.Iass
                 End If
 

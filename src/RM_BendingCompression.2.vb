@@ -82,7 +82,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     ' Panel2 is made visible and txtMcr enabled before Focus, since a hidden or
                     ' disabled control cannot take focus.
                     txtMcr.Enabled = True
@@ -126,7 +126,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
@@ -167,7 +167,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     txtMcr.Enabled = True
                     txtMcr.Focus()
 
@@ -205,7 +205,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
@@ -246,7 +246,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     txtMcr.Enabled = True
                     txtMcr.Focus()
 
@@ -283,7 +283,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
@@ -324,7 +324,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     txtMcr.Enabled = True
                     txtMcr.Focus()
 
@@ -362,7 +362,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
@@ -404,7 +404,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     txtMcr.Enabled = True
                     txtMcr.Focus()
 
@@ -442,7 +442,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
@@ -507,7 +507,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     txtMcr.Enabled = True
                     txtMcr.Focus()
 
@@ -545,7 +545,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
@@ -660,7 +660,7 @@ Partial Public Class RM_BendingCompression
                     Panel1.Visible = False
                     Panel2.Visible = True
 
-                    Panel2.Top = CInt(15)
+                    Panel2.Top = 15
                     txtMcr.Enabled = True
                     txtMcr.Focus()
 
@@ -698,7 +698,7 @@ Partial Public Class RM_BendingCompression
                         Panel1.Visible = False
                         Panel2.Visible = True
 
-                        Panel2.Top = CInt(15)
+                        Panel2.Top = 15
                         txtMcr.Enabled = True
                         txtMcr.Focus()
 
