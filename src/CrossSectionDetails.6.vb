@@ -3,6 +3,8 @@ Partial Public Class CrossSectionDetails
 
     Private Sub ShowClass()
         Dim bClassEff, bClassEffY, bClassEffZ As Boolean
+        ' The rows start at the top of the panel on every call, whichever branch below returns.
+        m_AddInfoLabel2Y = 20
         ' The panel is emptied only when the profile type has changed. On other calls, the
         ' labels already in the panel stay.
         If ProfileTypeChanged() Then
@@ -128,7 +130,6 @@ Partial Public Class CrossSectionDetails
                             AddInfoLabel2()
                             AddInfoLabel2("lbl5", "Under Bending z-z w/Tension", False)
                             AddInfoLabel2("NMz_Flange", "section is ", "Class " & CInt(profile.classeFTz(NfiEd * 1000, MzfiEd * 1000000)), , False)
-                            m_AddInfoLabel2Y = 20
                             Exit Sub
                         ElseIf profile.Type = clsSection.ProfileType.RHS_or_SHS Then
                             AddInfoLabel2("lbl4", "Under Bending z-z w/Tension", bClassEffZ)
@@ -153,7 +154,6 @@ Partial Public Class CrossSectionDetails
                                 AddInfoLabel2("NMz_Flange", "flange is ", "in tension", , False)
                             End If
                             AddInfoLabel2("NMz_Web", "web is ", "Class " & CInt(profile.SectionClass.FTMz_Flange), , False)
-                            m_AddInfoLabel2Y = 20
                             Exit Sub
                         Else
                             AddInfoLabel2("lbl4", "Under Bending z-z w/Tension", bClassEffZ)
@@ -172,7 +172,6 @@ Partial Public Class CrossSectionDetails
                                 AddInfoLabel2("NMz_Flange", "flange is ", "in tension", , False)
                             End If
                             AddInfoLabel2("NMz_Web", "web is ", "Class " & CInt(profile.SectionClass.NMz_Web), , False)
-                            m_AddInfoLabel2Y = 20
                             Exit Sub
                         End If
 
@@ -223,9 +222,6 @@ Partial Public Class CrossSectionDetails
                 End If
             End If
         End If
-        ' This reset to 20 runs when none of the Exit Sub branches above has returned.
-        ' Those branches set m_AddInfoLabel2Y to 20 themselves before returning.
-        m_AddInfoLabel2Y = 20
     End Sub
 
     Private Sub Calculate()
