@@ -73,6 +73,18 @@ Public Class CrossSectionTests
         Return Number(App.Forms.Results.lb_GeralCriticalTemperature.Text)
     End Function
 
+    ''' <summary>Starts a timer that answers OK to each message box a check opens; the test stops it.</summary>
+    Private Shared Function StartMessageBoxCloser() As System.Windows.Forms.Timer
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
+                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
+                                    Next
+                                End Sub
+        closer.Start()
+        Return closer
+    End Function
+
     ''' <summary>
     ''' The number after the colon of a Results line such as "Critical temperature: 590.2 ºC".
     ''' </summary>
@@ -302,13 +314,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub BendingShearAndCompressionResistanceAt550()
-        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
-                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
-                                    Next
-                                End Sub
-        closer.Start()
+        Dim closer = StartMessageBoxCloser()
 
         BendingShearAxial("IPE", "IPE 300", "S275", False, "200", "80", "0", "150", "0", "550")
         closer.Stop()
@@ -514,13 +520,7 @@ Public Class CrossSectionTests
     ''' </summary>
     <Fact>
     Public Sub ShearWithoutTheMomentOfItsAxisCriticalTemperature()
-        Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler closer.Tick, Sub()
-                                    For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
-                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
-                                    Next
-                                End Sub
-        closer.Start()
+        Dim closer = StartMessageBoxCloser()
         App.Forms.Results.lb_GeralCriticalTemperature.Text = ": 0"
 
         BendingShearAxial("HE", "HE 200 B", "S355", False, "500", "0", "20", "300", "0", "")
