@@ -145,12 +145,10 @@ Public Class MemberTests
     End Sub
 
     ''' <summary>
-    ''' HE 200 B, Ly = Lz = 3000 mm, y only, Nfi,Ed = 300 kN, end moments 50 and 0 kN.m on y: a critical temperature
-    ''' run after a resistance run no longer shows the resistance run's verdict, and a resistance run leaves no
-    ''' critical temperature in the lines its report reads.
+    ''' The bending and compression member: HE 200 B, Ly = Lz = 3000 mm, y only, Nfi,Ed = 300 kN, end moments 50 and
+    ''' 0 kN.m on y.
     ''' </summary>
-    <Fact>
-    Public Sub BendingAndCompressionMemberRunsDropTheOtherRunsLines()
+    Private Shared Function HE200BUnderCompressionAndEndMoments() As RM_BendingCompression
         StartAnalysis()
         opção6 = True
         Dim f = App.Forms.RM_BendingCompression
@@ -166,6 +164,17 @@ Public Class MemberTests
         App.Forms.EndMoments.TextBox1.Text = "50"
         App.Forms.EndMoments.TextBox2.Text = "0"
         App.Forms.EndMoments.Button2.PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' HE 200 B, Ly = Lz = 3000 mm, y only, Nfi,Ed = 300 kN, end moments 50 and 0 kN.m on y: a critical temperature
+    ''' run after a resistance run no longer shows the resistance run's verdict, and a resistance run leaves no
+    ''' critical temperature in the lines its report reads.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndCompressionMemberRunsDropTheOtherRunsLines()
+        Dim f = HE200BUnderCompressionAndEndMoments()
 
         f.RadioButton7.Checked = True
         f.Text2.Text = "500"
@@ -186,21 +195,7 @@ Public Class MemberTests
     ''' </summary>
     <Fact>
     Public Sub BendingAndCompressionMemberCriticalTemperatureWithoutLTBNames421a()
-        StartAnalysis()
-        opção6 = True
-        Dim f = App.Forms.RM_BendingCompression
-        f.LoadForm()
-        ChooseSection(f.Combo1, f.Combo2, f.Combo3, "HE", "HE 200 B")
-        f.TextBox4.Text = "3000"
-        f.TextBox5.Text = "3000"
-        f.Option1.Checked = True
-        f.txtBuckY.Text = "1"
-        f.TextBox3.Text = "300"
-        App.Forms.Loads.Label1.Text = "y,fi,Ed"
-        App.Forms.EndMoments.Show()
-        App.Forms.EndMoments.TextBox1.Text = "50"
-        App.Forms.EndMoments.TextBox2.Text = "0"
-        App.Forms.EndMoments.Button2.PerformClick()
+        Dim f = HE200BUnderCompressionAndEndMoments()
 
         f.RadioButton5.Checked = True
         f.Calcular(False)
