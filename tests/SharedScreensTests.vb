@@ -17,6 +17,20 @@ Public Class SharedScreensTests
     End Function
 
     ''' <summary>
+    ''' A sized label with a line break is as wide as its longest line, not its last.
+    ''' </summary>
+    <Fact>
+    Public Sub LabelWithALineBreak_AutoSize_FitsTheLongestLine()
+        Dim l As New ccLabelUserControl.ccLabel
+        l.AutoSize = True
+        l.Text = "A much longer first line" & vbCrLf & "x"
+        Dim firstLine As New ccLabelUserControl.ccLabel
+        firstLine.AutoSize = True
+        firstLine.Text = "A much longer first line"
+        Assert.Equal(firstLine.Width, l.Width)
+    End Sub
+
+    ''' <summary>
     ''' C1 times the elastic critical moment under uniform moment of a member of length L, kz = kw = 1.
     ''' </summary>
     Private Shared Function Mcr(ByVal C1 As Double, ByVal p As clsSection, ByVal L As Double) As Double

@@ -189,6 +189,7 @@ Public Class ccLabel
     Public Sub RedrawContents(ByVal e As System.Drawing.Graphics)
         Dim LinePos As Integer
         Dim MaxHeight As Integer
+        Dim MaxWidth As Integer
 
         Dim LeftAlignFormat As StringFormat = StringFormat.GenericTypographic
         LeftAlignFormat.FormatFlags = StringFormatFlags.NoWrap
@@ -369,6 +370,7 @@ Public Class ccLabel
                                     Dim _size As SizeF = e.MeasureString("O", currFont)
                                     textSize = _size.ToSize
                                     space += textSize.Height
+                                    MaxWidth = Math.Max(LinePos, MaxWidth)
                                     LinePos = 0
                                 End If
                         End Select
@@ -376,11 +378,12 @@ Public Class ccLabel
             Loop
         End With
         currFont.Dispose()
-        ' Width comes from the end of the last line: LinePos 120 gives Width 126 and a minimum
+        ' Width comes from the end of the longest line: 120 gives Width 126 and a minimum
         ' width of 123. Height always follows the laid-out text.
+        MaxWidth = Math.Max(LinePos, MaxWidth)
         If m_AutoSize = True Then
-            Me.Width = LinePos + 6
-            Me.MinimumSize = New Size(LinePos + 3, MaxHeight)
+            Me.Width = MaxWidth + 6
+            Me.MinimumSize = New Size(MaxWidth + 3, MaxHeight)
             Me.Height = MaxHeight
         Else
             Me.Height = MaxHeight
