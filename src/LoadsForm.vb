@@ -213,14 +213,10 @@ Partial Public Class Loads
         If res = Windows.Forms.DialogResult.No Then
             Return
         End If
-        ' The restart runs only when profile.FireCondition is set. After Yes without it, this form
-        ' stays as it is.
-        If profile.FireCondition Then
-            reiniciarTUDO()
-            InitialMenu.Show()
-            InitialMenu.BringToFront()
-            Me.Hide()
-        End If
+        reiniciarTUDO()
+        InitialMenu.Show()
+        InitialMenu.BringToFront()
+        Me.Hide()
     End Sub
     ''' <summary>
     ''' Reset on each load, so only the buttons' own Close calls can end this dialog.
