@@ -216,7 +216,9 @@ Partial Public Class Loads
         reiniciarTUDO()
         InitialMenu.Show()
         InitialMenu.BringToFront()
+        closewindow = True
         Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
     ''' <summary>
     ''' Reset on each load, so only the buttons' own Close calls can end this dialog.
