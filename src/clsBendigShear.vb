@@ -44,6 +44,8 @@ Public Class clsBendigShear
         temp_Ares.TextRes = ""
         Dim MedRclass123 As Double
         Dim message As String = ""
+        temp_MomFails = False
+        temp_VFails = False
 
         'variables for the calculus of utilization factor
         Dim W As Double

@@ -271,6 +271,31 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' One bending-and-shear object of IPE 300 in S275, major axis (EN 1993-1-2 shear): a call whose moment fails at
+    ''' 20 ºC (1011), then one whose shear fails (1012), then Vfi,Ed = 50 kN with Mfi,Ed = 60 kN.m, which holds: ky,θ =
+    ''' 60/(628360·275) = 0.347 gives θcr = 600 + 100·(0.47 − 0.347)/0.24 = 651 ºC, not the error of both failing.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingAndShearSafeCallAfterFailingCallsOnTheSameObject()
+        StartAnalysis()
+        ShearEC3_1_5 = False
+        Dim p As New clsSection With {.fy20 = 275, .E = 210000}
+        p.Open("IPE 300", dataFolder)
+        Dim b As New clsBendigShear(p)
+        Dim errors As New List(Of Integer)
+        For Each load In {({50000.0, 1.0E+9}), ({1000000.0, 0.0})}
+            Try
+                b.CriticalTemperature(True, 1, 1, load(0), load(1))
+            Catch
+                errors.Add(Err.Number)
+            End Try
+        Next
+
+        Assert.Equal({1011, 1012}, errors)
+        Assert.InRange(b.CriticalTemperature(True, 1, 1, 50000, 60000000.0).tc, 649.0, 653.0)
+    End Sub
+
+    ''' <summary>
     ''' Tension 50 kN, My,fi,Ed = 86.4 kN.m and Vz,fi,Ed = 20 kN: the shear is below half the
     ''' shear resistance, so neither it nor the axial force reduces My, and θcr = 590.3 ºC.
     ''' </summary>
