@@ -1338,7 +1338,7 @@ Public Class clsBendigShear
         'moment of inertia
         pc1 = Profile.r1 ^ 4 * 0.0075451156415966
         pc2 = Profile.r2 ^ 4 * 0.0075451156415966
-        patm = 1 / 12 * (Profile.b1 * Profile.t1 ^ 3 + Profile.b2 * Profile.t2 ^ 3 + phimim_Iass * (Profile.h - Profile.t1 - Profile.t2) ^ 3) + 2 * pc1 + 2 * pc2 + Profile.b1 * Profile.t1 * (Profile.h - Profile.t1 / 2 - Profile.zgg) ^ 2 + Profile.b2 * Profile.t2 * (Profile.t2 / 2 - Profile.zgg) ^ 2 + (Profile.h - Profile.t1 - Profile.t2) * phimim_Iass * (Profile.t2 + (Profile.h - Profile.t1 - Profile.t2) / 2 - Profile.zgg) ^ 2 + 2 * (0.8584073464102069 * Profile.r1 ^ 2 / 4) * (Profile.h - Profile.t1 - zr1 - Profile.zgg) ^ 2 + 2 * (0.8584073464102069 * Profile.r2 ^ 2 / 4) * (Profile.t2 + zr2 - Profile.zgg) ^ 2
+        patm = 1 / 12 * (Profile.b1 * Profile.t1 ^ 3 + Profile.b2 * Profile.t2 ^ 3 + phimim_Iass * (Profile.h - Profile.t1 - Profile.t2) ^ 3) + 2 * pc1 + 2 * pc2 + Profile.b1 * Profile.t1 * (Profile.h - Profile.t1 / 2 - phi) ^ 2 + Profile.b2 * Profile.t2 * (Profile.t2 / 2 - phi) ^ 2 + (Profile.h - Profile.t1 - Profile.t2) * phimim_Iass * (Profile.t2 + (Profile.h - Profile.t1 - Profile.t2) / 2 - phi) ^ 2 + 2 * (0.8584073464102069 * Profile.r1 ^ 2 / 4) * (Profile.h - Profile.t1 - zr1 - phi) ^ 2 + 2 * (0.8584073464102069 * Profile.r2 ^ 2 / 4) * (Profile.t2 + zr2 - phi) ^ 2
 
         'elastic modulus
         WplRd_4 = Min(patm / (Profile.h - phi), patm / phi)
@@ -1370,7 +1370,7 @@ Public Class clsBendigShear
         phi_4 = 1 / A_4eff * (b1_4eff * Profile.t1 * (Profile.h - Profile.t1 / 2) + Profile.b2 * Profile.t2 * (Profile.t2 / 2) + (Profile.h - Profile.t1 - Profile.t2) * phimim_Iass * (Profile.t2 + (Profile.h - Profile.t1 - Profile.t2) / 2) + 2 * (0.8584073464102069 * Profile.r1 ^ 2 / 4) * (Profile.h - Profile.t1 - zr1_4) + 2 * (0.8584073464102069 * Profile.r2 ^ 2 / 4) * (Profile.t2 + zr2_4))
         pc1_4 = Profile.r1 ^ 4 * 0.0075451156415966
         pc2_4 = Profile.r2 ^ 4 * 0.0075451156415966
-        patm_4 = 1 / 12 * (b1_4eff * Profile.t1 ^ 3 + Profile.b2 * Profile.t2 ^ 3 + phimim_Iass * (Profile.h - Profile.t1 - Profile.t2) ^ 3) + 2 * pc1_4 + 2 * pc2_4 + b1_4eff * Profile.t1 * (Profile.h - Profile.t1 / 2 - Profile.zgg) ^ 2 + Profile.b2 * Profile.t2 * (Profile.t2 / 2 - Profile.zgg) ^ 2 + (Profile.h - Profile.t1 - Profile.t2) * phimim_Iass * (Profile.t2 + (Profile.h - Profile.t1 - Profile.t2) / 2 - Profile.zgg) ^ 2 + 2 * (0.8584073464102069 * Profile.r1 ^ 2 / 4) * (Profile.h - Profile.t1 - zr1_4 - Profile.zgg) ^ 2 + 2 * (0.8584073464102069 * Profile.r2 ^ 2 / 4) * (Profile.t2 + zr2_4 - Profile.zgg) ^ 2
+        patm_4 = 1 / 12 * (b1_4eff * Profile.t1 ^ 3 + Profile.b2 * Profile.t2 ^ 3 + phimim_Iass * (Profile.h - Profile.t1 - Profile.t2) ^ 3) + 2 * pc1_4 + 2 * pc2_4 + b1_4eff * Profile.t1 * (Profile.h - Profile.t1 / 2 - phi_4) ^ 2 + Profile.b2 * Profile.t2 * (Profile.t2 / 2 - phi_4) ^ 2 + (Profile.h - Profile.t1 - Profile.t2) * phimim_Iass * (Profile.t2 + (Profile.h - Profile.t1 - Profile.t2) / 2 - phi_4) ^ 2 + 2 * (0.8584073464102069 * Profile.r1 ^ 2 / 4) * (Profile.h - Profile.t1 - zr1_4 - phi_4) ^ 2 + 2 * (0.8584073464102069 * Profile.r2 ^ 2 / 4) * (Profile.t2 + zr2_4 - phi_4) ^ 2
         WplRd = Min(patm_4 / (Profile.h - phi_4), patm_4 / phi_4)
 
         ' Class 1 or 2 uses the plastic modulus from the neutral-axis cases above. Class 3 uses

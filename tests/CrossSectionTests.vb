@@ -296,6 +296,31 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' A welded monosymmetric I (h = 400, flanges 250x12 and 150x10, web 8 mm) in S275, class 3 about y (top flange
+    ''' c/t = 121/12 = 10.1 above 10ε = 7.86): with ρ = 0.75 the web counts as 2 mm, and the moment resistance at 20 ºC
+    ''' is fy times the elastic modulus of that section about its own centroid, as the same section with a 2 mm web gives:
+    ''' 175.97 kN.m.
+    ''' </summary>
+    <Fact>
+    Public Sub MonosymmetricSectionShearReducedElasticResistance()
+        StartAnalysis()
+        Dim sections As New List(Of clsSection)
+        For Each tw In {8.0, 2.0}
+            Dim p As New clsSection With {.UserDefined = True, .Type = clsSection.ProfileType.Iass, .Fabrication = clsSection.ProfileFabrication.Welded,
+                .h = 400, .b1 = 250, .t1 = 12, .b2 = 150, .t2 = 10, .tw = tw, .r = 0, .ActualTipoAco = clsSection.enumTiposAco.Carbono, .fy20 = 275, .E = 210000}
+            p.Calculate()
+            sections.Add(p)
+        Next
+        MajorAxis = True
+        Assert.Equal(3, CInt(sections(0).classeVMy()))
+
+        Dim Mrd As Double = New clsBendigShear(sections(0)).Mrd_Iass(0.75, 1, 1, 20)
+        MajorAxis = False
+
+        Assert.InRange(Mrd / (sections(1).Wy * 275), 0.999, 1.001)
+    End Sub
+
+    ''' <summary>
     ''' Tension 50 kN, My,fi,Ed = 86.4 kN.m and Vz,fi,Ed = 20 kN: the shear is below half the
     ''' shear resistance, so neither it nor the axial force reduces My, and θcr = 590.3 ºC.
     ''' </summary>
