@@ -454,12 +454,12 @@ Partial Public Class clsCrossSection : Inherits clsGeneric
             Else
             'I
                 mdlGlobal.Mnyrd = Wy * b * gamaM0 / gamaMfi
-                ' In this branch only Medy is checked. Its resistance is kept in mdlGlobal.Mnyrd,
-                ' not in a local.
+                ' Medy and Medz are added linearly, as in the critical temperature check. The y
+                ' resistance is kept in mdlGlobal.Mnyrd, not in a local.
                 Dim MEd, MRd As Double
                 MEd = Medy
                 MRd = mdlGlobal.Mnyrd
-                u0 = System.Math.Abs(MEd) / MRd
+                u0 = System.Math.Abs(MEd) / MRd + Medz / (Wz * b * gamaM0 / gamaMfi)
                 If u0 > 1 Then
                     message = T.T("Cross-sectional resistance is not verified!")
                     message = message & vbCr & T.T("(Eq. 6.31, EN 1993-1-1, adapted for fire situation)")
@@ -473,6 +473,7 @@ Partial Public Class clsCrossSection : Inherits clsGeneric
                     ReductionFactor_M.valid = True
                     ReductionFactor_M.message = message
                 End If
+                If Medz <> 0 Then ReductionFactor_M.message2 = FormatarNum(u0, 3) & If(u0 > 1, " > 1.0", " < 1.0")
             End If
         End If
 

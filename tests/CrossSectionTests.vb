@@ -621,6 +621,30 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' The same monosymmetric I bent about both axes, My,fi,Ed = 0.25·Wpl,y·fy and Mz,fi,Ed = 0.25·Wpl,z·fy, at 600 ºC
+    ''' (ky,θ = 0.47): the flanges are class 1 too, and the linear sum of the critical temperature check (μ0 = 0.5,
+    ''' θcr = 590.3 ºC) gives 0.25/0.47 + 0.25/0.47 = 1.064 > 1, not verified; Mz counts as well as My.
+    ''' </summary>
+    <Fact>
+    Public Sub MonosymmetricSectionInBiAxialBendingResistanceAt600()
+        StartAnalysis()
+        Dim p As New clsSection
+        p.UserDefined = True
+        p.Type = clsSection.ProfileType.Iass
+        p.Fabrication = clsSection.ProfileFabrication.Welded
+        p.h = 300 : p.b1 = 200 : p.t1 = 15 : p.b2 = 150 : p.t2 = 12 : p.tw = 10 : p.r = 0
+        p.ActualTipoAco = clsSection.enumTiposAco.Carbono
+        p.fy20 = 275
+        p.E = 210000
+        p.Calculate()
+
+        Dim r = New clsCrossSection(p).ReductionFactor(clsCrossSection.AxialForceEnum.Compression, 0, 0.25 * p.Wply * 275, 0.25 * p.Wplz * 275, 0, 0, 600)
+
+        Assert.InRange(r.u0, 1.05, 1.08)
+        Assert.False(r.valid)
+    End Sub
+
+    ''' <summary>
     ''' Bi-axial bending of RHS 200x100x6.3 in S355 H with Mz,fi,Ed = −10 kN.m: the elastic check adds the stresses of
     ''' both moments whatever their signs, so θcr = 528.4 ºC as with +10 kN.m.
     ''' </summary>
