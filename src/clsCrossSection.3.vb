@@ -51,6 +51,9 @@ Partial Public Class clsCrossSection
             isClass4 = False
         End If
 
+        ' Shear forces count by their size, whatever their sign.
+        Vedy = Math.Abs(Vedy)
+        Vedz = Math.Abs(Vedz)
 
         'Verificação se existe esforço transverso elevado (Eurocódigo 3)
         'e se é preciso tomar em conta o seu efeito

@@ -97,6 +97,9 @@ Partial Public Class clsCrossSection
         ' the fire checks. After a normal return they match the branch that was taken.
         ShearAffect_z = False
 
+        ' Shear forces count by their size, whatever their sign.
+        Vedy = Math.Abs(Vedy)
+        Vedz = Math.Abs(Vedz)
 
         ' The z axis is examined here only when Vedy does not exceed half of VpayRd, because of
         ' the ElseIf.

@@ -30,6 +30,9 @@ Partial Public Class clsCrossSection
             isClass4 = False
         End If
 
+        ' Shear forces count by their size, whatever their sign.
+        Vedy = Math.Abs(Vedy)
+        Vedz = Math.Abs(Vedz)
 
         Store = ""
         ' This is the web slenderness test, (h - 2 tf) / tw against 72 epsilon / eta_shear. It

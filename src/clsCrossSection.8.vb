@@ -40,10 +40,11 @@ Partial Public Class clsCrossSection
         ' 2·(Av/2)²/(4·tf) = Av²/(8·tf).
         Dim AyEf As Double = (Profile.Av(False, eta_shear) ^ 2) / (8 * Profile.tf)
 
-        ' Only the moments are made absolute. Ned, Vedy and Vedz are used with the sign they are
-        ' given.
+        ' The moments and shear forces are made absolute. Ned is used with the sign it is given.
         Medy = Abs(Medy)
         Medz = Abs(Medz)
+        Vedy = Abs(Vedy)
+        Vedz = Abs(Vedz)
         '***************************** normal temperatures ***************************************
 
         checkNMV(AxialForceType, Ned, Medy, Medz, Vedy, Vedz, 20)

@@ -373,6 +373,29 @@ Public Class CrossSectionTests
     End Sub
 
     ''' <summary>
+    ''' The same effects with Vy,fi,Ed = 220 kN, on the screen and as −220 kN to the check itself: the shear counts by
+    ''' its size, ρ = (2·220/254.8 − 1)² = 0.528, My,V,Rd = (628360 − 0.528·137774)·171.9 = 95.5 kN.m, MN,V,Rd = 95.5·(1
+    ''' − n)/(1 − 0.5a) = 93.7 kN.m, utilisation 80/93.7 = 0.854 both times. With or without the axial force, the
+    ''' critical temperature and the check without it give for −220 kN what they give for +220 kN.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingShearAndCompressionWithANegativeShear()
+        Dim closer = StartMessageBoxCloser()
+
+        BendingShearAxial("IPE", "IPE 300", "S275", False, "200", "80", "0", "220", "0", "550")
+        closer.Stop()
+        Dim c = clsCrossSection.AxialForceEnum.Compression
+        Dim cs As New clsCrossSection(profile)
+
+        Assert.InRange(Val(App.Forms.Results.lb_kyApoioEsqValor.Text), 0.849, 0.859)
+        Assert.InRange(cs.ReductionFactor(c, 200000, 80000000, 0, -220000, 0, 550).u0, 0.849, 0.859)
+        Assert.Equal(cs.ReductionFactor(c, 0, 80000000, 0, 220000, 0, 550).u0, cs.ReductionFactor(c, 0, 80000000, 0, -220000, 0, 550).u0)
+        For Each N In {200000.0, 0.0}
+            Assert.Equal(cs.CriticalTemperature(c, N, 80000000, 0, 220000, 0).tc, cs.CriticalTemperature(c, N, 80000000, 0, -220000, 0).tc)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The same effects, critical temperature: Results names the class the check used, class 1, with θcr = 584.0 ºC.
     ''' </summary>
     <Fact>
