@@ -270,6 +270,33 @@ Public Class FireTests
         Assert.Equal(1000.0, revTemp(3, 0), 9)
     End Sub
 
+    ' Answers Cancel to the file dialog that the given click of revTemperatura opens.
+    Private Shared Sub CancelarDialogo(ByVal rv As revTemperatura, ByVal metodo As String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
+                                   m.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                               Next
+                           End Sub
+        t.Start()
+        Invocar(rv, metodo)
+        t.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub RevTemperatura_CancelarAbrir_NaoReabreOFicheiroAnterior()
+        Dim rv As revTemperatura = F.revTemperatura
+        Dim ficheiro As String = IO.Path.Combine(IO.Path.GetTempPath(), "fire_test_open.prot")
+        IO.File.WriteAllLines(ficheiro, {"Board", "20;0.1;1000;500;0;"})
+        rv.OpenFileDialog1.FileName = ficheiro
+        rv.TextBox1.Text = "Edited"
+        rv.DataGridView1.Rows.Clear()
+        rv.DataGridView1.Rows.Add("20", "0.2", "900", "400")
+        CancelarDialogo(rv, "Open_Click")
+        Assert.Equal("Edited", rv.TextBox1.Text)
+        Assert.Equal("0.2", rv.DataGridView1.Rows(0).Cells(1).Value)
+    End Sub
+
     <Fact>
     Public Sub AtrasoPorHumidade_AdiaOTempoCritico()
         Preparar()
