@@ -322,7 +322,7 @@ Public Class revTemperatura
             .ValidateNames = True
             .DereferenceLinks = True
             .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            .ShowDialog(Me)
+            If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         End With
         '---------------------------
         Try

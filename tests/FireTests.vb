@@ -298,6 +298,17 @@ Public Class FireTests
     End Sub
 
     <Fact>
+    Public Sub RevTemperatura_CancelarGuardar_NaoEscreveNoFicheiroAnterior()
+        Dim rv As revTemperatura = F.revTemperatura
+        Dim ficheiro As String = IO.Path.Combine(IO.Path.GetTempPath(), "fire_test_save.prot")
+        IO.File.WriteAllLines(ficheiro, {"Board", "20;0.1;1000;500;0;"})
+        rv.SaveFileDialog1.FileName = ficheiro
+        rv.TextBox1.Text = "Edited"
+        CancelarDialogo(rv, "Save_Click")
+        Assert.Equal("Board", IO.File.ReadAllLines(ficheiro)(0))
+    End Sub
+
+    <Fact>
     Public Sub AtrasoPorHumidade_AdiaOTempoCritico()
         Preparar()
         protecção = True
