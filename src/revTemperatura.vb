@@ -157,12 +157,13 @@ Public Class revTemperatura
                 ' Preserve can only grow the last dimension, so it indexes rows and the first
                 ' dimension holds the five fields 0..4.
                 ReDim Preserve revTemp(4, Counter)
-                ' Val reads only a period as the decimal mark, so "2,5" gives 2.
-                revTemp(0, Counter) = Val(var1)
+                ' Val reads only a period as the decimal mark, so a comma is read as one, as for
+                ' the humidity box.
+                revTemp(0, Counter) = Val(Replace(var1, ",", "."))
                 ' revTemp rows are 1 unit mass, 2 conductivity, 3 specific heat, as _Curvas reads them.
-                revTemp(1, Counter) = Val(var4)
-                revTemp(2, Counter) = Val(var2)
-                revTemp(3, Counter) = Val(var3)
+                revTemp(1, Counter) = Val(Replace(var4, ",", "."))
+                revTemp(2, Counter) = Val(Replace(var2, ",", "."))
+                revTemp(3, Counter) = Val(Replace(var3, ",", "."))
                 revTemp(4, Counter) = Val(var5)
 
             Next

@@ -270,6 +270,24 @@ Public Class FireTests
         Assert.Equal(1000.0, revTemp(3, 0), 9)
     End Sub
 
+    <Fact>
+    Public Sub ProteccaoVariavel_VirgulaDecimal_LidaComoPonto()
+        Preparar()
+        protecção = True
+        Dim rv As revTemperatura = F.revTemperatura
+        rv.TextBox1.Text = "Sprayed mineral fibre"
+        rv.TextBox2.Text = "1"
+        Dim grelha As System.Windows.Forms.DataGridView = rv.DataGridView1
+        grelha.Rows.Clear()
+        grelha.Rows.Add("20", "0,12", "1200,5", "300")
+        grelha.Rows.Add("1200", "0.12", "1200", "300")
+        Invocar(rv, "Command3_Click")
+        F.dlgEspessura.Hide()
+        Assert.Equal(0.12, revTemp(2, 0), 9)
+        Assert.Equal(1200.5, revTemp(3, 0), 9)
+        Assert.Equal(0.12, revTemp(2, 1), 9)
+    End Sub
+
     ' Answers Cancel to the file dialog that the given click of revTemperatura opens.
     Private Shared Sub CancelarDialogo(ByVal rv As revTemperatura, ByVal metodo As String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
