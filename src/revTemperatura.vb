@@ -446,7 +446,8 @@ Public Class revTemperatura
         Dim selectedRows As Integer = DataGridView1.SelectedRows.Count
         For i As Integer = 0 To selectedRows - 1
             ' Each pass removes the current first selected row, so the loop deletes every selected
-            ' row.
+            ' row but the new-entry row at the bottom, which cannot be removed.
+            If DataGridView1.Rows(DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)).IsNewRow Then Exit For
             DataGridView1.Rows.RemoveAt(DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected))
         Next
     End Sub
