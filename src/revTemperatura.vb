@@ -135,6 +135,8 @@ Public Class revTemperatura
         ' when those checks stop the step.
         Using sw As New StreamWriter(dataFolder & Opcao_Exl, False, System.Text.Encoding.Default) ' true quer dizer que adiciona por baixo
 
+            ' An empty grid leaves a table of zeros here, not the table of an earlier step.
+            ReDim revTemp(4, 0)
             ' RowCount - 2 leaves out the empty new-entry row at the bottom of the grid.
             For Counter As Int16 = 0 To CShort(DataGridView1.RowCount - 2)
                 Dim var1 As String = CStr(DataGridView1.Rows(Counter).Cells(0).Value) ' Temp

@@ -288,7 +288,21 @@ Public Class FireTests
         Assert.Equal(0.12, revTemp(2, 1), 9)
     End Sub
 
-    ' Answers Cancel to the file dialog that the given click of revTemperatura opens.
+    <Fact>
+    Public Sub ProteccaoVariavel_TabelaVazia_NaoSegueComATabelaAnterior()
+        Preparar()
+        protecção = True
+        revTemp = New Double(4, 1) {{20, 1200}, {300, 300}, {0.12, 0.12}, {1200, 1200}, {1, 1}}
+        Dim rv As revTemperatura = F.revTemperatura
+        rv.TextBox1.Text = "Board"
+        rv.TextBox2.Text = "0"
+        rv.DataGridView1.Rows.Clear()
+        F.dlgEspessura.Hide()
+        CancelarDialogo(rv, "Command3_Click")
+        Assert.False(F.dlgEspessura.Visible)
+    End Sub
+
+    ' Answers Cancel to the file dialog or message box that the given click of revTemperatura opens.
     Private Shared Sub CancelarDialogo(ByVal rv As revTemperatura, ByVal metodo As String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
