@@ -1308,7 +1308,7 @@ Module _Curvas
                 esp_prot = -1
                 'calcular supertexp
                 supexp = calc_supexp()
-                If Form10.Combo1.SelectedIndex = 13 Then
+                If Form10.Combo1.SelectedIndex = 13 And defMassividade Then
                     massividade = Val(Form10.Text2.Text)
                 Else
                     massividade = supexp / profile.Aorig * 1000

@@ -77,6 +77,29 @@ Public Class LocalisedFireTests
         Return -1
     End Function
 
+    ' EN 1993-1-2, 4.2.5.2 with the gas taken as a surface of Am/V = 10000 m-1 heated by the flux
+    ' h(t) [W/m²], the program's stand-in for the gas of a localised fire. lambda(θ) is the
+    ' protection's conductivity at the mean of steel and that surface; the steel is held for atraso
+    ' seconds from 100 ºC on, while the surface goes on. Steel temperature after each second.
+    Private Shared Iterator Function Protegido(ByVal h As Func(Of Double, Double), ByVal dp As Double, ByVal lambda As Func(Of Double, Double),
+                                               ByVal atraso As Double) As IEnumerable(Of Double)
+        Dim ApV As Double = profile.P / profile.Aorig * 1000, rho As Double = 800, cp As Double = 1700
+        Dim g As Double = 20, a As Double = 20, inicio As Boolean = True
+        For t As Integer = 1 To 21600
+            Dim g0 As Double = g
+            g += 10000 / (Ca(g) * 7850) * (h(t) - 35 * (g - 20) - 0.0000000567 * 0.7 * ((g + 273) ^ 4 - 293.0 ^ 4))
+            If a >= 100 And atraso > 0 Then
+                atraso -= 1
+            Else
+                Dim phi As Double = cp * rho * dp * ApV / (Ca(a) * 7850)
+                Dim d As Double = lambda((a + g0) / 2) * ApV / (dp * Ca(a) * 7850 * (1 + phi / 3)) * (g - a) - (Math.Exp(phi / 10) - 1) * (g - g0)
+                If d < 0 And inicio Then d = 0 Else inicio = False
+                a += d
+            End If
+            Yield a
+        Next
+    End Function
+
 #End Region
 
     ' HE 140 B, carbon steel, unprotected, four sides, critical time at tcr under the localised fire.
@@ -124,6 +147,31 @@ Public Class LocalisedFireTests
         fl_H = H
         calc_maxQ()
     End Sub
+
+    ' One fire over the member (r = 0, H = 3 m, D = 2 m): 4 MW for 5 min, falling to 1 MW at 9 min,
+    ' then steady to 360 min; the area is at its largest from the start and keeps it. Protected with
+    ' λ = 0.2 W/mK, ρ = 800 kg/m³, c = 1700 J/kgK and 20 % moisture. Returns the incident flux h(t).
+    Private Shared Function FogoProtegido(ByVal tcr As Double) As Func(Of Double, Double)
+        Preparar(tcr)
+        QfuncT = True
+        tabelaQ = New Double(,) {{0, 5, 9, 360}, {4, 4, 1, 1}}
+        fl_Afi(1) = Math.PI : fl_D(1) = 2 : fl_H = 3 : fl_r(1) = 0
+        calc_maxQ()
+        calc_Lf()
+        protecção = True
+        condtprot = 0.2 : densprot = 800 : caloreprot = 1700 : teorHumidade = 20
+        Return Function(t) Hasemi(1000000.0 * Math.Max(1, Math.Min(4, 4 - 3 * (t - 300) / 240)), 2, 3, 0)
+    End Function
+
+    ' First whole millimetre whose critical time at 300 ºC reaches tempo [s]; with atraso the
+    ' moisture delay p ρ dp² / (5 λ) = 0.96 mm² s.
+    Private Shared Function PrimeiroMilimetro(ByVal h As Func(Of Double, Double), ByVal tempo As Double, ByVal atraso As Boolean) As Double
+        Dim mm As Integer = 1
+        Do While Protegido(h, mm / 1000, Function(x) 0.2, If(atraso, 0.96 * mm ^ 2, 0)).TakeWhile(Function(a) a <= 300).Count() < tempo
+            mm += 1
+        Loop
+        Return mm
+    End Function
 
     <Fact>
     Public Sub ComprimentoDaChama_C1()
@@ -277,6 +325,20 @@ Public Class LocalisedFireTests
         Dim manual As Double = TempoFluxo(Function(t) Hasemi(4000000.0, 2, 3, 2), ksh_mass, 350)
         Assert.True(manual > 0)
         Assert.InRange(tempo_critico, manual - Passo, manual + Passo)
+    End Sub
+
+    <Fact>
+    Public Sub Protegido_Espessura_FactorDaSeccaoDoPerfil_SemFactorDefinido()
+        Dim h As Func(Of Double, Double) = FogoProtegido(300)
+        ' A section factor left typed on Form10 is not the profile's while defMassividade is off.
+        F.Form10.Combo1.SelectedIndex = 13
+        F.Form10.Text2.Text = "100"
+        espCalcular = True
+        espTempoResist = 35 * 60
+        fl_tempoprot(300)
+        F.Form10.Combo1.SelectedIndex = -1
+        Assert.Equal("", message)
+        Assert.Equal(PrimeiroMilimetro(h, espTempoResist, False), Math.Round(esp_prot * 1000, 6))
     End Sub
 
     ''' <summary>
