@@ -1358,16 +1358,15 @@ Module _Curvas
                         End If
                         indice = indice + 1
                         Cp_aco = calorespecif(TetaC)
+                        ' TetaAtcpa keeps the reference temperature before its update, so
+                        ' TetaA - TetaAtcpa is the rise used in the second term.
+                        TetaAtcpa = TetaA
+                        flux_aux = fl_densfluxo(TetaA, tempos)
+                        TetaA = TetaA + 10000 / (calorespecif(TetaA) * 7850) * flux_aux * espessura
                         If TetaC >= 100 And tv > 0 And calcTempoAtraso Then
                             thick = TetaC
                             tv = tv - espessura
                         Else
-                            ' TetaAtcpa keeps the reference temperature before its update, so
-                            ' TetaA - TetaAtcpa is the rise used in the second term.
-                            TetaAtcpa = TetaA
-                            flux_aux = fl_densfluxo(TetaA, tempos)
-                            TetaA = TetaA + 10000 / (calorespecif(TetaA) * 7850) * flux_aux * espessura
-
                             Dim R1, R2 As Double
                             R1 = (1 / (1 + (fiprot(densprot, esp_prot, TetaC) / 3)))
                             R2 = (Math.Exp(fiprot(densprot, esp_prot, TetaC) / 10) - 1)

@@ -328,6 +328,17 @@ Public Class LocalisedFireTests
     End Sub
 
     <Fact>
+    Public Sub Protegido_EspessuraComAtraso_PrimeiroMilimetroQueChega()
+        Dim h As Func(Of Double, Double) = FogoProtegido(300)
+        calcTempoAtraso = True
+        espCalcular = True
+        espTempoResist = 42 * 60
+        fl_tempoprot(300)
+        Assert.Equal("", message)
+        Assert.Equal(PrimeiroMilimetro(h, espTempoResist, True), Math.Round(esp_prot * 1000, 6))
+    End Sub
+
+    <Fact>
     Public Sub Protegido_Espessura_FactorDaSeccaoDoPerfil_SemFactorDefinido()
         Dim h As Func(Of Double, Double) = FogoProtegido(300)
         ' A section factor left typed on Form10 is not the profile's while defMassividade is off.
