@@ -499,17 +499,17 @@ Module _Curvas
         ReDim y_curva(21601)
 
         While tetaNext <= timemax
+            thick_aux = thick
+            fluxoC = fl_densfluxo(thick, tetaNext)
+            thick = thick + 10000 / (calorespecif(thick) * 7850) * fluxoC * espessura
             If TetaA >= 100 And tv > 0 And calcTempoAtraso Then
                 tv_aux = 0
                 tv = tv - espessura
             Else
 
                 Cp_aco = calorespecif(TetaA)
-                thick_aux = thick
-                fluxoC = fl_densfluxo(thick, tetaNext)
                 ' The increment below uses the reference rise over this second, thick - thick_aux,
                 ' as the gas rise.
-                thick = thick + 10000 / (calorespecif(thick) * 7850) * fluxoC * espessura
                 tv_aux = condtprot * massividade / (esp_prot * calorespecif(TetaA) * 7850 * (1 + fiprot(densprot, esp_prot, TetaA) / 3)) * (thick - TetaA) * espessura _
                         - (Math.Exp(fiprot(densprot, esp_prot, TetaA) / 10) - 1) * (thick - thick_aux)
                 If tv_aux < 0 And Not calting Then
@@ -1463,14 +1463,13 @@ Module _Curvas
                 indice = indice + 1
 
                 Cp_aco = calorespecif(TetaC)
+                TetaAtcpa = TetaA
+                flux_aux = fl_densfluxo(TetaA, tempos)
+                TetaA = TetaA + 10000 / (calorespecif(TetaA) * 7850) * flux_aux * espessura
                 If TetaC >= 100 And tv > 0 And calcTempoAtraso Then
                     thick = TetaC
                     tv = tv - espessura
                 Else
-                    TetaAtcpa = TetaA
-                    flux_aux = fl_densfluxo(TetaA, tempos)
-                    TetaA = TetaA + 10000 / (calorespecif(TetaA) * 7850) * flux_aux * espessura
-
                     tv_aux = condtprot * massividade / (esp_prot * calorespecif(TetaC) * 7850 * (1 + fiprot(densprot, esp_prot, TetaC) / 3)) * (TetaA - TetaC) * espessura _
                             - (Math.Exp(fiprot(densprot, esp_prot, TetaC) / 10) - 1) * (TetaA - TetaAtcpa)
                     If tv_aux < 0 And Not calting Then

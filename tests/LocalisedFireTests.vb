@@ -328,6 +328,19 @@ Public Class LocalisedFireTests
     End Sub
 
     <Fact>
+    Public Sub Protegido_AtrasoPorHumidade_SuperficieContinua()
+        Dim h As Func(Of Double, Double) = FogoProtegido(300)
+        ' 20 mm: tv = 20·800·0.02²/(5·0.2) = 6.4 min, while the fire dies down.
+        esp_prot = 0.02
+        calcTempoAtraso = True
+        Dim manual As Double = Protegido(h, 0.02, Function(x) 0.2, 384).ElementAt(1199)
+        Assert.InRange(fl_temperaturaprot(1200), manual - 1, manual + 1)
+        Dim t As Double = fl_tempoprot(300)
+        manual = Protegido(h, 0.02, Function(x) 0.2, 384).TakeWhile(Function(a) a <= 300).Count()
+        Assert.InRange(t, manual - Passo, manual + Passo)
+    End Sub
+
+    <Fact>
     Public Sub Protegido_EspessuraComAtraso_PrimeiroMilimetroQueChega()
         Dim h As Func(Of Double, Double) = FogoProtegido(300)
         calcTempoAtraso = True
