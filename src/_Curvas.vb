@@ -1505,7 +1505,7 @@ Module _Curvas
                     Exit While
                 End If
                 If revInterpol Then
-                    calc_revestimento((TetaC + y_aço(indice - 1)) / 2)
+                    calc_revestimento((TetaC + TetaA) / 2)
                 End If
 
             End While

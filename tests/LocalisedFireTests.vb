@@ -328,6 +328,18 @@ Public Class LocalisedFireTests
     End Sub
 
     <Fact>
+    Public Sub Protegido_PropriedadesVariaveis_NaMediaEntreAcoESuperficie()
+        Dim h As Func(Of Double, Double) = FogoProtegido(300)
+        ' Conductivity 0.05 W/mK at 20 ºC rising to 0.65 W/mK at 1200 ºC, no moisture.
+        revTemp = New Double(,) {{20, 1200}, {800, 800}, {0.05, 0.65}, {1700, 1700}, {0, 0}}
+        revInterpol = True
+        esp_prot = 0.01
+        Dim t As Double = fl_tempoprot(300)
+        Dim manual As Double = Protegido(h, 0.01, Function(x) 0.05 + 0.6 * (x - 20) / 1180, 0).TakeWhile(Function(a) a <= 300).Count()
+        Assert.InRange(t, manual - Passo, manual + Passo)
+    End Sub
+
+    <Fact>
     Public Sub Protegido_AtrasoPorHumidade_SuperficieContinua()
         Dim h As Func(Of Double, Double) = FogoProtegido(300)
         ' 20 mm: tv = 20·800·0.02²/(5·0.2) = 6.4 min, while the fire dies down.
