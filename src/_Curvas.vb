@@ -59,7 +59,7 @@ Module _Curvas
         ksh_mass = k_sombra * massividade
         'considerar o fator de sombra para os perfis I em contacto térmico com a placa
         If opção3 Then
-            Dim tipo_O As String = "Other"
+            Dim tipo_O As String = T.T("Other")
             If Not (perfil = "CHS" Or perfil = "SHS" Or perfil = "RHS" _
             Or ((perfil = tipo_O) And (OtherProfile.RadioButton3.Checked Or OtherProfile.RadioButton2.Checked))) Then
                 If cExposiçãoIH.RadioButton1.Checked Then
