@@ -130,8 +130,8 @@ Public Class xlTT
                         ' ReDim Preserve can only grow the last dimension. So the array is (0 =
                         ' time, 1 = temperature, point index).
                         ReDim Preserve mTemperatura(1, i)
-                        mTemperatura(0, i) = Val(tempo)
-                        mTemperatura(1, i) = Val(T20)
+                        mTemperatura(0, i) = Val(Replace(tempo, ",", "."))
+                        mTemperatura(1, i) = Val(Replace(T20, ",", "."))
                     End If
 
                 Next i
@@ -258,7 +258,8 @@ Public Class xlTT
         Dim rSel = DataGridView1.SelectedRows.Count
         For i As Integer = 0 To rSel - 1
             ' Each pass removes the current first selected row, so after rSel passes every
-            ' selected row is gone.
+            ' selected row is gone but the new-entry row at the bottom, which cannot be removed.
+            If DataGridView1.Rows(DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected)).IsNewRow Then Exit For
             DataGridView1.Rows.RemoveAt(DataGridView1.Rows.GetFirstRow(DataGridViewElementStates.Selected))
         Next
     End Sub

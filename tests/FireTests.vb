@@ -165,6 +165,18 @@ Public Class FireTests
     End Sub
 
     <Fact>
+    Public Sub CurvaDoUtilizador_VirgulaDecimal_LidaComoPonto()
+        Preparar()
+        Dim x As xlTT = F.xlTT
+        x.TextBox1.Text = "25"
+        x.DataGridView1.Rows.Clear()
+        x.DataGridView1.Rows.Add("0", "20")
+        x.DataGridView1.Rows.Add("12,5", "800")
+        CancelarDialogo(x, "OK_Button_Click")
+        Assert.Equal(12.5, mTemperatura(0, 1), 9)
+    End Sub
+
+    <Fact>
     Public Sub FactorDeSombra_09ParaCurvasNominais_1ParaCurvaDoUtilizador()
         Preparar()
         _Curvas.temperaturasprot(60)
@@ -302,8 +314,8 @@ Public Class FireTests
         Assert.False(F.dlgEspessura.Visible)
     End Sub
 
-    ' Answers Cancel to the file dialog or message box that the given click of revTemperatura opens.
-    Private Shared Sub CancelarDialogo(ByVal rv As revTemperatura, ByVal metodo As String)
+    ' Answers Cancel to the file dialog or message box that the given click of a form opens.
+    Private Shared Sub CancelarDialogo(ByVal rv As Object, ByVal metodo As String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
