@@ -72,10 +72,11 @@ Public Class fl_xlQ
 
                 ReDim Preserve _FogoLocalizado.tabelaQ(1, count)
 
-                ' Val uses '.' as the decimal separator in every culture and stops at the first
-                ' non-numeric character. For example, "12.5kW" gives 12.5 and "abc" gives 0.
-                _FogoLocalizado.tabelaQ(0, count) = Val(stringtemp)
-                _FogoLocalizado.tabelaQ(1, count) = Val(f)
+                ' Val uses '.' as the decimal separator in every culture, so a comma is read as one,
+                ' and stops at the first non-numeric character. For example, "12.5kW" gives 12.5 and
+                ' "abc" gives 0.
+                _FogoLocalizado.tabelaQ(0, count) = Val(Replace(stringtemp, ",", "."))
+                _FogoLocalizado.tabelaQ(1, count) = Val(Replace(f, ",", "."))
             Next count
             fich.Close()
         Finally

@@ -212,6 +212,17 @@ Public Class LocalisedFireTests
     ''' area grows to Afi = π m² (D = 2 m) at the peak and L_f is C.1's 4.4327 m.
     ''' </summary>
     <Fact>
+    Public Sub TabelaRHR_VirgulaDecimal_LidaComoPonto()
+        Preparar(550)
+        Dim x As fl_xlQ = F.fl_xlQ
+        x.DataGridView1.Rows.Clear()
+        x.DataGridView1.Rows.Add("0", "2,5")
+        x.DataGridView1.Rows.Add("60", "2,5")
+        Invocar(x, "Command3_Click")
+        Assert.Equal(2.5, tabelaQ(1, 1), 9)
+    End Sub
+
+    <Fact>
     Public Sub TabelaRHR_DepoisDeParametros_ComprimentoDaChama()
         Limpar()
         tdecay = 300
