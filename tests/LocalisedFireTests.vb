@@ -207,10 +207,6 @@ Public Class LocalisedFireTests
         Assert.Equal(2491.29, fl_densfluxo(20, 600), 1)
     End Sub
 
-    ''' <summary>
-    ''' A table fire after a parameter fire that left tdecay = 300 s: 0 to 4 MW over 10 min, so the
-    ''' area grows to Afi = π m² (D = 2 m) at the peak and L_f is C.1's 4.4327 m.
-    ''' </summary>
     <Fact>
     Public Sub TabelaRHR_VirgulaDecimal_LidaComoPonto()
         Preparar(550)
@@ -222,6 +218,10 @@ Public Class LocalisedFireTests
         Assert.Equal(2.5, tabelaQ(1, 1), 9)
     End Sub
 
+    ''' <summary>
+    ''' A table fire after a parameter fire that left tdecay = 300 s: 0 to 4 MW over 10 min, so the
+    ''' area grows to Afi = π m² (D = 2 m) at the peak and L_f is C.1's 4.4327 m.
+    ''' </summary>
     <Fact>
     Public Sub TabelaRHR_DepoisDeParametros_ComprimentoDaChama()
         Limpar()
