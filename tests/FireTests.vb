@@ -231,20 +231,25 @@ Public Class FireTests
         Assert.True(mm > 1)
     End Sub
 
-    <Fact>
-    Public Sub ProteccaoVariavel_TabelaRevTemperatura_IgualAConstante()
+    ' Sprayed mineral fibre with 1 % moisture typed into revTemperatura's table, one row of temperature, conductivity,
+    ' specific heat and unit mass (.prot rows) each, then Next.
+    Private Shared Sub TabelaRevTemperatura(ByVal ParamArray linhas As String()())
         Preparar()
         protecção = True
-        ' revTemperatura's table: temperature, conductivity, specific heat, unit mass (.prot rows).
         Dim rv As revTemperatura = F.revTemperatura
         rv.TextBox1.Text = "Sprayed mineral fibre"
         rv.TextBox2.Text = "1"
-        Dim grelha As System.Windows.Forms.DataGridView = rv.DataGridView1
-        grelha.Rows.Clear()
-        grelha.Rows.Add("20", "0.12", "1200", "300")
-        grelha.Rows.Add("1200", "0.12", "1200", "300")
+        rv.DataGridView1.Rows.Clear()
+        For Each linha As String() In linhas
+            rv.DataGridView1.Rows.Add(linha)
+        Next
         Invocar(rv, "Command3_Click")
         F.dlgEspessura.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub ProteccaoVariavel_TabelaRevTemperatura_IgualAConstante()
+        TabelaRevTemperatura({"20", "0.12", "1200", "300"}, {"1200", "0.12", "1200", "300"})
         Assert.Equal(300.0, revTemp(1, 0), 9)
         Assert.Equal(0.12, revTemp(2, 0), 9)
         Assert.Equal(1200.0, revTemp(3, 0), 9)
@@ -284,17 +289,7 @@ Public Class FireTests
 
     <Fact>
     Public Sub ProteccaoVariavel_VirgulaDecimal_LidaComoPonto()
-        Preparar()
-        protecção = True
-        Dim rv As revTemperatura = F.revTemperatura
-        rv.TextBox1.Text = "Sprayed mineral fibre"
-        rv.TextBox2.Text = "1"
-        Dim grelha As System.Windows.Forms.DataGridView = rv.DataGridView1
-        grelha.Rows.Clear()
-        grelha.Rows.Add("20", "0,12", "1200,5", "300")
-        grelha.Rows.Add("1200", "0.12", "1200", "300")
-        Invocar(rv, "Command3_Click")
-        F.dlgEspessura.Hide()
+        TabelaRevTemperatura({"20", "0,12", "1200,5", "300"}, {"1200", "0.12", "1200", "300"})
         Assert.Equal(0.12, revTemp(2, 0), 9)
         Assert.Equal(1200.5, revTemp(3, 0), 9)
         Assert.Equal(0.12, revTemp(2, 1), 9)
