@@ -73,12 +73,13 @@ Public Class CrossSectionTests
         Return Number(App.Forms.Results.lb_GeralCriticalTemperature.Text)
     End Function
 
-    ''' <summary>Starts a timer that answers OK to each message box a check opens; the test stops it.</summary>
-    Private Shared Function StartMessageBoxCloser() As System.Windows.Forms.Timer
+    ''' <summary>Starts a timer that answers OK (or the given answer) to each message box or dialog a check opens; the
+    ''' test stops it.</summary>
+    Friend Shared Function StartMessageBoxCloser(Optional ByVal answer As System.Windows.Forms.DialogResult = System.Windows.Forms.DialogResult.OK) As System.Windows.Forms.Timer
         Dim closer As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
                                     For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
-                                        m.DialogResult = System.Windows.Forms.DialogResult.OK
+                                        m.DialogResult = answer
                                     Next
                                 End Sub
         closer.Start()

@@ -311,13 +311,7 @@ Public Class FireTests
 
     ' Answers Cancel to the file dialog or message box that the given click of a form opens.
     Private Shared Sub CancelarDialogo(ByVal rv As Object, ByVal metodo As String)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each m In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal).ToList()
-                                   m.DialogResult = System.Windows.Forms.DialogResult.Cancel
-                               Next
-                           End Sub
-        t.Start()
+        Dim t = CrossSectionTests.StartMessageBoxCloser(System.Windows.Forms.DialogResult.Cancel)
         Invocar(rv, metodo)
         t.Dispose()
     End Sub
